@@ -1,0 +1,60 @@
+Partial Class frmCompanyParameters
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    Public WithEvents _SSTab1_TabPage2 As System.Windows.Forms.TabPage
+    Public WithEvents txtAnnualLeaveDueAfter As System.Windows.Forms.TextBox
+    Public WithEvents chkSunday As System.Windows.Forms.CheckBox
+    Public WithEvents ChkSaturday As System.Windows.Forms.CheckBox
+    Public WithEvents chkFriday As System.Windows.Forms.CheckBox
+    Public WithEvents chkMonday As System.Windows.Forms.CheckBox
+    Public WithEvents chkTuesday As System.Windows.Forms.CheckBox
+    Public WithEvents chkWednesday As System.Windows.Forms.CheckBox
+    Public WithEvents chkThursday As System.Windows.Forms.CheckBox
+    Public WithEvents Frame10 As System.Windows.Forms.GroupBox
+    Public WithEvents chkCarryOver As System.Windows.Forms.CheckBox
+    Public WithEvents cboWeekPayDay As AxMSDataListLib.AxDataCombo
+    Public WithEvents Label18 As System.Windows.Forms.Label
+    Public WithEvents Label17 As System.Windows.Forms.Label
+    Public WithEvents Label13 As System.Windows.Forms.Label
+    Public WithEvents _SSTab1_TabPage3 As System.Windows.Forms.TabPage
+    Public WithEvents cmbCommPort As System.Windows.Forms.ComboBox
+    Public WithEvents chkPolePlainText As System.Windows.Forms.CheckBox
+    Public WithEvents txtPoleDisplayDelay As System.Windows.Forms.TextBox
+    Public WithEvents _lbl_21 As System.Windows.Forms.Label
+    Public WithEvents _lbl_20 As System.Windows.Forms.Label
+    Public WithEvents _Shape1_6 As System.Windows.Forms.Label
+    Public WithEvents _lbl_14 As System.Windows.Forms.Label
+    Public WithEvents _lbl_13 As System.Windows.Forms.Label
+    Public WithEvents _SSTab1_TabPage4 As System.Windows.Forms.TabPage
+    Public WithEvents SSTab1 As System.Windows.Forms.TabControl
+    Public WithEvents _lbl_19 As System.Windows.Forms.Label
+    Public WithEvents _lbl_18 As System.Windows.Forms.Label
+    Public WithEvents _lbl_17 As System.Windows.Forms.Label
+    Public WithEvents _lbl_16 As System.Windows.Forms.Label
+    Public WithEvents Shape1 As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+    Public WithEvents cmdUndo As System.Windows.Forms.Button
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Public WithEvents txtTaxNumber As System.Windows.Forms.TextBox
+    Public WithEvents Label20 As System.Windows.Forms.Label
+    Public WithEvents cmdLocate As System.Windows.Forms.Button
+    Public WithEvents TxtBackupPath As System.Windows.Forms.TextBox
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents lvwTaxTables As System.Windows.Forms.DataGridView
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents _SSTab1_TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents lvwLeaveTypes As System.Windows.Forms.DataGridView
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Public WithEvents cboPayInterval As System.Windows.Forms.ComboBox
+    Public WithEvents Label10 As System.Windows.Forms.Label
+    Public WithEvents cmdChangeCompanyName As System.Windows.Forms.Button
+    Public WithEvents lbl As Microsoft.VisualBasic.Compatibility.VB6.LabelArray
+#End Region 
+End Class
