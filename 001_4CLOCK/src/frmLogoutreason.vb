@@ -2,6 +2,7 @@ Option Strict Off
 Option Explicit On
 Partial Friend Class frmLogoutreason
 	Inherits System.Windows.Forms.Form
+	Public LogOutReasonID As Integer
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 		Close()

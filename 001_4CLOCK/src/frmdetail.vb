@@ -44,10 +44,9 @@ Friend Class frmdetail
     End Function
     Public Function RsToDataSet(ByVal rs As ADODB.Recordset) As DataSet
         Dim ds As New DataSet
-        Dim da As New OleDbDataAdapter
-        ' Fill copies the ADO rows into one DataTable named "Table1". Since the DataSet starts
+        ' Copies the ADO rows into one DataTable named "Table1". Since the DataSet starts
         ' empty, callers can take it as Tables(0).
-        da.Fill(ds, rs, "Table1")
+        ds.Tables.Add(RsToDataTable(rs, "Table1").Copy())
         Return ds
     End Function
     Public Function DisplayOneRec()

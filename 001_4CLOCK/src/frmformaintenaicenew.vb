@@ -8,9 +8,9 @@ Friend Class frmformaintenaicenew
 	End Sub
 	
 	Private Sub cmddatetime_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmddatetime.Click
-		' ShowDialog blocks until the picker closes; its owner is frmmainA, not this form.
+		' ShowDialog blocks until the picker closes; its owner is frmLogin1, not this form.
 		MfordtPicker = 1
-		frmdatepicker.ShowDialog(frmmainA)
+		frmdatepicker.ShowDialog(frmLogin1)
 	End Sub
 	
 	''' <summary>
@@ -57,7 +57,7 @@ Friend Class frmformaintenaicenew
 		
 		While Not adoREs3.EOF
 			
-			If adoREs3.Fields("Dalreto_LoginCheck").Value = True AndAlso adoREs3.RecordCount > 0 Then
+			If adoREs3.Fields("Tina_LoginCheck").Value = True AndAlso adoREs3.RecordCount > 0 Then
 				sSQL = "SELECT * FROM Clock WHERE PersonID=" & adoREs3.Fields("PersonID").Value & ""
 				adoREs = getRS(sSQL)
 				
@@ -115,7 +115,7 @@ Friend Class frmformaintenaicenew
 		
 		' Acts only on lIDc, the person CheckEmp found. Clock1 must hold an open row for them
 		' (login 1, logout 0); otherwise the method only shows a message.
-		sSQL = "SELECT * FROM Clock1 WHERE PersonID=" & lIDc & " and Dalreto_LoginCheck1=1 and Dalreto_LogoutCheck1=0"
+		sSQL = "SELECT * FROM Clock1 WHERE PersonID=" & lIDc & " and Tina_LoginCheck1=1 and Tina_LogoutCheck1=0"
 		adoREs2 = getRS(sSQL)
 		sSQL = "SELECT * FROM Clock  WHERE PersonID=" & lIDc & ""
 		adoREs = getRS(sSQL)
@@ -125,37 +125,37 @@ Friend Class frmformaintenaicenew
 			MsgBox("There are No employees that are still logged in", MsgBoxStyle.Information, "4CLOCK")
 			Exit Function
 		End If
-		If adoREs.Fields("Dalreto_LoginCheck").Value = True Then
+		If adoREs.Fields("Tina_LoginCheck").Value = True Then
 			If adoREs.RecordCount > 0 Then
 				sSQL = "SELECT * FROM Clock WHERE PersonID=" & adoREs.Fields("PersonID").Value & ""
 				adoREs2 = getRS(sSQL)
 				' If Clock already shows this person logged out, nothing is written, even though
 				' Clock1 still has an open row.
-				If adoREs2.Fields("Dalreto_LogoutCheck").Value = True Then
-				ElseIf adoREs2.Fields("Dalreto_LoginCheck").Value = True Then 
+				If adoREs2.Fields("Tina_LogoutCheck").Value = True Then
+				ElseIf adoREs2.Fields("Tina_LoginCheck").Value = True Then 
 					' The logout date must be stored before the DateDiff query below, which reads
 					' it back from Clock. It is the text of txtlogout, in the machine's date
 					' format.
-					sSQL = "UPDATE Clock SET Dalreto_LoginCheck = '" & 0 & "',Dalreto_LogoutCheck='" & 1 & "',Dalreto_LogoutDate='" & txtlogout.Text & "' WHERE PersonID = " & adoREs.Fields("PersonID").Value & " "
+					sSQL = "UPDATE Clock SET Tina_LoginCheck = '" & 0 & "',Tina_LogoutCheck='" & 1 & "',Tina_LogoutDate='" & txtlogout.Text & "' WHERE PersonID = " & adoREs.Fields("PersonID").Value & " "
 					adoREs2 = getRS(sSQL)
 					
 					' DateDiff with s returns whole seconds between login and logout. The split
 					' below turns these seconds into H:MM:SS text.
-					sSQL = "SELECT DalretoID,PersonID,Dalreto_LoginDate,Dalreto_LogoutDate,DateDiff(s,[Dalreto_LoginDate],[Dalreto_LogoutDate]) AS Dalreto_HrsWorked FROM Clock WHERE PersonID=" & adoREs.Fields("PersonID").Value & ""
+					sSQL = "SELECT TinaID,PersonID,Tina_LoginDate,Tina_LogoutDate,DateDiff(s,[Tina_LoginDate],[Tina_LogoutDate]) AS Tina_HrsWorked FROM Clock WHERE PersonID=" & adoREs.Fields("PersonID").Value & ""
 					adoREs2 = getRS(sSQL)
 					'Hours Worked
-					mynewmin = adoREs2.Fields("Dalreto_HrsWorked").Value
+					mynewmin = adoREs2.Fields("Tina_HrsWorked").Value
 					
-					If adoREs2.Fields("Dalreto_HrsWorked").Value < 0 Then
-						adoREs2.Fields("Dalreto_HrsWorked").Value = adoREs2.Fields("Dalreto_HrsWorked").Value * -1
+					If adoREs2.Fields("Tina_HrsWorked").Value < 0 Then
+						adoREs2.Fields("Tina_HrsWorked").Value = adoREs2.Fields("Tina_HrsWorked").Value * -1
 					End If
 					' Example: 3725 seconds gives hours2 = 1 with a remainder of 125, so minutes2
 					' = 2 and seconds = 5, written as "01:02:05". Each part below 10 gets a
 					' leading 0; hours of 10 or more are written as they are.
-					If adoREs2.Fields("Dalreto_HrsWorked").Value >= 3600 Then
+					If adoREs2.Fields("Tina_HrsWorked").Value >= 3600 Then
 						
-						loginTotalHrs = adoREs2.Fields("Dalreto_HrsWorked").Value
-						hours2 = adoREs2.Fields("Dalreto_HrsWorked").Value
+						loginTotalHrs = adoREs2.Fields("Tina_HrsWorked").Value
+						hours2 = adoREs2.Fields("Tina_HrsWorked").Value
 						hours2 = hours2 \ 3600
 						loginTotalHrs = loginTotalHrs Mod 3600
 						minutes2 = loginTotalHrs \ 60
@@ -186,11 +186,11 @@ Friend Class frmformaintenaicenew
 							logoutTotalHrs = hours2 & ":" & minutes2 & ":" & clockoutDateLong
 						End If
 						
-					ElseIf (adoREs2.Fields("Dalreto_HrsWorked").Value < 3600 And adoREs2.Fields("Dalreto_HrsWorked").Value >= 60) Then  
+					ElseIf (adoREs2.Fields("Tina_HrsWorked").Value < 3600 And adoREs2.Fields("Tina_HrsWorked").Value >= 60) Then  
 						' 60 to 3599 seconds: hours2 stays 0, so the text is 00:MM:SS. For
 						' example, 754 seconds gives "00:12:34".
-						clockoutDateLong = adoREs2.Fields("Dalreto_HrsWorked").Value
-						minutes2 = adoREs2.Fields("Dalreto_HrsWorked").Value
+						clockoutDateLong = adoREs2.Fields("Tina_HrsWorked").Value
+						minutes2 = adoREs2.Fields("Tina_HrsWorked").Value
 						minutes2 = minutes2 \ 60
 						clockoutDateLong = clockoutDateLong Mod 60
 						If (CDbl(clockoutDateLong) <= 9 And minutes2 <= 9) Then
@@ -206,10 +206,10 @@ Friend Class frmformaintenaicenew
 							logoutTotalHrs = "00:" & minutes2 & ":0" & clockoutDateLong
 							
 						End If
-					ElseIf (adoREs2.Fields("Dalreto_HrsWorked").Value > 0) And (adoREs2.Fields("Dalreto_HrsWorked").Value < 60) Then  
+					ElseIf (adoREs2.Fields("Tina_HrsWorked").Value > 0) And (adoREs2.Fields("Tina_HrsWorked").Value < 60) Then  
 						' 1 to 59 seconds. A difference of exactly 0 matches none of the three
 						' ranges, so logoutTotalHrs is not assigned.
-						clockoutDateLong = adoREs2.Fields("Dalreto_HrsWorked").Value
+						clockoutDateLong = adoREs2.Fields("Tina_HrsWorked").Value
 						If CDbl(clockoutDateLong) <= 9 Then
 							logoutTotalHrs = "00:00:0" & clockoutDateLong
 						ElseIf CDbl(clockoutDateLong) > 9 Then 
@@ -220,15 +220,15 @@ Friend Class frmformaintenaicenew
 					' running total is kept only in ClockSum.
 					clockoutdate = logoutTotalHrs
 					
-					sSQL = "UPDATE Clock SET Dalreto_HrsWorked='" & logoutTotalHrs & "',Dalreto_TotalHrsWorked='" & clockoutdate & "',Dalreto_LoginCheck ='" & 0 & "',Dalreto_LogoutCheck='" & 1 & "' WHERE PersonID=" & adoREs.Fields("PersonID").Value & ""
+					sSQL = "UPDATE Clock SET Tina_HrsWorked='" & logoutTotalHrs & "',Tina_TotalHrsWorked='" & clockoutdate & "',Tina_LoginCheck ='" & 0 & "',Tina_LogoutCheck='" & 1 & "' WHERE PersonID=" & adoREs.Fields("PersonID").Value & ""
 					adoREs2 = getRS(sSQL)
 					' Read back so that Clock1 receives the logout date and hours exactly as Clock
 					' stored them.
 					sSQL = "SELECT * FROM Clock WHERE PersonID=" & adoREs.Fields("PersonID").Value & ""
 					adoREs2 = getRS(sSQL)
 					
-					clockoutdate = adoREs2.Fields("Dalreto_LogoutDate").Value
-					logoutTotalHrs = adoREs2.Fields("Dalreto_HrsWorked").Value
+					clockoutdate = adoREs2.Fields("Tina_LogoutDate").Value
+					logoutTotalHrs = adoREs2.Fields("Tina_HrsWorked").Value
 					
 					' The reason is fixed here. Single quotes in it are doubled so it can sit
 					' inside the SQL string literal.
@@ -242,7 +242,7 @@ Friend Class frmformaintenaicenew
 					
 					' Closes every still-open Clock1 row for this person with the same date, hours
 					' and reason.
-					sSQL = "UPDATE Clock1 SET Dalreto_LogoutCheck1='" & 1 & "',Dalreto_LogoutDate1='" & clockoutdate & "',Dalreto_HrsWorked1='" & logoutTotalHrs & "',Dalreto_Reason1='" & LogOT & "' WHERE ((Dalreto_LogoutCheck1=0) and (PersonID = " & adoREs.Fields("PersonID").Value & "))"
+					sSQL = "UPDATE Clock1 SET Tina_LogoutCheck1='" & 1 & "',Tina_LogoutDate1='" & clockoutdate & "',Tina_HrsWorked1='" & logoutTotalHrs & "',Tina_Reason1='" & LogOT & "' WHERE ((Tina_LogoutCheck1=0) and (PersonID = " & adoREs.Fields("PersonID").Value & "))"
 					adoREs2 = getRS(sSQL)
 					
 					sSQL = "SELECT * FROM ClockSum WHERE PersonID = " & adoREs.Fields("PersonID").Value & ""
@@ -251,8 +251,8 @@ Friend Class frmformaintenaicenew
 					' Takes the hours before the first colon. If the stored total has no colon,
 					' InStr gives 0 and Mid gets a length of -1 and raises. On Error Resume Next
 					' then moves on with logoutSum still 0.
-					logoutSum = Trim(Mid(adoREs2.Fields("Dalreto_TotalHrsWorkeds").Value, 1, InStr(1, adoREs2.Fields("Dalreto_TotalHrsWorkeds").Value, Mycolon, Microsoft.VisualBasic.CompareMethod.Text) - 1))
-					myY = Len(adoREs2.Fields("Dalreto_TotalHrsWorkeds").Value)
+					logoutSum = Trim(Mid(adoREs2.Fields("Tina_TotalHrsWorkeds").Value, 1, InStr(1, adoREs2.Fields("Tina_TotalHrsWorkeds").Value, Mycolon, Microsoft.VisualBasic.CompareMethod.Text) - 1))
+					myY = Len(adoREs2.Fields("Tina_TotalHrsWorkeds").Value)
 					
 					' The stored total always has at least two hour digits, because hours up to 9
 					' are written with a leading 0. Nine or more characters means three hour
@@ -260,14 +260,14 @@ Friend Class frmformaintenaicenew
 					' "HH:MM:SS" has them at 4 and 7.
 					If myY >= 9 Then
 						
-						minutesLogout = Mid(adoREs2.Fields("Dalreto_TotalHrsWorkeds").Value, 5, 2)
+						minutesLogout = Mid(adoREs2.Fields("Tina_TotalHrsWorkeds").Value, 5, 2)
 						
-						secondsLogout = Mid(adoREs2.Fields("Dalreto_TotalHrsWorkeds").Value, 8, 2)
+						secondsLogout = Mid(adoREs2.Fields("Tina_TotalHrsWorkeds").Value, 8, 2)
 					ElseIf myY < 9 Then 
 						
-						minutesLogout = Mid(adoREs2.Fields("Dalreto_TotalHrsWorkeds").Value, 4, 2)
+						minutesLogout = Mid(adoREs2.Fields("Tina_TotalHrsWorkeds").Value, 4, 2)
 						
-						secondsLogout = Mid(adoREs2.Fields("Dalreto_TotalHrsWorkeds").Value, 7, 2)
+						secondsLogout = Mid(adoREs2.Fields("Tina_TotalHrsWorkeds").Value, 7, 2)
 					End If
 					' These sums reuse hours2, minutes2 and clockoutDateLong from the session
 					' split above, so that split must run first. For a session under an hour
@@ -537,7 +537,7 @@ Friend Class frmformaintenaicenew
 					
 					' Stores the new running total, using the same txtlogout text as the logout
 					' date.
-					sSQL = "UPDATE ClockSum SET Dalreto_LogoutChecks='" & 1 & "',Dalreto_LogoutDates='" & txtlogout.Text & "',Dalreto_TotalHrsWorkeds='" & logoutTotalHrsWorked & "' WHERE PersonID = " & adoREs.Fields("PersonID").Value & ""
+					sSQL = "UPDATE ClockSum SET Tina_LogoutChecks='" & 1 & "',Tina_LogoutDates='" & txtlogout.Text & "',Tina_TotalHrsWorkeds='" & logoutTotalHrsWorked & "' WHERE PersonID = " & adoREs.Fields("PersonID").Value & ""
 					adoREs2 = getRS(sSQL)
 					MsgBox(Myname1 & " logged out successfully!", MsgBoxStyle.Information, "4CLOCK")
 					' Refreshes the form for the next clocked-in person. If nobody is left, the

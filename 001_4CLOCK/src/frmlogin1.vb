@@ -119,10 +119,10 @@ Friend Class frmLogin1
             rs1 = New ADODB.Recordset
             Dim rsV As ADODB.Recordset
             rsV = New ADODB.Recordset
-            rs1 = getRS("INSERT INTO Clock (PersonID,Dalreto_LoginDate,Dalreto_LogoutDate,Dalreto_LoginCheck,Dalreto_LogoutCheck,Dalreto_Reason,Dalreto_HrsWorked,Dalreto_TotalHrsWorked) values (" & DalretoIDA & ",'" & DalretoDate & "','" & DalretoLoginDate & "','" & DalretoLoginCheck & "','" & DalretoLogoutCheck & "','" & ReasonsA & "','" & DalretoHrsWorked & "','" & DalretoTotalHrsWorked & "')")
+            rs1 = getRS("INSERT INTO Clock (PersonID,Tina_LoginDate,Tina_LogoutDate,Tina_LoginCheck,Tina_LogoutCheck,Tina_Reason,Tina_HrsWorked,Tina_TotalHrsWorked) values (" & DalretoIDA & ",'" & DalretoDate & "','" & DalretoLoginDate & "','" & DalretoLoginCheck & "','" & DalretoLogoutCheck & "','" & ReasonsA & "','" & DalretoHrsWorked & "','" & DalretoTotalHrsWorked & "')")
 
             '===========================================================================================================
-            rsV = getRS("INSERT INTO ClockSum (PersonID,Dalreto_LoginDates,Dalreto_LogoutDates,Dalreto_LoginChecks,Dalreto_LogoutChecks,Dalreto_Reasons,Dalreto_HrsWorkeds,Dalreto_TotalHrsWorkeds) values (" & DalretoIDA & ",'" & DalretoDate & "','" & DalretoLoginDate & "','" & DalretoLoginCheck & "','" & DalretoLogoutCheck & "','" & ReasonsA & "','" & DalretoHrsWorked & "','" & DalretoTotalHrsWorked & "')")
+            rsV = getRS("INSERT INTO ClockSum (PersonID,Tina_LoginDates,Tina_LogoutDates,Tina_LoginChecks,Tina_LogoutChecks,Tina_Reasons,Tina_HrsWorkeds,Tina_TotalHrsWorkeds) values (" & DalretoIDA & ",'" & DalretoDate & "','" & DalretoLoginDate & "','" & DalretoLoginCheck & "','" & DalretoLogoutCheck & "','" & ReasonsA & "','" & DalretoHrsWorked & "','" & DalretoTotalHrsWorked & "')")
 
         End If
         ' Clock is read again after the possible insert so that a newly seeded row is part of rs.
@@ -133,7 +133,7 @@ Friend Class frmLogin1
 
         Dim DalretoID As Integer
         rs.MoveLast()
-        DalretoID = rs.Fields("DalretoID").Value 'retrieves last ID
+        DalretoID = rs.Fields("TinaID").Value 'retrieves last ID
         DalretoID = DalretoID + 1 'adds 1 to last id
 
         If DataList1.Visible = False And txtaccesscode.Text = "" Then
@@ -145,16 +145,16 @@ Friend Class frmLogin1
         While Not rs.EOF
             If txtaccesscode.Text = rsA.Fields("Person_QuickAccess").Value Then
                 ' A row already marked logged in ends the handler without writing anything.
-                If rs.Fields("Dalreto_LoginCheck").Value = True Then
+                If rs.Fields("Tina_LoginCheck").Value = True Then
                     MsgBox("You are already Logged In. If you want to logout use Logout button.", MsgBoxStyle.Information, "4CLOCK")
                     txtaccesscode.Text = ""
                     cmdlogout.Focus()
                     Exit Sub
 
-                ElseIf rs.Fields("Dalreto_LoginCheck").Value = False Then
+                ElseIf rs.Fields("Tina_LoginCheck").Value = False Then
                     '====================================================================================================
                     'UPDATE THE MAIN TABLE
-					rs = getRS("UPDATE Clock SET Dalreto_LoginCheck = '" & 1 & "',Dalreto_LogoutCheck='" & 0 & "',Dalreto_LoginDate= '" & TimeIn & "',Dalreto_LogoutDate='" & TimeOut & "',Dalreto_HrsWorked='" & 0 & "',Dalreto_TotalHrsWorked='" & 0 & "' WHERE PersonID=" & rsA.Fields("PersonID").Value & "")
+					rs = getRS("UPDATE Clock SET Tina_LoginCheck = '" & 1 & "',Tina_LogoutCheck='" & 0 & "',Tina_LoginDate= '" & TimeIn & "',Tina_LogoutDate='" & TimeOut & "',Tina_HrsWorked='" & 0 & "',Tina_TotalHrsWorked='" & 0 & "' WHERE PersonID=" & rsA.Fields("PersonID").Value & "")
                     '=================================================================================================
                     'COPY CURRENT AND PUT IN HISTORY 
                     'GET CLOCK TABLE VALUES FOR HISTORYTABLE
@@ -164,25 +164,25 @@ Friend Class frmLogin1
                     ' These values are read back after the UPDATE. That UPDATE matched on
                     ' PersonID, so it set every Clock row of this person to logged in with the new
                     ' time, and the Clock1 copy carries the fresh login and zero hours.
-                    A = CDbl(rs.Fields("DalretoID").Value)
+                    A = CDbl(rs.Fields("TinaID").Value)
                     B = CDbl(rs.Fields("PersonID").Value)
-                    msgare = CStr(rs.Fields("Dalreto_LoginDate").Value)
+                    msgare = CStr(rs.Fields("Tina_LoginDate").Value)
                     Dim msgarg As String
-                    msgarg = CStr(rs.Fields("Dalreto_LogoutDate").Value)
+                    msgarg = CStr(rs.Fields("Tina_LogoutDate").Value)
                     Dim CDB1, CDB2 As Double
                     ' Check flags are stored in Clock1 as 1 or 0.
-                    CDB1 = CDbl(IIf(rs.Fields("Dalreto_LoginCheck").Value = True, 1, 0))
-                    CDB2 = CDbl(IIf(rs.Fields("Dalreto_LogoutCheck").Value = True, 1, 0))
+                    CDB1 = CDbl(IIf(rs.Fields("Tina_LoginCheck").Value = True, 1, 0))
+                    CDB2 = CDbl(IIf(rs.Fields("Tina_LogoutCheck").Value = True, 1, 0))
                     Dim msgThree As String
-                    msgThree = CStr(rs.Fields("Dalreto_Reason").Value)
+                    msgThree = CStr(rs.Fields("Tina_Reason").Value)
                     Dim msgC As String
-                    msgC = CStr(rs.Fields("Dalreto_HrsWorked").Value)
+                    msgC = CStr(rs.Fields("Tina_HrsWorked").Value)
                     Dim msgD As String
-                    msgD = CStr(rs.Fields("Dalreto_TotalHrsWorked").Value)
+                    msgD = CStr(rs.Fields("Tina_TotalHrsWorked").Value)
 
-                    ' Dalreto_Date holds only today's date, while Dalreto_LoginDate1 holds the
+                    ' Tina_Date holds only today's date, while Tina_LoginDate1 holds the
                     ' full Now text taken when the handler started.
-                    rs = getRS("INSERT INTO Clock1 (Dalreto1_DalretoID,PersonID,Dalreto_Date,Dalreto_LoginDate1,Dalreto_LogoutDate1,Dalreto_LoginCheck1,Dalreto_LogoutCheck1,Dalreto_Reason1,Dalreto_HrsWorked1,Dalreto_TotalHrsWorked1)VALUES(" & A & "," & B & ",'" & Today & "','" & Replace(msgare, "'", "''") & "','" & Replace(msgarg, "'", "''") & "','" & CDB1 & "','" & CDB2 & "','" & Replace(msgThree, "'", "''") & "','" & Replace(msgC, "'", "''") & "','" & Replace(msgD, "'", "''") & "')")
+                    rs = getRS("INSERT INTO Clock1 (Tina1_TinaID,PersonID,Tina_Date,Tina_LoginDate1,Tina_LogoutDate1,Tina_LoginCheck1,Tina_LogoutCheck1,Tina_Reason1,Tina_HrsWorked1,Tina_TotalHrsWorked1)VALUES(" & A & "," & B & ",'" & Today & "','" & Replace(msgare, "'", "''") & "','" & Replace(msgarg, "'", "''") & "','" & CDB1 & "','" & CDB2 & "','" & Replace(msgThree, "'", "''") & "','" & Replace(msgC, "'", "''") & "','" & Replace(msgD, "'", "''") & "')")
 
 
                     txtaccesscode.Text = ""
@@ -208,7 +208,7 @@ Friend Class frmLogin1
         If DataList1.Visible = True And txtaccesscode.Text = "" And Convert.ToString(DataList1.SelectedItem) <> "" Then
             lIDc = DataList1.SelectedValue
             LoID = 3
-            frmlogout.ShowDialog(frmmainA)
+            frmlogout.ShowDialog(Me)
 
         ElseIf DataList1.Visible = False And txtaccesscode.Text = "" Then
             MsgBox("Please enter Access ID!", MsgBoxStyle.Information, "4CLOCK")
@@ -229,7 +229,7 @@ Friend Class frmLogin1
                     lIDc = txtaccesscode.Text
                     ' Both ways into frmlogout set lIDc and LoID = 3 first.
                     LoID = 3
-                    frmlogout.ShowDialog(frmmainA)
+                    frmlogout.ShowDialog(Me)
                 End If
 
             ElseIf rsL.RecordCount < 1 Then
@@ -264,7 +264,7 @@ Friend Class frmLogin1
 
         If rsM.RecordCount > 0 Then
 
-            frmmaintaindb.ShowDialog(frmmainA)
+            frmmaintaindb.ShowDialog(Me)
         ElseIf rsM.RecordCount < 1 Then
             MsgBox("The Scan Access ID you entered is incorrect. Please enter the correct Scan Access ID!", MsgBoxStyle.OkCancel, "4CLOCK")
             txtaccesscode.Focus()
@@ -287,13 +287,13 @@ Friend Class frmLogin1
             ' be empty.
             ExportFL()
             '...................................
-            rsE = getRS("UPDATE Clock SET Dalreto_LoginDate=' ',Dalreto_LogoutDate =' ',Dalreto_LoginCheck =0,Dalreto_LogoutCheck=1,Dalreto_Reason=' ',Dalreto_HrsWorked='" & 0 & "',Dalreto_TotalHrsWorked='" & 0 & "' ")
+            rsE = getRS("UPDATE Clock SET Tina_LoginDate=' ',Tina_LogoutDate =' ',Tina_LoginCheck =0,Tina_LogoutCheck=1,Tina_Reason=' ',Tina_HrsWorked='" & 0 & "',Tina_TotalHrsWorked='" & 0 & "' ")
 
             ' Neither update has a WHERE clause, so every person's Clock and ClockSum row goes
             ' back to logged out (LoginCheck 0, LogoutCheck 1, blank dates, zero hours). These are
             ' the same values a new person is seeded with at login. Clock1 history is then
             ' emptied.
-            rsE = getRS("UPDATE ClockSum SET Dalreto_LoginDates=' ',Dalreto_LogoutDates=' ',Dalreto_LoginChecks='" & 0 & "',Dalreto_LogoutChecks='" & 1 & "',Dalreto_Reasons=' ',Dalreto_HrsWorkeds='" & 0 & "',Dalreto_TotalHrsWorkeds='" & 0 & "'")
+            rsE = getRS("UPDATE ClockSum SET Tina_LoginDates=' ',Tina_LogoutDates=' ',Tina_LoginChecks='" & 0 & "',Tina_LogoutChecks='" & 1 & "',Tina_Reasons=' ',Tina_HrsWorkeds='" & 0 & "',Tina_TotalHrsWorkeds='" & 0 & "'")
             rsE = getRS("Delete FROM Clock1")
 
             '..........................................
@@ -306,7 +306,7 @@ Friend Class frmLogin1
 
     End Sub
     Private Sub cmdshow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdshow.Click
-        frmshow.ShowDialog(frmmainA)
+        frmshow.ShowDialog(Me)
     End Sub
     Private Sub cmdSummaryReport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSummaryReport.Click
 
@@ -332,7 +332,7 @@ Friend Class frmLogin1
         rs = getRS("SELECT DISTINCT * FROM Person " & blah & "")
 
         If chkenable.CheckState = System.Windows.Forms.CheckState.Checked Then
-            rs = getRS("SELECT * FROM Person  INNER JOIN Clock ON Person.PersonID = Clock.PersonID WHERE ((Clock.Dalreto_LoginCheck=1) AND (Person.PersonID <> 1) and (Person.Person_Disabled=0))")
+            rs = getRS("SELECT * FROM Person  INNER JOIN Clock ON Person.PersonID = Clock.PersonID WHERE ((Clock.Tina_LoginCheck=1) AND (Person.PersonID <> 1) and (Person.Person_Disabled=0))")
             If chkenable.CheckState = System.Windows.Forms.CheckState.Checked Then
 
                 DataList1.DataSource = RsToDataTable(rs, "temp")
@@ -372,7 +372,7 @@ Friend Class frmLogin1
         Dim Aa As Short
         rs4 = New ADODB.Recordset
 
-        rs4 = getRS("SELECT * FROM Clock WHERE Dalreto_LoginCheck=1")
+        rs4 = getRS("SELECT * FROM Clock WHERE Tina_LoginCheck=1")
 
 
         ' Exit only quits when no Clock row has LoginCheck 1. Otherwise the user is offered
@@ -381,7 +381,7 @@ Friend Class frmLogin1
             Aa = MsgBox("There are employees still logged in. Would you like to log them out?", MsgBoxStyle.YesNo, "4CLOCK")
             If Aa = vbYes Then
                 If rs4.RecordCount > 0 Then
-                    frmformaintenaicenew.ShowDialog(frmmainA)
+                    frmformaintenaicenew.ShowDialog(Me)
                 ElseIf rs4.RecordCount < 1 Then
                     Exit Sub
                 End If
@@ -427,31 +427,31 @@ Friend Class frmLogin1
         Dim rs1 As ADODB.Recordset
         Dim strText1 As String
 
-        rs1 = getRS("SELECT p.Person_QuickAccess AS Dalreto_QuickAccess,  c.* FROM Clock C INNER JOIN person p ON p.PersonID=c.PersonID")
+        rs1 = getRS("SELECT p.Person_QuickAccess AS Tina_QuickAccess,  c.* FROM Clock C INNER JOIN person p ON p.PersonID=c.PersonID")
         Dim DalretoID As Integer
         rs1.MoveLast()
-        DalretoID = rs1.Fields("DalretoID").Value 'retrieves last ID
+        DalretoID = rs1.Fields("TinaID").Value 'retrieves last ID
 
         DalretoID = DalretoID + 1 'adds 1 to last id
 
 
         rs1.MoveFirst()
         While Not rs1.EOF
-            If txtaccesscode.Text = rs1.Fields("Dalreto_QuickAccess").Value Then
+            If txtaccesscode.Text = rs1.Fields("Tina_QuickAccess").Value Then
 
-                If LCase(rs1.Fields("Dalreto_LoginCheck").Value) Then
+                If LCase(rs1.Fields("Tina_LoginCheck").Value) Then
                     MsgBox("You are already Logged In. If you want to logout use Logout button.", MsgBoxStyle.Information, "4CLOCK")
                     txtaccesscode.Text = ""
                     DataList1.Refresh()
                     cmdlogout.Focus()
                     Exit Sub
 
-                ElseIf Not CBool(LCase(rs1.Fields("Dalreto_LoginCheck").Value)) Then
+                ElseIf Not CBool(LCase(rs1.Fields("Tina_LoginCheck").Value)) Then
 
                     'UPDATE MAIN TABLENAME
                     rs1.NextRecordset()
-                    cnnDB.Execute("Update Clock SET DalretoID ='" & DalretoID & "',Dalreto_LoginCheck = true,Dalreto_LogoutCheck=0,Dalreto_LoginDate= '" & TimeIn & "',Dalreto_LogoutDate='" & TimeOut & "',Dalreto_HrsWorked='" & 0 & "',Dalreto_QuickAccess='" & Replace(Convert.ToString(rs1.Fields("Dalreto_QuickAccess").Value), "'", "''") & " ',Dalreto_TotalHrsWorked='" & 0 & "' WHERE (DalretoID) = " & rs1.Fields("DalretoID").Value)
-                    strText1 = rs1.Fields("DalretoID").Value
+                    cnnDB.Execute("Update Clock SET TinaID ='" & DalretoID & "',Tina_LoginCheck = true,Tina_LogoutCheck=0,Tina_LoginDate= '" & TimeIn & "',Tina_LogoutDate='" & TimeOut & "',Tina_HrsWorked='" & 0 & "',Tina_QuickAccess='" & Replace(Convert.ToString(rs1.Fields("Tina_QuickAccess").Value), "'", "''") & " ',Tina_TotalHrsWorked='" & 0 & "' WHERE (TinaID) = " & rs1.Fields("TinaID").Value)
+                    strText1 = rs1.Fields("TinaID").Value
 
                     txtaccesscode.Text = ""
                     DataList1.Refresh()
@@ -517,7 +517,7 @@ Friend Class frmLogin1
         Dim rs4, rs5 As ADODB.Recordset
         rs4 = New ADODB.Recordset
         rs5 = New ADODB.Recordset
-        rs4 = getRS("SELECT Person.Person_FirstName,Person.Person_LastName, ClockSum.Dalreto_TotalHrsWorkeds FROM Person INNER JOIN ClockSum ON Person.PersonID = ClockSum.PersonID WHERE ((ClockSum.Dalreto_TotalHrsWorkeds > '" & 0 & "') and (Person.Person_Disabled=0))")
+        rs4 = getRS("SELECT Person.Person_FirstName,Person.Person_LastName, ClockSum.Tina_TotalHrsWorkeds FROM Person INNER JOIN ClockSum ON Person.PersonID = ClockSum.PersonID WHERE ((ClockSum.Tina_TotalHrsWorkeds > '" & 0 & "') and (Person.Person_Disabled=0))")
 
 
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
@@ -586,7 +586,7 @@ Friend Class frmLogin1
         Dim rs4, rs5 As ADODB.Recordset
         rs4 = New ADODB.Recordset
         rs5 = New ADODB.Recordset
-        rs4 = getRS("SELECT Person.Person_FirstName,Person.Person_LastName, ClockSum.Dalreto_TotalHrsWorkeds FROM Person INNER JOIN ClockSum ON Person.PersonID = ClockSum.PersonID WHERE ((ClockSum.Dalreto_TotalHrsWorkeds > '" & 0 & "') AND (Person.Person_Disabled=0))")
+        rs4 = getRS("SELECT Person.Person_FirstName,Person.Person_LastName, ClockSum.Tina_TotalHrsWorkeds FROM Person INNER JOIN ClockSum ON Person.PersonID = ClockSum.PersonID WHERE ((ClockSum.Tina_TotalHrsWorkeds > '" & 0 & "') AND (Person.Person_Disabled=0))")
         If rs4.RecordCount > 0 Then
         End If
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor

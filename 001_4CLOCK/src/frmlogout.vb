@@ -3,6 +3,7 @@ Option Explicit On
 
 Friend Class frmlogout
 	Inherits System.Windows.Forms.Form
+	Public mblnisLoaded As Boolean
 
     Public Sub New()
         MyBase.New()
@@ -82,27 +83,27 @@ Friend Class frmlogout
 
             While (Not (lRs.EOF))
                 If TXAccess = lRs3.Fields("Person_QuickAccess").Value Then
-                    If lRs.Fields("Dalreto_LogoutCheck").Value = True Then
+                    If lRs.Fields("Tina_LogoutCheck").Value = True Then
                         MsgBox("You are already Logged Out. If you want to login use Login button", MsgBoxStyle.Information, "4CLOCK")
                         Exit Sub
-                    ElseIf lRs.Fields("Dalreto_LoginCheck").Value = True Then
-                        lStrSQL = "UPDATE Clock SET Dalreto_LoginCheck = '" & 0 & "',Dalreto_LogoutCheck='" & 1 & "',Dalreto_LogoutDate='" & dtim & "' " & "WHERE PersonID = " & lRs3.Fields("PersonID").Value & ""
+                    ElseIf lRs.Fields("Tina_LoginCheck").Value = True Then
+                        lStrSQL = "UPDATE Clock SET Tina_LoginCheck = '" & 0 & "',Tina_LogoutCheck='" & 1 & "',Tina_LogoutDate='" & dtim & "' " & "WHERE PersonID = " & lRs3.Fields("PersonID").Value & ""
                         lRs = getRS(lStrSQL)
-                        lStrSQL = "SELECT DalretoID,PersonID,Dalreto_LoginDate,Dalreto_LogoutDate,DateDiff(s,[Dalreto_LoginDate],[Dalreto_LogoutDate]) AS Dalreto_HrsWorked FROM Clock WHERE PersonID = " & lRs3.Fields("PersonID").Value & ""
+                        lStrSQL = "SELECT TinaID,PersonID,Tina_LoginDate,Tina_LogoutDate,DateDiff(s,[Tina_LoginDate],[Tina_LogoutDate]) AS Tina_HrsWorked FROM Clock WHERE PersonID = " & lRs3.Fields("PersonID").Value & ""
                         lRs = getRS(lStrSQL)
 
-                        dy = lRs.Fields("Dalreto_LoginDate").Value
-                        mn = lRs.Fields("Dalreto_LogoutDate").Value
+                        dy = lRs.Fields("Tina_LoginDate").Value
+                        mn = lRs.Fields("Tina_LogoutDate").Value
 
-                        OthersTR = lRs.Fields("Dalreto_HrsWorked").Value
+                        OthersTR = lRs.Fields("Tina_HrsWorked").Value
 
-                        If lRs.Fields("Dalreto_HrsWorked").Value < 0 Then
-                            lRs.Fields("Dalreto_HrsWorked").Value = lRs.Fields("Dalreto_HrsWorked").Value * -1
+                        If lRs.Fields("Tina_HrsWorked").Value < 0 Then
+                            lRs.Fields("Tina_HrsWorked").Value = lRs.Fields("Tina_HrsWorked").Value * -1
                         End If
 
-                        If lRs.Fields("Dalreto_HrsWorked").Value >= 3600 Then
-                            rsecs = lRs.Fields("Dalreto_HrsWorked").Value
-                            rhrs = lRs.Fields("Dalreto_HrsWorked").Value
+                        If lRs.Fields("Tina_HrsWorked").Value >= 3600 Then
+                            rsecs = lRs.Fields("Tina_HrsWorked").Value
+                            rhrs = lRs.Fields("Tina_HrsWorked").Value
                             rhrs = (rhrs \ 3600)
                             rsecs = rsecs Mod 3600
 
@@ -133,9 +134,9 @@ Friend Class frmlogout
                                 mym = rhrs & ":" & rmin & ":" & tmps
                             End If
 
-                        ElseIf (lRs.Fields("Dalreto_HrsWorked").Value < 3600) And (lRs.Fields("Dalreto_HrsWorked").Value >= 60) Then
-                            tmps = lRs.Fields("Dalreto_HrsWorked").Value
-                            rmin = lRs.Fields("Dalreto_HrsWorked").Value
+                        ElseIf (lRs.Fields("Tina_HrsWorked").Value < 3600) And (lRs.Fields("Tina_HrsWorked").Value >= 60) Then
+                            tmps = lRs.Fields("Tina_HrsWorked").Value
+                            rmin = lRs.Fields("Tina_HrsWorked").Value
                             rmin = (rmin \ 60)
                             tmps = tmps Mod 60
 
@@ -150,8 +151,8 @@ Friend Class frmlogout
                                 mym = "00:" & rmin & ":0" & tmps
                             End If
 
-                        ElseIf (lRs.Fields("Dalreto_HrsWorked").Value > 0) And (lRs.Fields("Dalreto_HrsWorked").Value < 60) Then
-                            tmps = lRs.Fields("Dalreto_HrsWorked").Value
+                        ElseIf (lRs.Fields("Tina_HrsWorked").Value > 0) And (lRs.Fields("Tina_HrsWorked").Value < 60) Then
+                            tmps = lRs.Fields("Tina_HrsWorked").Value
                             If tmps <= 9 Then
                                 mym = "00:00:0" & tmps
                             ElseIf tmps > 9 Then
@@ -161,14 +162,14 @@ Friend Class frmlogout
 
                         tms = mym
 
-                        lStrSQL = "UPDATE Clock SET Dalreto_HrsWorked='" & mym & "',Dalreto_TotalHrsWorked='" & tms & "',Dalreto_LoginCheck ='" & 0 & "',Dalreto_LogoutCheck='" & 1 & "' WHERE PersonID=" & lRs3.Fields("PersonID").Value & ""
+                        lStrSQL = "UPDATE Clock SET Tina_HrsWorked='" & mym & "',Tina_TotalHrsWorked='" & tms & "',Tina_LoginCheck ='" & 0 & "',Tina_LogoutCheck='" & 1 & "' WHERE PersonID=" & lRs3.Fields("PersonID").Value & ""
                         lRs = getRS(lStrSQL)
 
                         lStrSQL = "SELECT * FROM Clock WHERE PersonID=" & lRs3.Fields("PersonID").Value & ""
                         lRs = getRS(lStrSQL)
                         'Workings for Clock1/Clock2 Table
-                        dy = lRs.Fields("Dalreto_LogoutDate").Value
-                        mn = lRs.Fields("Dalreto_HrsWorked").Value
+                        dy = lRs.Fields("Tina_LogoutDate").Value
+                        mn = lRs.Fields("Tina_HrsWorked").Value
 
                         q = "'"
                         lX = 1
@@ -184,24 +185,24 @@ Friend Class frmlogout
                             lRx = ss
                         End If
 
-                        lStrSQL = "UPDATE Clock1 SET Dalreto_LogoutCheck1='" & 1 & "',Dalreto_LogoutDate1='" & dy & "',Dalreto_HrsWorked1='" & mn & "',Dalreto_Reason1='" & lRx & "'  WHERE ((Dalreto_LogoutCheck1=0) and (PersonID = " & lRs3.Fields("PersonID").Value & "))"
+                        lStrSQL = "UPDATE Clock1 SET Tina_LogoutCheck1='" & 1 & "',Tina_LogoutDate1='" & dy & "',Tina_HrsWorked1='" & mn & "',Tina_Reason1='" & lRx & "'  WHERE ((Tina_LogoutCheck1=0) and (PersonID = " & lRs3.Fields("PersonID").Value & "))"
 
                         lRs = getRS(lStrSQL)
                         lStrSQL = "SELECT * FROM ClockSum WHERE PersonID = " & lRs3.Fields("PersonID").Value & ""
                         lRs = getRS(lStrSQL)
                         'Digit Abstracting
                         sqlsss = ":"
-                        lC5 = Trim(Mid(lRs.Fields("Dalreto_TotalHrsWorkeds").Value, 1, InStr(1, lRs.Fields("Dalreto_TotalHrsWorkeds").Value, sqlsss, CompareMethod.Text) - 1))
-                        lOtat = Len(lRs.Fields("Dalreto_TotalHrsWorkeds").Value)
+                        lC5 = Trim(Mid(lRs.Fields("Tina_TotalHrsWorkeds").Value, 1, InStr(1, lRs.Fields("Tina_TotalHrsWorkeds").Value, sqlsss, CompareMethod.Text) - 1))
+                        lOtat = Len(lRs.Fields("Tina_TotalHrsWorkeds").Value)
 
                         If lOtat >= 9 Then
 
-                            rhr2 = Mid(lRs.Fields("Dalreto_TotalHrsWorkeds").Value, 5, 2)
-                            rmin2 = Mid(lRs.Fields("Dalreto_TotalHrsWorkeds").Value, 8, 2)
+                            rhr2 = Mid(lRs.Fields("Tina_TotalHrsWorkeds").Value, 5, 2)
+                            rmin2 = Mid(lRs.Fields("Tina_TotalHrsWorkeds").Value, 8, 2)
                         ElseIf lOtat < 9 Then
 
-                            rhr2 = Mid(lRs.Fields("Dalreto_TotalHrsWorkeds").Value, 4, 2)
-                            rmin2 = Mid(lRs.Fields("Dalreto_TotalHrsWorkeds").Value, 7, 2)
+                            rhr2 = Mid(lRs.Fields("Tina_TotalHrsWorkeds").Value, 4, 2)
+                            rmin2 = Mid(lRs.Fields("Tina_TotalHrsWorkeds").Value, 7, 2)
                         End If
                         rhrs += lC5
                         rmin += rhr2
@@ -489,7 +490,7 @@ Friend Class frmlogout
                         If (rhrs > 9) And (tmps > 9) And (rmin < 9) Then
                             hr = rhrs & ":" & "0" & rmin & ":" & tmps
                         End If
-                        lStrSQL = "UPDATE ClockSum SET Dalreto_LogoutChecks='" & 1 & "',Dalreto_LogoutDates='" & dy & "',Dalreto_TotalHrsWorkeds='" & hr & "' WHERE PersonID = " & lRs3.Fields("PersonID").Value & ""
+                        lStrSQL = "UPDATE ClockSum SET Tina_LogoutChecks='" & 1 & "',Tina_LogoutDates='" & dy & "',Tina_TotalHrsWorkeds='" & hr & "' WHERE PersonID = " & lRs3.Fields("PersonID").Value & ""
                         lRs = getRS(lStrSQL)
                         MsgBox("You are successfully Logged out. Enjoy your day!", MsgBoxStyle.Information, "4CLOCK")
                         Exit Sub
@@ -506,7 +507,7 @@ Friend Class frmlogout
     End Sub
 
     Private Sub cmdmaintain_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdmaintain.Click
-        frmmaintainLreason.ShowDialog(frmmainA)
+        frmmaintainLreason.ShowDialog(frmLogin1)
     End Sub
 
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
@@ -611,22 +612,23 @@ Friend Class frmlogout
 
         While (Not (lRs2.EOF))
             If lIDc = lRs.Fields("Person_QuickAccess").Value Then
-                If lRs2.Fields("Dalreto_LogoutCheck").Value = True Then
+                If lRs2.Fields("Tina_LogoutCheck").Value = True Then
                     MsgBox("You are already Logged Out. If you want to login use Login button", MsgBoxStyle.Information, "4CLOCK")
                     Exit Function
-                ElseIf lRs2.Fields("Dalreto_LoginCheck").Value = True Then
-                    modRecordSet.cnnDB.Execute("UPDATE Clock SET Dalreto_LoginCheck = '" & 0 & "',Dalreto_LogoutCheck='" & 1 & "',Dalreto_LogoutDate='" & dtim & "' " & "WHERE PersonID = " & lRs.Fields("PersonID").Value & " ")
-                    dy = lRs2.Fields("Dalreto_LoginDate").Value
-                    mn = lRs2.Fields("Dalreto_LogoutDate").Value
-                    OthersTR = lRs2.Fields("Dalreto_HrsWorked").Value
+                ElseIf lRs2.Fields("Tina_LoginCheck").Value = True Then
+                    modRecordSet.cnnDB.Execute("UPDATE Clock SET Tina_LoginCheck = '" & 0 & "',Tina_LogoutCheck='" & 1 & "',Tina_LogoutDate='" & dtim & "' " & "WHERE PersonID = " & lRs.Fields("PersonID").Value & " ")
+                    lRs2 = getRS("SELECT TinaID,PersonID,Tina_LoginDate,Tina_LogoutDate,DateDiff(s,[Tina_LoginDate],[Tina_LogoutDate]) AS Tina_HrsWorked FROM Clock WHERE PersonID = " & lRs.Fields("PersonID").Value & "")
+                    dy = lRs2.Fields("Tina_LoginDate").Value
+                    mn = lRs2.Fields("Tina_LogoutDate").Value
+                    OthersTR = lRs2.Fields("Tina_HrsWorked").Value
 
-                    If lRs2.Fields("Dalreto_HrsWorked").Value < 0 Then
-                        lRs2.Fields("Dalreto_HrsWorked").Value = lRs2.Fields("Dalreto_HrsWorked").Value * -1
+                    If lRs2.Fields("Tina_HrsWorked").Value < 0 Then
+                        lRs2.Fields("Tina_HrsWorked").Value = lRs2.Fields("Tina_HrsWorked").Value * -1
                     End If
 
-                    If lRs2.Fields("Dalreto_HrsWorked").Value >= 3600 Then
-                        rsecs = lRs2.Fields("Dalreto_HrsWorked").Value
-                        rhrs = lRs2.Fields("Dalreto_HrsWorked").Value
+                    If lRs2.Fields("Tina_HrsWorked").Value >= 3600 Then
+                        rsecs = lRs2.Fields("Tina_HrsWorked").Value
+                        rhrs = lRs2.Fields("Tina_HrsWorked").Value
                         rhrs = (rhrs \ 3600)
                         rsecs = rsecs Mod 3600
 
@@ -657,9 +659,9 @@ Friend Class frmlogout
                             mym = rhrs & ":" & rmin & ":" & tmps
                         End If
 
-                    ElseIf (lRs2.Fields("Dalreto_HrsWorked").Value < 3600) And (lRs2.Fields("Dalreto_HrsWorked").Value >= 60) Then
-                        tmps = lRs2.Fields("Dalreto_HrsWorked").Value
-                        rmin = lRs2.Fields("Dalreto_HrsWorked").Value
+                    ElseIf (lRs2.Fields("Tina_HrsWorked").Value < 3600) And (lRs2.Fields("Tina_HrsWorked").Value >= 60) Then
+                        tmps = lRs2.Fields("Tina_HrsWorked").Value
+                        rmin = lRs2.Fields("Tina_HrsWorked").Value
                         rmin = (rmin \ 60)
                         tmps = tmps Mod 60
 
@@ -674,8 +676,8 @@ Friend Class frmlogout
                             mym = "00:" & rmin & ":0" & tmps
                         End If
 
-                    ElseIf (lRs2.Fields("Dalreto_HrsWorked").Value > 0) And (lRs2.Fields("Dalreto_HrsWorked").Value < 60) Then
-                        tmps = lRs2.Fields("Dalreto_HrsWorked").Value
+                    ElseIf (lRs2.Fields("Tina_HrsWorked").Value > 0) And (lRs2.Fields("Tina_HrsWorked").Value < 60) Then
+                        tmps = lRs2.Fields("Tina_HrsWorked").Value
                         If tmps <= 9 Then
                             mym = "00:00:0" & tmps
                         ElseIf tmps > 9 Then
@@ -684,15 +686,15 @@ Friend Class frmlogout
                     End If
                     tms = mym
 
-                    lStrSQL = "UPDATE Clock SET Dalreto_HrsWorked='" & mym & "',Dalreto_TotalHrsWorked='" & tms & "',Dalreto_LoginCheck ='" & 0 & "',Dalreto_LogoutCheck='" & 1 & "' WHERE PersonID=" & lRs.Fields("PersonID").Value & ""
+                    lStrSQL = "UPDATE Clock SET Tina_HrsWorked='" & mym & "',Tina_TotalHrsWorked='" & tms & "',Tina_LoginCheck ='" & 0 & "',Tina_LogoutCheck='" & 1 & "' WHERE PersonID=" & lRs.Fields("PersonID").Value & ""
                     lRs2 = getRS(lStrSQL)
 
                     lStrSQL = "SELECT * FROM Clock WHERE PersonID=" & lRs.Fields("PersonID").Value & ""
                     lRs2 = getRS(lStrSQL)
                     'Workings for Clock1/Clock2 Table
 
-                    dy = lRs2.Fields("Dalreto_LogoutDate").Value
-                    mn = lRs2.Fields("Dalreto_HrsWorked").Value
+                    dy = lRs2.Fields("Tina_LogoutDate").Value
+                    mn = lRs2.Fields("Tina_HrsWorked").Value
 
                     q = "'"
                     lX = 1
@@ -707,23 +709,23 @@ Friend Class frmlogout
                         lRx = ss
                     End If
 
-                    lStrSQL = "UPDATE Clock1 SET Dalreto_LogoutCheck1='" & 1 & "',Dalreto_LogoutDate1='" & dy & "',Dalreto_HrsWorked1='" & mn & "',Dalreto_Reason1='" & lRx & "' WHERE ((Dalreto_LogoutCheck1=0) and (PersonID = " & lRs.Fields("PersonID").Value & "))"
+                    lStrSQL = "UPDATE Clock1 SET Tina_LogoutCheck1='" & 1 & "',Tina_LogoutDate1='" & dy & "',Tina_HrsWorked1='" & mn & "',Tina_Reason1='" & lRx & "' WHERE ((Tina_LogoutCheck1=0) and (PersonID = " & lRs.Fields("PersonID").Value & "))"
                     lRs2 = getRS(lStrSQL)
                     lStrSQL = "SELECT * FROM ClockSum WHERE PersonID = " & lRs.Fields("PersonID").Value & ""
                     lRs2 = getRS(lStrSQL)
                     'Digit Abstracting
                     sqlsss = ":"
-                    dm2 = Trim(Mid(lRs2.Fields("Dalreto_TotalHrsWorkeds").Value, 1, InStr(1, lRs2.Fields("Dalreto_TotalHrsWorkeds").Value, sqlsss, CompareMethod.Text) - 1))
-                    ldn = Len(lRs2.Fields("Dalreto_TotalHrsWorkeds").Value)
+                    dm2 = Trim(Mid(lRs2.Fields("Tina_TotalHrsWorkeds").Value, 1, InStr(1, lRs2.Fields("Tina_TotalHrsWorkeds").Value, sqlsss, CompareMethod.Text) - 1))
+                    ldn = Len(lRs2.Fields("Tina_TotalHrsWorkeds").Value)
 
                     If ldn >= 9 Then
 
-                        rhr2 = Mid(lRs2.Fields("Dalreto_TotalHrsWorkeds").Value, 5, 2)
-                        rmin2 = Mid(lRs2.Fields("Dalreto_TotalHrsWorkeds").Value, 8, 2)
+                        rhr2 = Mid(lRs2.Fields("Tina_TotalHrsWorkeds").Value, 5, 2)
+                        rmin2 = Mid(lRs2.Fields("Tina_TotalHrsWorkeds").Value, 8, 2)
                     ElseIf ldn < 9 Then
 
-                        rhr2 = Mid(lRs2.Fields("Dalreto_TotalHrsWorkeds").Value, 4, 2)
-                        rmin2 = Mid(lRs2.Fields("Dalreto_TotalHrsWorkeds").Value, 7, 2)
+                        rhr2 = Mid(lRs2.Fields("Tina_TotalHrsWorkeds").Value, 4, 2)
+                        rmin2 = Mid(lRs2.Fields("Tina_TotalHrsWorkeds").Value, 7, 2)
                     End If
                     rhrs += dm2
                     rmin = rmin + rhr2
@@ -1013,7 +1015,7 @@ Friend Class frmlogout
                         hr = rhrs & ":" & "0" & rmin & ":" & tmps
                     End If
 
-                    lStrSQL = "UPDATE ClockSum SET Dalreto_LogoutChecks='" & 1 & "',Dalreto_LogoutDates='" & Today & "',Dalreto_TotalHrsWorkeds='" & hr & "' WHERE PersonID = " & lRs.Fields("PersonID").Value & ""
+                    lStrSQL = "UPDATE ClockSum SET Tina_LogoutChecks='" & 1 & "',Tina_LogoutDates='" & Today & "',Tina_TotalHrsWorkeds='" & hr & "' WHERE PersonID = " & lRs.Fields("PersonID").Value & ""
                     lRs2 = getRS(lStrSQL)
                     MsgBox("You are successfully Logged out. Enjoy your day!", MsgBoxStyle.Information, "4CLOCK")
                     Exit Function

@@ -20,7 +20,7 @@ Friend Class frmmaintaindb
         ' cmdin sets 2 and cmdout sets 3 before opening the same dialog, so keep the two values
         ' distinct.
         MfordtPicker = 2
-        frmdatepicker.ShowDialog(frmmainA)
+        frmdatepicker.ShowDialog(frmLogin1)
 
     End Sub
 
@@ -509,7 +509,7 @@ Friend Class frmmaintaindb
     Private Sub cmdout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdout.Click
 
         MfordtPicker = 3
-        frmdatepicker.ShowDialog(frmmainA)
+        frmdatepicker.ShowDialog(frmLogin1)
     End Sub
 
 

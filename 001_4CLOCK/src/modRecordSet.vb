@@ -37,7 +37,7 @@ Module modRecordSet
     Public StrConnectionProvider As String
     Public tblMissing As String
 
-    Function getRS(ByRef sql As Object) As ADODB.Recordset
+    Function getRS(ByRef sql As Object, Optional ByVal ShowError As Boolean = True) As ADODB.Recordset
         'The following On Error statement enables error-handling routines.
         On Error GoTo LERR
         Dim rs As ADODB.Recordset
@@ -174,12 +174,29 @@ VSE:
         getServerPathFromRegistry = retvalue
     End Function
 
+    'Brings the main window to the front, as the dialogs shared with the payroll program expect.
+    Public Sub focusMdi()
+        On Error Resume Next
+        frmLogin1.Activate() : frmLogin1.Focus()
+    End Sub
+
     'This function will convert RS to datatable
     Public Function RsToDataTable(ByVal rs As ADODB.Recordset, Optional ByVal TableName As String = "temp") As DataTable
-        'Fill the DataSet.
+        'Fill the DataSet from the rows left in the recordset (OleDb cannot read ADO recordsets here).
         Dim ds As New DataSet
-        Dim da As New OleDb.OleDbDataAdapter
-        da.Fill(ds, rs, TableName)
+        Dim dt As DataTable = ds.Tables.Add(TableName)
+        Dim i As Integer
+        For i = 0 To rs.Fields.Count - 1
+            dt.Columns.Add(rs.Fields(i).Name, GetType(Object))
+        Next
+        Do While Not rs.EOF
+            Dim row(rs.Fields.Count - 1) As Object
+            For i = 0 To rs.Fields.Count - 1
+                row(i) = rs.Fields(i).Value
+            Next
+            dt.Rows.Add(row)
+            rs.MoveNext()
+        Loop
         ' An empty name falls back to the first table.
         If TableName = "" Then
             RsToDataTable = ds.Tables(0)

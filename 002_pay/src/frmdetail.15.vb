@@ -56,7 +56,7 @@ Partial Friend Class frmdetail
         RptObj.txtCompanyName.SetText(rsComp.Fields("Company_Name"))
         ' The # signs mark a date literal. The LIKE pattern matches the word anywhere in the
         ' reason, so "late lunch" also counts.
-        rs = getRS("SELECT * FROM Clock1 INNER JOIN Person ON Clock1.PersonID = Person.PersonID WHERE ((Clock1.Dalreto_Date= #" & Today & "#) and (Clock1.Dalreto_LogoutCheck1=true) and (Person.Person_Disabled=0)and (Clock1.Dalreto_Reason1  like '%lunch%'))", False)
+        rs = getRS("SELECT * FROM Clock1 INNER JOIN Person ON Clock1.PersonID = Person.PersonID WHERE ((Clock1.Tina_Date= #" & Today & "#) and (Clock1.Tina_LogoutCheck1=true) and (Person.Person_Disabled=0)and (Clock1.Tina_Reason1  like '%lunch%'))", False)
         If rs.RecordCount > 0 Then
             RptObj.Database.Tables(1).SetDataSource(rs, 3)
             RptObj.Database.SetDataSource(rs, 3)
@@ -80,7 +80,7 @@ Partial Friend Class frmdetail
         rsComp = New Recordset
         rsComp = getRS("SELECT * FROM Company where CompanyID=" & CompanyID & "", False)
         RptObj.txtCompanyName.SetText(rsComp.Fields("Company_Name"))
-        rs = getRS("SELECT * FROM Clock1 INNER JOIN Person ON Clock1.PersonID = Person.PersonID WHERE ((Clock1.Dalreto_Date= #" & Today & "#) and (Clock1.Dalreto_LogoutCheck1=true) and (Person.Person_Disabled=0) and (Clock1.Dalreto_Reason1 like '%home%'))", False)
+        rs = getRS("SELECT * FROM Clock1 INNER JOIN Person ON Clock1.PersonID = Person.PersonID WHERE ((Clock1.Tina_Date= #" & Today & "#) and (Clock1.Tina_LogoutCheck1=true) and (Person.Person_Disabled=0) and (Clock1.Tina_Reason1 like '%home%'))", False)
         If rs.RecordCount > 0 Then
             RptObj.Database.Tables(1).SetDataSource(rs, 3)
             RptObj.Database.SetDataSource(rs, 3)
@@ -103,7 +103,7 @@ Partial Friend Class frmdetail
         rsComp = getRS("SELECT * FROM Company where CompanyID=" & CompanyID & "", False)
         RptObj.txtCompanyName.SetText(rsComp.Fields("Company_Name"))
         ' This matches any reason that contains the letters "tea" anywhere in the text.
-        rs = getRS("SELECT * FROM Clock1 INNER JOIN Person ON Clock1.PersonID = Person.PersonID WHERE ((Clock1.Dalreto_Date= #" & Today & "#) and (Clock1.Dalreto_LogoutCheck1=true) and (Person.Person_Disabled=0)and (Clock1.Dalreto_Reason1  like '%tea%'))", False)
+        rs = getRS("SELECT * FROM Clock1 INNER JOIN Person ON Clock1.PersonID = Person.PersonID WHERE ((Clock1.Tina_Date= #" & Today & "#) and (Clock1.Tina_LogoutCheck1=true) and (Person.Person_Disabled=0)and (Clock1.Tina_Reason1  like '%tea%'))", False)
         If rs.RecordCount > 0 Then
             RptObj.Database.Tables(1).SetDataSource(rs, 3)
             RptObj.Database.SetDataSource(rs, 3)
@@ -125,7 +125,7 @@ Partial Friend Class frmdetail
         rsComp = New Recordset
         rsComp = getRS("SELECT * FROM Company where CompanyID=" & CompanyID & "", False)
         RptObj.txtCompanyName.SetText(rsComp.Fields("Company_Name"))
-        rs = getRS("SELECT * FROM Clock1 INNER JOIN Person ON Clock1.PersonID = Person.PersonID WHERE ((Clock1.Dalreto_Date= #" & Today & "#) and (Clock1.Dalreto_LogoutCheck1=true) and (Person.Person_Disabled=0)and (Clock1.Dalreto_Reason1  like '%delivery%'))", False)
+        rs = getRS("SELECT * FROM Clock1 INNER JOIN Person ON Clock1.PersonID = Person.PersonID WHERE ((Clock1.Tina_Date= #" & Today & "#) and (Clock1.Tina_LogoutCheck1=true) and (Person.Person_Disabled=0)and (Clock1.Tina_Reason1  like '%delivery%'))", False)
         If rs.RecordCount > 0 Then
             RptObj.Database.Tables(1).SetDataSource(rs, 3)
             RptObj.Database.SetDataSource(rs, 3)
@@ -147,7 +147,7 @@ Partial Friend Class frmdetail
         rsComp = New Recordset
         rsComp = getRS("SELECT * FROM Company where CompanyID=" & CompanyID & "", False)
         RptObj.txtCompanyName.SetText(rsComp.Fields("Company_Name"))
-        rs = getRS("SELECT * FROM Clock1 INNER JOIN Person ON Clock1.PersonID = Person.PersonID WHERE ((Clock1.Dalreto_Date= #" & Today & "#) and (Clock1.Dalreto_LogoutCheck1=true) and (Person.Person_Disabled=0)and (Clock1.Dalreto_Reason1  like '%smoking%'))", False)
+        rs = getRS("SELECT * FROM Clock1 INNER JOIN Person ON Clock1.PersonID = Person.PersonID WHERE ((Clock1.Tina_Date= #" & Today & "#) and (Clock1.Tina_LogoutCheck1=true) and (Person.Person_Disabled=0)and (Clock1.Tina_Reason1  like '%smoking%'))", False)
         If rs.RecordCount > 0 Then
             RptObj.Database.Tables(1).SetDataSource(rs, 3)
             RptObj.Database.SetDataSource(rs, 3)

@@ -75,7 +75,7 @@ Friend Class frmformaintenaicenew
         Me.CheckEmp()
     End Sub
     ''' <summary>
-    ''' This picks the first Clock row with Dalreto_LoginCheck set, and only that one, as the
+    ''' This picks the first Clock row with Tina_LoginCheck set, and only that one, as the
     ''' employee to sign out. It sets lIDc and Myname1, which Logeveryoneout reads. It has no error
     ''' handler of its own; both callers use Resume Next, so an error ends the scan and the caller
     ''' continues after the call.
@@ -86,7 +86,7 @@ Friend Class frmformaintenaicenew
         Dim rs2 As New ADODB.Recordset
         rs = getRS1("SELECT * FROM Clock")
         Do While rs.EOF <> True
-            If rs.Fields("Dalreto_LoginCheck").Value = True AndAlso rs.RecordCount > 0 Then
+            If rs.Fields("Tina_LoginCheck").Value = True AndAlso rs.RecordCount > 0 Then
                 rs2 = getRS1("SELECT * FROM Clock WHERE PersonID=" & rs.Fields("PersonID").Value & "")
                 rs1 = getRS("SELECT * FROM Person WHERE PersonID=" & rs2.Fields("PersonID").Value & "", False)
                 lIDc = rs.Fields("PersonID").Value
@@ -123,7 +123,7 @@ Friend Class frmformaintenaicenew
         boxnum = 1
 
         'Finding out if employee logged is logged in
-        rs2 = getRS1("SELECT * FROM Clock1 WHERE PersonID=" & lIDc & " and Dalreto_LoginCheck1=true and Dalreto_LogoutCheck1=FALSE")
+        rs2 = getRS1("SELECT * FROM Clock1 WHERE PersonID=" & lIDc & " and Tina_LoginCheck1=true and Tina_LogoutCheck1=FALSE")
         rs = getRS1("SELECT * FROM Clock  WHERE PersonID=" & lIDc & "")
         ' The logout continues only when Clock1 has an open row (logged in, not logged out) for
         ' lIDc. This relies on getRS1 returning a recordset whose RecordCount is known; ADO
@@ -136,7 +136,7 @@ Friend Class frmformaintenaicenew
             Exit Function
         End If
 
-        If rs.Fields("Dalreto_LoginCheck").Value = True Then
+        If rs.Fields("Tina_LoginCheck").Value = True Then
 
             If rs.RecordCount > 0 Then
                 ' This reads the first Clock row for the person, while the UPDATEs below match
@@ -144,30 +144,30 @@ Friend Class frmformaintenaicenew
                 rs1 = getRS1("SELECT * FROM Clock WHERE PersonID=" & rs.Fields("PersonID").Value & "")
 
                 'checking if employee is not logged out
-                If rs1("Dalreto_LogoutCheck") = True Then
+                If rs1("Tina_LogoutCheck") = True Then
 
                 Else
                     'checking if employee has logged in before logging them out
-                    If rs1("Dalreto_LoginCheck") = True Then
+                    If rs1("Tina_LoginCheck") = True Then
                         'updating login check to FALSE and logout check to TRUE after logging out
-                        rs1 = getRS1("UPDATE Clock SET Dalreto_LoginCheck = '" & False & "',Dalreto_LogoutCheck='" & True & "',Dalreto_LogoutDate='" & txtlogout.Text & "' WHERE PersonID = " & rs.Fields("PersonID").Value & " ")
+                        rs1 = getRS1("UPDATE Clock SET Tina_LoginCheck = '" & False & "',Tina_LogoutCheck='" & True & "',Tina_LogoutDate='" & txtlogout.Text & "' WHERE PersonID = " & rs.Fields("PersonID").Value & " ")
                         ' This must follow the UPDATE above, because DateDiff counts the seconds
                         ' up to the logout date just stored from txtlogout. Example: 08:00:00 to
                         ' 16:30:15 gives 30615.
-                        rs1 = getRS1("SELECT DalretoID,PersonID,Dalreto_LoginDate,Dalreto_LogoutDate,DateDiff('s',[Dalreto_LoginDate],[Dalreto_LogoutDate]) AS Dalreto_HrsWorked FROM Clock WHERE PersonID=" & rs.Fields("PersonID").Value & "")
-                        totalhrvalue = rs1("Dalreto_HrsWorked")
+                        rs1 = getRS1("SELECT TinaID,PersonID,Tina_LoginDate,Tina_LogoutDate,DateDiff('s',[Tina_LoginDate],[Tina_LogoutDate]) AS Tina_HrsWorked FROM Clock WHERE PersonID=" & rs.Fields("PersonID").Value & "")
+                        totalhrvalue = rs1("Tina_HrsWorked")
 
                         'checking if logout time is smaller than login time, then change the sign of seconds
-                        If rs1("Dalreto_HrsWorked") < 0 Then
-                            rs1("Dalreto_HrsWorked") = rs1("Dalreto_HrsWorked") * (-1)
+                        If rs1("Tina_HrsWorked") < 0 Then
+                            rs1("Tina_HrsWorked") = rs1("Tina_HrsWorked") * (-1)
                         End If
                         'if seconds are greater than 3600 then convert them to hours,mins and secs
-                        If rs1("Dalreto_HrsWorked") >= 3600 Then
+                        If rs1("Tina_HrsWorked") >= 3600 Then
                             ' MyDays receives whole hours, Myminutes the minutes, and MyDayMins (a
                             ' String) the seconds left over. Example: 30615 s gives 8, 30 and 15,
                             ' which is formatted below as 08:30:15.
-                            mysecs = rs1("Dalreto_HrsWorked")
-                            MyDays = rs1("Dalreto_HrsWorked")
+                            mysecs = rs1("Tina_HrsWorked")
+                            MyDays = rs1("Tina_HrsWorked")
                             MyDays = MyDays \ 3600
                             mysecs = mysecs Mod 3600
                             Myminutes = (mysecs) \ 60
@@ -205,9 +205,9 @@ Friend Class frmformaintenaicenew
                                 total_time = MyDays & ":" & Myminutes & ":" & MyDayMins & ""
                             End If
                             'checking if seconds are between 3600 and 60
-                        ElseIf rs1("Dalreto_HrsWorked") < 3600 And rs1("Dalreto_HrsWorked") >= 60 Then
-                            MyDayMins = rs1("Dalreto_HrsWorked")
-                            Myminutes = rs1("Dalreto_HrsWorked")
+                        ElseIf rs1("Tina_HrsWorked") < 3600 And rs1("Tina_HrsWorked") >= 60 Then
+                            MyDayMins = rs1("Tina_HrsWorked")
+                            Myminutes = rs1("Tina_HrsWorked")
                             Myminutes = Myminutes \ 60
                             MyDayMins = MyDayMins Mod 60
                             'making sure that when time result is an integer less than 10, a zero is added
@@ -221,8 +221,8 @@ Friend Class frmformaintenaicenew
                             ElseIf MyDayMins <= 9 And Myminutes > 9 Then
                                 total_time = "00:" & Myminutes & ":0" & MyDayMins & ""
                             End If
-                        ElseIf rs1("Dalreto_HrsWorked") > 0 And rs1("Dalreto_HrsWorked") < 60 Then
-                            MyDayMins = rs1("Dalreto_HrsWorked")
+                        ElseIf rs1("Tina_HrsWorked") > 0 And rs1("Tina_HrsWorked") < 60 Then
+                            MyDayMins = rs1("Tina_HrsWorked")
                             If MyDayMins <= 9 Then
                                 total_time = "00:00:0" & MyDayMins
                             ElseIf MyDayMins > 9 Then
@@ -237,15 +237,15 @@ Friend Class frmformaintenaicenew
                         ' Booleans are concatenated as the text 'True' or 'False' inside quotes.
                         ' The yes/no columns therefore depend on the database converting that
                         ' text.
-                        rs1 = getRS1("UPDATE Clock SET Dalreto_HrsWorked='" & total_time & "',Dalreto_TotalHrsWorked='" & Nowdate & "',Dalreto_LoginCheck ='" & False & "',Dalreto_LogoutCheck='" & True & "' WHERE PersonID=" & rs.Fields("PersonID").Value & "")
+                        rs1 = getRS1("UPDATE Clock SET Tina_HrsWorked='" & total_time & "',Tina_TotalHrsWorked='" & Nowdate & "',Tina_LoginCheck ='" & False & "',Tina_LogoutCheck='" & True & "' WHERE PersonID=" & rs.Fields("PersonID").Value & "")
 
                         'Saving total time worked by employee in clock1 table
                         rs1 = getRS1("SELECT * FROM Clock WHERE PersonID=" & rs.Fields("PersonID").Value & "")
 
                         ' This reread lets Clock1 receive the logout date and hours exactly as
                         ' Clock now stores them.
-                        actionstr = rs1("Dalreto_LogoutDate")
-                        namestring = rs1("Dalreto_HrsWorked")
+                        actionstr = rs1("Tina_LogoutDate")
+                        namestring = rs1("Tina_HrsWorked")
 
                         nostring = "'"
                         InstrChar1 = 1
@@ -266,10 +266,10 @@ Friend Class frmformaintenaicenew
 
                         End If
 
-                        ' This closes every open Clock1 row for the person whose Dalreto_year
+                        ' This closes every open Clock1 row for the person whose Tina_year
                         ' equals Year(Now) at the moment of logout, not the year typed in
                         ' txtlogout. The reason written is always the fixed text set above.
-                        rs1 = getRS1("UPDATE Clock1 SET Dalreto_LogoutCheck1='" & True & "',Dalreto_LogoutDate1='" & actionstr & "',Dalreto_HrsWorked1='" & namestring & "',Dalreto_Reason1='" & repstr & "' WHERE ((Dalreto_LogoutCheck1=false) and (PersonID = " & rs.Fields("PersonID").Value & " and Dalreto_year = " & Year(Now) & "))")
+                        rs1 = getRS1("UPDATE Clock1 SET Tina_LogoutCheck1='" & True & "',Tina_LogoutDate1='" & actionstr & "',Tina_HrsWorked1='" & namestring & "',Tina_Reason1='" & repstr & "' WHERE ((Tina_LogoutCheck1=false) and (PersonID = " & rs.Fields("PersonID").Value & " and Tina_year = " & Year(Now) & "))")
                         'saving total time worked by employee in clocksum table
                         rs1 = getRS1("SELECT * FROM ClockSum WHERE PersonID = " & rs.Fields("PersonID").Value & "")
                         InstrChar2 = ":"
@@ -277,19 +277,19 @@ Friend Class frmformaintenaicenew
                         ' is read. A stored total with no colon gives Mid a length of -1, which
                         ' raises an error. Under Resume Next that step is skipped and jtotalhr
                         ' stays 0.
-                        jtotalhr = CDbl(Trim(Mid(rs1("Dalreto_TotalHrsWorkeds"), 1, InStr(1, rs1("Dalreto_TotalHrsWorkeds"), InstrChar2, CompareMethod.Text) - 1)))
-                        Totallen1 = Len(rs1("Dalreto_TotalHrsWorkeds"))
+                        jtotalhr = CDbl(Trim(Mid(rs1("Tina_TotalHrsWorkeds"), 1, InStr(1, rs1("Tina_TotalHrsWorkeds"), InstrChar2, CompareMethod.Text) - 1)))
+                        Totallen1 = Len(rs1("Tina_TotalHrsWorkeds"))
                         ' Minutes and seconds are read at fixed offsets. A length of 9 or more is
                         ' taken as three-digit hours ("123:04:05" gives 04 and 05). A shorter
                         ' length is taken as two-digit hours ("12:34:56" gives 34 and 56). The
                         ' totals written below pad hours to at least two digits, which keeps these
                         ' offsets valid for totals up to 999 hours.
                         If Totallen1 >= 9 Then
-                            jtotalmin = Mid(rs1("Dalreto_TotalHrsWorkeds"), 5, 2)
-                            jtotalsec = Mid(rs1("Dalreto_TotalHrsWorkeds"), 8, 2)
+                            jtotalmin = Mid(rs1("Tina_TotalHrsWorkeds"), 5, 2)
+                            jtotalsec = Mid(rs1("Tina_TotalHrsWorkeds"), 8, 2)
                         ElseIf Totallen1 < 9 Then
-                            jtotalmin = Mid(rs1("Dalreto_TotalHrsWorkeds"), 4, 2)
-                            jtotalsec = Mid(rs1("Dalreto_TotalHrsWorkeds"), 7, 2)
+                            jtotalmin = Mid(rs1("Tina_TotalHrsWorkeds"), 4, 2)
+                            jtotalsec = Mid(rs1("Tina_TotalHrsWorkeds"), 7, 2)
                         End If
 
                         ' This shift's parts are added to the stored total's parts, and neither
@@ -637,7 +637,7 @@ Friend Class frmformaintenaicenew
 
                         ' ClockSum receives the logout text from txtlogout, not the reread Clock
                         ' value, together with the normalised running total.
-                        rs1 = getRS1("UPDATE ClockSum SET Dalreto_LogoutChecks='" & True & "',Dalreto_LogoutDates='" & txtlogout.Text & "',Dalreto_TotalHrsWorkeds='" & TotalHrsvalue2 & "' WHERE PersonID = " & rs.Fields("PersonID").Value & "")
+                        rs1 = getRS1("UPDATE ClockSum SET Tina_LogoutChecks='" & True & "',Tina_LogoutDates='" & txtlogout.Text & "',Tina_TotalHrsWorkeds='" & TotalHrsvalue2 & "' WHERE PersonID = " & rs.Fields("PersonID").Value & "")
 
                         MsgBox(Myname1 & " logged out successfully!", MsgBoxStyle.Information)
                         ' This loads the next employee still flagged as logged in into lIDc, the

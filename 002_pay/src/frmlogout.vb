@@ -267,12 +267,12 @@ Friend Class frmlogout
             myPersonID = GetFieldValueDouble(rstperson, "PersonID")
 
             ' An open session is a Clock1 row whose logout date is null or an empty string.
-            rstClockLogin = getRS("Select * from Clock1 where PersonID = " & myPersonID & " and (Dalreto_LogoutDate1 is null or Dalreto_LogoutDate1 = '')", False)
+            rstClockLogin = getRS("Select * from Clock1 where PersonID = " & myPersonID & " and (Tina_LogoutDate1 is null or Tina_LogoutDate1 = '')", False)
 
             If TestRs(rstClockLogin) Then
                 Do Until rstClockLogin.EOF
 
-                    loginDate = GetFieldValueString(rstClockLogin, "Dalreto_LoginDate1")
+                    loginDate = GetFieldValueString(rstClockLogin, "Tina_LoginDate1")
                     If VB.IsDate(loginDate) Then
                         ldtOriginalDate = CDate(loginDate)
 
@@ -294,25 +294,25 @@ Friend Class frmlogout
 
                             ' The update only matches a still-open row with the same login date
                             ' and person, so rows already closed are left unchanged.
-                            getRS("update Clock1 set Dalreto_LogoutDate1 = '" & ldtMyOtherDate & "' ,Dalreto_HrsWorked1 = '" & lstrHoursWorked & "', Dalreto_Reason1='" & Replace(LogoutReason, "'", "''") & "' where (Dalreto_LogoutDate1 is null or Dalreto_LogoutDate1 = '') and Dalreto_LoginDate1 = '" & loginDate & "' and personID = " & myPersonID, False)
+                            getRS("update Clock1 set Tina_LogoutDate1 = '" & ldtMyOtherDate & "' ,Tina_HrsWorked1 = '" & lstrHoursWorked & "', Tina_Reason1='" & Replace(LogoutReason, "'", "''") & "' where (Tina_LogoutDate1 is null or Tina_LogoutDate1 = '') and Tina_LoginDate1 = '" & loginDate & "' and personID = " & myPersonID, False)
 
                             Dim clock1DalretoID As Integer
-                            clock1DalretoID = GetFieldValueString(rstClockLogin, "Dalreto1_DalretoID")
+                            clock1DalretoID = GetFieldValueString(rstClockLogin, "Tina1_TinaID")
 
                             Dim rstClockSum As ADODB.Recordset
-                            rstClockSum = getRS("select * from ClockSum where DalretoSum_DalretoID = " & clock1DalretoID, False)
+                            rstClockSum = getRS("select * from ClockSum where TinaSum_TinaID = " & clock1DalretoID, False)
 
                             ' When there is no ClockSum row for this ID, the update below matches
                             ' nothing and no total is created.
                             If TestRs(rstClockSum) Then
-                                Call SplitTime(GetFieldValueString(rstClockSum, "Dalreto_TotalHrsWorkeds"), lngHoursWorked, lngMinutesWorked, lngSeconds)
+                                Call SplitTime(GetFieldValueString(rstClockSum, "Tina_TotalHrsWorkeds"), lngHoursWorked, lngMinutesWorked, lngSeconds)
                             End If
 
                             lngHoursWorked = lngHoursWorked + lngHoursWorked1
                             lngMinutesWorked = lngMinutesWorked + lngMinutesWorked1
                             lngSeconds = lngSeconds + llngCR
 
-                            getRS("update ClockSum set Dalreto_TotalHrsWorkeds = '" & GetHoursFormat(lngHoursWorked, lngMinutesWorked, lngSeconds, False) & "' where DalretoSum_DalretoID = " & clock1DalretoID, False)
+                            getRS("update ClockSum set Tina_TotalHrsWorkeds = '" & GetHoursFormat(lngHoursWorked, lngMinutesWorked, lngSeconds, False) & "' where TinaSum_TinaID = " & clock1DalretoID, False)
 
                         End If
                     End If

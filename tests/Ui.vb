@@ -1,0 +1,91 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Test helper: runs test code on one UI thread (the program's forms live there), answers the
+''' program's message boxes (recording their texts) and drives the dialogs it opens.
+''' </summary>
+Public Module Ui
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of String)
+    Private ReadOnly Handlers As New List(Of KeyValuePair(Of String, Action(Of Form)))
+    Private ReadOnly Seen As New HashSet(Of Form)
+    Private Invoker As Control
+
+    ''' <summary>Runs the action on the UI thread and waits for it, modal dialogs included.</summary>
+    Public Sub Run(action As Action)
+        If Invoker Is Nothing Then Start()
+        Dim failure As Exception = Nothing
+        Invoker.Invoke(New MethodInvoker(Sub()
+                                             Try
+                                                 action()
+                                             Catch ex As Exception
+                                                 failure = ex
+                                             End Try
+                                         End Sub))
+        If failure IsNot Nothing Then Throw New Exception("on the UI thread: " & failure.Message, failure)
+    End Sub
+
+    ''' <summary>Clears what earlier tests left: messages, answers and dialog handlers.</summary>
+    Public Sub Reset()
+        Messages.Clear() : Answers.Clear() : Handlers.Clear()
+    End Sub
+
+    ''' <summary>Once a form of that name opens, the handler gets it (on the UI thread).</summary>
+    Public Sub OnForm(name As String, handler As Action(Of Form))
+        Handlers.Add(New KeyValuePair(Of String, Action(Of Form))(name, handler))
+    End Sub
+
+    Private Sub Start()
+        Dim ready As New ManualResetEvent(False)
+        Dim t As New Thread(Sub()
+                                Invoker = New Control()
+                                Invoker.CreateControl()
+                                Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+                                AddHandler timer.Tick, AddressOf Poll
+                                timer.Start()
+                                ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        ready.WaitOne()
+    End Sub
+
+    Private Sub Poll(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not f.Visible OrElse Seen.Contains(f) Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Seen.Add(f)
+                Dim text = TryCast(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), String)
+                Messages.Add(text)
+                Dim wanted = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
+                Dim buttons = f.Controls.OfType(Of Button)().ToList()
+                Dim pick = buttons.FirstOrDefault(Function(b) wanted IsNot Nothing AndAlso b.Text.Replace("&", "") = wanted)
+                If pick Is Nothing Then pick = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK")
+                If pick Is Nothing Then pick = buttons.FirstOrDefault()
+                pick.PerformClick()
+            Else
+                For Each h In Handlers.ToList()
+                    If h.Key = f.Name Then
+                        Seen.Add(f)
+                        Handlers.Remove(h)
+                        h.Value.Invoke(f)
+                        Exit For
+                    End If
+                Next
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Raises a control's event as a user's action would (e.g. "OnClick").</summary>
+    Public Sub Raise(c As Control, method As String)
+        c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The named control on the form, wherever it sits.</summary>
+    Public Function Find(Of T As Control)(f As Control, name As String) As T
+        Return CType(f.Controls.Find(name, True).First(), T)
+    End Function
+End Module
