@@ -4,25 +4,32 @@
 # stand-in (stubs/SqlServer) and its MariaDB.
 #   ./run.sh test      build everything and run the tests (starts and stops the services itself)
 #   ./run.sh 4clock    the clocking manager console
+#   ./run.sh selnedex  the restore tool (a server PC: C:\DALRAZOServer\SqlData, unrar and cmd.exe stand-ins)
 set -u
 ROOT=$(cd "$(dirname "$0")" && pwd)
 DATA=${DATA:-$ROOT/data}
-PORT=${SQLPORT:-14330}
-export LANG=en_US.UTF-8 LC_ALL=en_US.UTF-8
+PORT=${SQLSERVER_PORT:-14330}
+export LANG=en_US.UTF-8
 mkdir -p "$DATA"
 
 # An ODBC data source as Mono keeps the registry: HKCU\Software\ODBC\odbc.ini\<name>.
 dsn() {
-  local dir="$HOME/.mono/registry/CurrentUser/software/odbc/odbc.ini/$1"
+  local dir="$HOME/.mono/registry/CurrentUser/software/odbc/odbc.ini/${1,,}"
   mkdir -p "$dir"
   printf '<values>\n<value name="Server" type="string">127.0.0.1,%s</value>\n<value name="Database" type="string">%s</value>\n<value name="UserName" type="string">sa</value>\n<value name="Password" type="string">sa</value>\n</values>\n' "$PORT" "$2" > "$dir/values.xml"
 }
 
 services() {
-  bash "$ROOT/stubs/SqlServer/sqlserver.sh" start "$DATA" "$PORT" || exit 1
+  bash "$ROOT/stubs/SqlServer/sqlserver.sh" start "$DATA" || exit 1
   trap 'bash "$ROOT/stubs/SqlServer/sqlserver.sh" stop "$DATA"' EXIT
-  dsn cyretia cyretia
-  mono "$ROOT/stubs/SqlServer/bin/Debug/SqlServer.exe" --apply cyretia "$ROOT/001_4CLOCK/sql/cyretia.sql" "$PORT" || exit 1
+  schema cyretia "$ROOT/001_4CLOCK/sql/cyretia.sql"
+}
+
+# A database is made from its schema once, when it is new.
+schema() {
+  dsn "$1" "$1"
+  [ -e "$DATA/mariadb/$1.created" ] && return
+  bash "$ROOT/stubs/SqlServer/sqlserver.sh" apply "$DATA" "$1" "$2" && touch "$DATA/mariadb/$1.created" || exit 1
 }
 
 case "${1:-}" in
@@ -30,13 +37,22 @@ case "${1:-}" in
     dotnet build "$ROOT/stubs/SqlServer/SqlServer.vbproj" -v q -nologo || exit 1
     dotnet build "$ROOT/tests/Tests.vbproj" -v q -nologo || exit 1
     services
-    cd "$DATA" && xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$ROOT/tests/Tests.vbproj" --no-build
+    cd "$DATA" && timeout 2400 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$ROOT/tests/Tests.vbproj" --no-build
     ;;
   4clock)
     dotnet build "$ROOT/stubs/SqlServer/SqlServer.vbproj" -v q -nologo || exit 1
     dotnet build "$ROOT/001_4CLOCK/src/4CLOCK.vbproj" -v q -nologo || exit 1
     services
     cd "$DATA" && mono "$ROOT/001_4CLOCK/src/bin/Debug/4CLOCK.exe"
+    ;;
+  selnedex)
+    for p in stubs/SqlServer/SqlServer stubs/cmd/cmd stubs/unrar/unrar 003_selneDex/src/selneDex; do
+      dotnet build "$ROOT/$p.vbproj" -v q -nologo || exit 1
+    done
+    services
+    # The code names its restore folder with and without a closing \, two folder names here.
+    mkdir -p "$DATA/C:\\DALRAZOServer\\SqlData" "$DATA/C:\\DALRAZOServer\\SqlData\\RestoreBackup\\" && cp "$ROOT/stubs/unrar/bin/Debug/unrar.exe" "$DATA/C:\\DALRAZO\\unrar.exe"
+    cd "$DATA" && PATH="$ROOT/stubs/cmd/bin/Debug:$PATH" mono "$ROOT/003_selneDex/src/bin/Debug/selneDex.exe"
     ;;
   *) sed -n '2,8p' "$0"; exit 2 ;;
 esac

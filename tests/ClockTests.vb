@@ -6,7 +6,7 @@ Imports _4CLOCK
 Public Class ClockTests
     Implements IDisposable
 
-    Private ReadOnly Console As frmLogin1
+    Private Console As frmLogin1
 
     Public Sub New()
         Ui.Reset()
@@ -14,12 +14,12 @@ Public Class ClockTests
             Db.Exec("cyretia", "DELETE FROM " & t)
         Next
         Db.Exec("cyretia", "INSERT INTO Person (PersonID,Person_QuickAccess,Person_FirstName,Person_LastName,Person_Disabled) VALUES (1,'000','Admin','',0),(2,'111','Ann','Lee',0),(3,'222','Bob','Roe',1),(4,'333','Cid','Moe',0)")
-        ' As the program starts: the connection, then the console.
+        ' As the program starts: the connection, then the console (default forms belong to the UI thread).
         Ui.Run(Sub()
                    modRecordSet.OpenConnection()
-                   My.MyProject.Forms.frmLogin1.Show()
+                   Console = Global._4CLOCK.My.MyProject.Forms.frmLogin1
+                   Console.Show()
                End Sub)
-        Console = My.MyProject.Forms.frmLogin1
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -92,6 +92,7 @@ Public Class ClockTests
                                    box.SelectedIndex = box.Items.IndexOf(reason)
                                    Ui.Find(Of TextBox)(f, "txtother").Text = other
                                    Ui.Find(Of Button)(f, "Command5").PerformClick()
+                                   Ui.Find(Of Button)(f, "Command1").PerformClick()
                                End Sub)
         Clock("111", Console.Command5)
         Assert.Contains("successfully Logged out", Ui.Messages(1))

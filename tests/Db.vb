@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 
 ''' <summary>Test helper: a database reached straight through the SQL Server stand-in.</summary>
 Public Module Db
-    Public ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQLPORT"), "14330")
+    Public ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQLSERVER_PORT"), "14330")
 
     Public Sub Exec(database As String, sql As String, ParamArray values() As Object)
         Using c As New SqlConnection("Server=127.0.0.1," & Port & ";Database=" & database & ";User ID=sa;Password=sa")
@@ -19,7 +19,7 @@ Public Module Db
     Public Function Rows(database As String, sql As String) As DataRowCollection
         Using c As New SqlConnection("Server=127.0.0.1," & Port & ";Database=" & database & ";User ID=sa;Password=sa")
             Dim t As New DataTable()
-            New SqlDataAdapter(sql, c).Fill(t)
+            Call New SqlDataAdapter(sql, c).Fill(t)
             Return t.Rows
         End Using
     End Function

@@ -71,7 +71,8 @@ Public Module Ui
                     If h.Key = f.Name Then
                         Seen.Add(f)
                         Handlers.Remove(h)
-                        h.Value.Invoke(f)
+                        ' Posted, so a dialog that the handler opens doesn't block this timer.
+                        f.BeginInvoke(New MethodInvoker(Sub() h.Value.Invoke(f)))
                         Exit For
                     End If
                 Next

@@ -58,7 +58,7 @@ Module LicenseMgmt
     Public Sub ConfigureLicenseClient()
         Dim binding = New BasicHttpBinding(BasicHttpSecurityMode.TransportCredentialOnly)
         binding.Security.Transport.ClientCredentialType = HttpClientCredentialType.Windows
-        Dim endpoint As New EndpointAddress("http://203.0.113.10/4POSLicense/Licensing.svc")
+        Dim endpoint As New EndpointAddress(My.Settings.LicenseServiceUrl)
 
         licenseClient = New LicensingServicereference.LicensingClient(binding, endpoint)
 
@@ -681,7 +681,7 @@ Module LicenseMgmt
             End If
             If DateTime.Compare(VeriDt, Reg_VeriDt) = 0 Then
                 WriteLog("veri-dt is verified..")
-                If DateTime.Compare(DateAdd(DateInterval.Day, 30, VeriDt), Date.UtcNow.Date) <= 0 Then
+                If DateTime.Compare(DateAdd(DateInterval.Day, 30, CDate(VeriDt)), Date.UtcNow.Date) <= 0 Then
                     WriteLog("re veri is required..")
                     MsgBox(LicenseReverifyServer_Message)
                     Application.Exit()

@@ -3,7 +3,6 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 
 Module Module1
     Private rsAggNotes As ADODB.Recordset
-    Public AppLogFilePath As String = "c:\4POS\Log\4Lodge\" & DateTime.Today.ToString("dd_MM_yyyy") & ".log"
     Public CompanyID As Integer
     Public HoldTemp As Integer
 

@@ -86,10 +86,6 @@ errHandler:
 		backupDatabase = False
 		
 	End Function
-	''' <summary>
-	''' ANSI CopyFile from kernel32. It returns nonzero on success.
-	''' </summary>
-	Private Declare Function apiCopyFile Lib "kernel32" Alias "CopyFileA" (ByVal lpExistingFileName As String, ByVal lpNewFileName As String, ByVal bFailIfExists As Integer) As Integer
 
 
 	Private Sub dtpYearFrom_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles dtpYearFrom.Change
@@ -454,7 +450,7 @@ errHandler:
 		' Reads the ID from hidden column 0, not the visible code.
 		frmCompanyEarnDeduct.CodeID = Val(grdAdd.get_TextMatrix(intRow, 0))
 		frmCompanyEarnDeduct.blnAdd = False
-		MDIForm1.stbAccount.Panels.Item(4).Text = "R/Click to Remove this Addition"
+		StatusBar1.Panels.Item(4).Text = "R/Click to Remove this Addition"
 		focusMdi()
 		frmCompanyEarnDeduct.ShowDialog()
 		focusMdi()
@@ -469,7 +465,7 @@ errHandler:
 		' depends on how CodeID converts it.
 		frmCompanyEarnDeduct.CodeID = grdSubtract.get_TextMatrix(intRow, 0)
 		frmCompanyEarnDeduct.blnAdd = False
-		MDIForm1.stbAccount.Panels.Item(4).Text = "R/Click to Remove this Subtraction"
+		StatusBar1.Panels.Item(4).Text = "R/Click to Remove this Subtraction"
 		focusMdi()
 		frmCompanyEarnDeduct.ShowDialog()
 		focusMdi()

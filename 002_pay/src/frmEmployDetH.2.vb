@@ -1,4 +1,4 @@
-Partial Friend Class frmEmployDetH
+Partial Friend Class frmEmployDet
     Inherits System.Windows.Forms.Form
     Public WithEvents txtAddress01 As System.Windows.Forms.TextBox
     Public WithEvents txtBankName As System.Windows.Forms.TextBox

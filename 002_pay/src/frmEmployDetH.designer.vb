@@ -1,9 +1,9 @@
-Partial Class frmEmployDetH
+Partial Class frmEmployDet
     Inherits System.Windows.Forms.Form
 #Region "Windows Form Designer generated code "
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container()
-		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmEmployDetH))
+		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmEmployDet))
 		Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
 		Me.cmdDelete_subtraction = New System.Windows.Forms.Button()
 		Me.cmdDelete_Addition = New System.Windows.Forms.Button()
@@ -1558,7 +1558,7 @@ Partial Class frmEmployDetH
 		Me.Line5.Size = New System.Drawing.Size(1, 524)
 		Me.Line5.TabIndex = 114
 		'
-		'frmEmployDetH
+		'frmEmployDet
 		'
 		Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
 		Me.BackColor = System.Drawing.SystemColors.Control
@@ -1686,7 +1686,7 @@ Partial Class frmEmployDetH
 		Me.Location = New System.Drawing.Point(3, 29)
 		Me.MaximizeBox = False
 		Me.MinimizeBox = False
-		Me.Name = "frmEmployDetH"
+		Me.Name = "frmEmployDet"
 		Me.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.ShowInTaskbar = False
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen

@@ -3,22 +3,22 @@ Option Explicit On
 
 Imports ADODB
 Imports Microsoft.VisualBasic.Compatibility
-Partial Friend Class frmEmployDetH
+Partial Friend Class frmEmployDet
 	Inherits System.Windows.Forms.Form
 
-Public Shared Property DefInstance() As frmEmployDetH
+Public Shared Property DefInstance() As frmEmployDet
 	Get
 		' The form is rebuilt when missing or disposed. Closing it through cmdBM disposes it, so
 		' the next access gets a fresh form.
 		If m_vb6FormDefInstance Is Nothing OrElse m_vb6FormDefInstance.IsDisposed Then
 			' This flag is true only while the constructor runs.
 			m_InitializingDefInstance = True
-			m_vb6FormDefInstance = New frmEmployDetH()
+			m_vb6FormDefInstance = New frmEmployDet()
 			m_InitializingDefInstance = False
 		End If
 		DefInstance = m_vb6FormDefInstance
 	End Get
-	Set(ByVal Value As frmEmployDetH)
+	Set(ByVal Value As frmEmployDet)
 		m_vb6FormDefInstance = Value
 	End Set
 End Property

@@ -1,4 +1,4 @@
-Partial Friend Class frmEmployDetH
+Partial Friend Class frmEmployDet
     Inherits System.Windows.Forms.Form
 #Region "Windows Form Designer generated code "
     <System.Diagnostics.DebuggerNonUserCode()> Public Sub New()
@@ -167,13 +167,13 @@ Partial Friend Class frmEmployDetH
     ''' Shared, so one default instance is kept per application domain and every instance of the
     ''' form sees the same one.
     ''' </summary>
-    Private Shared m_vb6FormDefInstance As frmEmployDetH
+    Private Shared m_vb6FormDefInstance As frmEmployDet
     ''' <summary>
     ''' Shared with every instance of the form. It is read only while no default instance is stored
     ''' yet.
     ''' </summary>
     Private Shared m_InitializingDefInstance As Boolean
-    Private PersonID As Integer
+    Public PersonID As Integer
     ''' <summary>
     ''' Pay amounts are held as Decimal so sums of additions and deductions stay exact in base ten
     ''' with no binary rounding.

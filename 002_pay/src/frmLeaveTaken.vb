@@ -69,7 +69,7 @@ Friend Class frmLeaveTaken
 		If Val(txtDays.Text) > 0 Then
 			' The end date is the start date plus the days count, e.g. 3 Jan plus 5 days gives 8
 			' Jan. A count of zero or less leaves the end date unchanged.
-			txtEndDate.Text = DateAdd(DateInterval.Day, txtDays.Text, DTPicker1.Value)
+			txtEndDate.Text = DateAdd(DateInterval.Day, CDbl(txtDays.Text), CDate(DTPicker1.Value))
 		End If
 	End Sub
 	

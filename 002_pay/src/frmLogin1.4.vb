@@ -264,11 +264,11 @@ Partial Friend Class frmLogin1
             ' First sort out the correct start and end date, fronm the date picker
 
             Dim StartRangeDate As Date = frmDateRange.dtpStart.Value
-            StartDate = DateSerial(Year(StartRangeDate), Month(StartRangeDate), Day(StartRangeDate))    'Start date at midnight
+            StartDate = DateSerial(Year(StartRangeDate), Month(StartRangeDate), DateAndTime.Day(StartRangeDate))    'Start date at midnight
             Dim EndRangeDate As Date = frmDateRange.dtpEnd.Value ' The value has the date for the date report existing; we must make the endDate the day after the report date, to get the data for the whole day.
             ' DateSerial rolls an overflowing day into the next month or year, so day 31 of a
             ' 31-day month becomes day 1 of the following month.
-            EndDate = DateSerial(Year(EndRangeDate), Month(EndRangeDate), Day(EndRangeDate) + 1) ' End date at midnight next day
+            EndDate = DateSerial(Year(EndRangeDate), Month(EndRangeDate), DateAndTime.Day(EndRangeDate) + 1) ' End date at midnight next day
 
             ' Set the cursor for wait
             Cursor = Cursors.WaitCursor
@@ -297,7 +297,7 @@ Partial Friend Class frmLogin1
             Dim strMonthEnd As String
             ' There is no WHERE clause, so every Clock row is reset to a logged-out state with
             ' zero hours.
-            strMonthEnd = "UPDATE Clock SET Dalreto_LoginDate=' ',Dalreto_LogoutDate =' ',Dalreto_LoginCheck =0,Dalreto_LogoutCheck=1,Dalreto_Reason=' ',Dalreto_HrsWorked='" & 0 & "',Dalreto_TotalHrsWorked='" & 0 & "' "
+            strMonthEnd = "UPDATE Clock SET Tina_LoginDate=' ',Tina_LogoutDate =' ',Tina_LoginCheck =0,Tina_LogoutCheck=1,Tina_Reason=' ',Tina_HrsWorked='" & 0 & "',Tina_TotalHrsWorked='" & 0 & "' "
             rstRecord = getRS1(strMonthEnd)
 
             ' Period end runs last, through the same handler the menu item uses.
@@ -353,7 +353,7 @@ Partial Friend Class frmLogin1
     Private Sub Command3_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
         Dim myRecordset As New ADODB.Recordset
         Dim iBlank As Short
-        myRecordset = getRS1("SELECT * FROM Clock WHERE Dalreto_LoginCheck=TRUE")
+        myRecordset = getRS1("SELECT * FROM Clock WHERE Tina_LoginCheck=TRUE")
         If myRecordset.RecordCount > 0 Then
             iBlank = MsgBox("There are employees still logged in. Would you like to log them out?", MsgBoxStyle.YesNo)
             If iBlank = MsgBoxResult.Yes Then

@@ -522,11 +522,11 @@ Exit Sub
                     If frmDateRange.DialogResult_Renamed Then
                         ' Both dates are rebuilt from year, month and day only, so any time of day
                         ' held by the pickers is dropped.
-                        dtstart = DateSerial(Year(frmDateRange.dtpStart.Value), Month(frmDateRange.dtpStart.Value), Day(frmDateRange.dtpStart.Value))
+                        dtstart = DateSerial(Year(frmDateRange.dtpStart.Value), Month(frmDateRange.dtpStart.Value), DateAndTime.Day(frmDateRange.dtpStart.Value))
                         ' Adding one day makes dtend the start of the day after the chosen end
                         ' date. DateSerial carries the overflow, so 31 January becomes 1 February
                         ' and 31 December becomes 1 January of the next year.
-                        dtend = DateSerial(Year(frmDateRange.dtpEnd.Value), Month(frmDateRange.dtpEnd.Value), Day(frmDateRange.dtpEnd.Value) + 1)
+                        dtend = DateSerial(Year(frmDateRange.dtpEnd.Value), Month(frmDateRange.dtpEnd.Value), DateAndTime.Day(frmDateRange.dtpEnd.Value) + 1)
                         ' The wait cursor is shown while ExportFL runs, then set back to the
                         ' default.
                         Me.Cursor = Cursors.WaitCursor

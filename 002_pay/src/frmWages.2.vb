@@ -115,7 +115,7 @@ Partial Friend Class frmWages
                     PersonAge = glngCompanyYear - TempYear
                     If Month(Now) < CShort(Mid(IDStr, 3, 2)) Then
                         PersonAge = PersonAge - 1
-                    ElseIf Month(Now) = CShort(Mid(IDStr, 3, 2)) And Day(Now) < CShort(Mid(IDStr, 5, 2)) Then
+                    ElseIf Month(Now) = CShort(Mid(IDStr, 3, 2)) And DateAndTime.Day(Now) < CShort(Mid(IDStr, 5, 2)) Then
                         PersonAge = PersonAge - 1
                     End If
                 End If

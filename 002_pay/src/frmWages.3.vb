@@ -277,8 +277,8 @@ Partial Friend Class frmWages
 				txtHrsNS.Text = rsWage.Fields("NSHRS").Value
                 txtPayPeriod.Text = PayPeriod
                 txtGPay.Text = FormatCurrency(pay_Renamed, 3, TriState.True, TriState.True, TriState.True)
-                ToTAddC = frmEmployDetH.txtToTAdd.Text
-                ToTSubC = frmEmployDetH.txtToTSub.Text
+                ToTAddC = frmEmployDet.txtToTAdd.Text
+                ToTSubC = frmEmployDet.txtToTSub.Text
                 txtToTAdd.Text = FormatCurrency(ToTAdd, 3, TriState.True, TriState.True, TriState.True)
 
                 '------UPDATES GROSS INCOME 19 NOV 2002--------

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 Imports Microsoft.VisualBasic.Compatibility
 ''' <summary>
-''' Dialog that adds or edits one WageAdd row for the person shown on frmEmployDetH, then refreshes
+''' Dialog that adds or edits one WageAdd row for the person shown on frmEmployDet, then refreshes
 ''' frmWages.
 ''' </summary>
 Friend Class frm_wAddition
@@ -95,8 +95,8 @@ Friend Class frm_wAddition
 		Dim rs As ADODB.Recordset
 		Load_AddList_Combo()
 		
-		' frmEmployDetH must be loaded, because the person ID is taken from it.
-		txtTmpPersonID.Text = My.Forms.frmEmployDetH.txtPersonID.Text
+		' frmEmployDet must be loaded, because the person ID is taken from it.
+		txtTmpPersonID.Text = My.Forms.frmEmployDet.txtPersonID.Text
 		
 		If mlngCurrentID > 0 Then
 			rs = getRS("select * from WageAdd where WageAddID = " & mlngCurrentID, False)

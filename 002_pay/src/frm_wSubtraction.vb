@@ -117,7 +117,7 @@ Friend Class frm_wSubtraction
 	Private Sub frm_wSubtraction_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Dim rs As Recordset
 		Load_SubList_Combo()
-		txtTmpPersonID.Text = frmEmployDetH.txtPersonID.Text
+		txtTmpPersonID.Text = frmEmployDet.txtPersonID.Text
 		If mlngSubID > 0 Then
 			rs = getRS("Select * from WageSub where WageSubID = " & mlngSubID, False)
 			If Not (rs.BOF Or rs.EOF) Then

@@ -589,12 +589,12 @@ Recurse:
         End If
         strDriver = "Microsoft Access Driver (*.mdb)"
         ' SQLConfigDataSource expects key=value pairs, each ending in a null character.
-        strInitStr = strInitStr & "DESCRIPTION=" & strDescription & Chr$(0)
-        strInitStr = strInitStr & "DSN=" & strDSN & Chr$(0)
-        strInitStr = strInitStr & "DBQ=" & strDB & Chr$(0)
-        strInitStr = strInitStr & "systemDB=" & s & "Secured.mdw" & Chr$(0)
-        strInitStr = strInitStr & "UID=<DSN_USER>" & Chr$(0)
-        strInitStr = strInitStr & "PWD=<DSN_PASSWORD>" & Chr$(0)
+        strInitStr = strInitStr & "DESCRIPTION=" & strDescription & Chr(0)
+        strInitStr = strInitStr & "DSN=" & strDSN & Chr(0)
+        strInitStr = strInitStr & "DBQ=" & strDB & Chr(0)
+        strInitStr = strInitStr & "systemDB=" & s & "Secured.mdw" & Chr(0)
+        strInitStr = strInitStr & "UID=<DSN_USER>" & Chr(0)
+        strInitStr = strInitStr & "PWD=<DSN_PASSWORD>" & Chr(0)
         ' Try Opening the DSN first... if it already exists then delete it
         uSuccess = SQLConfigDataSource(0&, ODBC_REMOVE_DSN, strDriver, strInitStr)
         If delete Then
@@ -648,12 +648,12 @@ Recurse:
             s = Microsoft.VisualBasic.Left$(s, Microsoft.VisualBasic.Len(s) - 1) : GoTo Recurse
         End If
         strDriver = "Microsoft Access Driver (*.mdb)"
-        strInitStr = strInitStr & "DESCRIPTION=" & strDescription & Chr$(0)
-        strInitStr = strInitStr & "DSN=" & strDSN & Chr$(0)
-        strInitStr = strInitStr & "DBQ=" & strDB & Chr$(0)
-        strInitStr = strInitStr & "systemDB=" & s & "Secured.mdw" & Chr$(0)
-        strInitStr = strInitStr & "UID=<DSN_USER>" & Chr$(0)
-        strInitStr = strInitStr & "PWD=<DSN_PASSWORD>" & Chr$(0)
+        strInitStr = strInitStr & "DESCRIPTION=" & strDescription & Chr(0)
+        strInitStr = strInitStr & "DSN=" & strDSN & Chr(0)
+        strInitStr = strInitStr & "DBQ=" & strDB & Chr(0)
+        strInitStr = strInitStr & "systemDB=" & s & "Secured.mdw" & Chr(0)
+        strInitStr = strInitStr & "UID=<DSN_USER>" & Chr(0)
+        strInitStr = strInitStr & "PWD=<DSN_PASSWORD>" & Chr(0)
         ' Try Opening the DSN first... if it already exists then delete it
         uSuccess = SQLConfigDataSource(0&, ODBC_REMOVE_DSN, strDriver, strInitStr)
         If delete Then

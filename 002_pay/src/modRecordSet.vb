@@ -40,7 +40,6 @@ Module modRecordSet
 	Public StrLocRep As String
 	Public Myname As String
 	Public RptHead As String
-	Public gPersonID As Short
     Public serverPath As String
     Public POSserverPath As String
     Public dltDayEndID As Short
