@@ -4,11 +4,14 @@
 # stand-in (stubs/SqlServer) and its MariaDB.
 #   ./run.sh test      build everything and run the tests (starts and stops the services itself)
 #   ./run.sh 4clock    the clocking manager console
+#   ./run.sh pay       the payroll program (its licence check asks the licence server stand-in, which refuses)
 #   ./run.sh selnedex  the restore tool (a server PC: C:\DALRAZOServer\SqlData, unrar and cmd.exe stand-ins)
 set -u
 ROOT=$(cd "$(dirname "$0")" && pwd)
 DATA=${DATA:-$ROOT/data}
-PORT=${SQLSERVER_PORT:-14330}
+export SQLSERVER_PORT=${SQLSERVER_PORT:-1433}
+PORT=$SQLSERVER_PORT
+export LICENCE_PORT=${LICENCE_PORT:-$((PORT + 2))}
 export LANG=en_US.UTF-8
 mkdir -p "$DATA"
 
@@ -16,13 +19,24 @@ mkdir -p "$DATA"
 dsn() {
   local dir="$HOME/.mono/registry/CurrentUser/software/odbc/odbc.ini/${1,,}"
   mkdir -p "$dir"
-  printf '<values>\n<value name="Server" type="string">127.0.0.1,%s</value>\n<value name="Database" type="string">%s</value>\n<value name="UserName" type="string">sa</value>\n<value name="Password" type="string">sa</value>\n</values>\n' "$PORT" "$2" > "$dir/values.xml"
+  local server=127.0.0.1,$PORT
+  [ "$PORT" = 1433 ] && server=.   # the server on this PC, as the programs expect it
+  printf '<values>\n<value name="Server" type="string">%s</value>\n<value name="Database" type="string">%s</value>\n<value name="UserName" type="string">sa</value>\n<value name="Password" type="string">sa</value>\n</values>\n' "$server" "$2" > "$dir/values.xml"
 }
 
 services() {
   bash "$ROOT/stubs/SqlServer/sqlserver.sh" start "$DATA" || exit 1
-  trap 'bash "$ROOT/stubs/SqlServer/sqlserver.sh" stop "$DATA"' EXIT
+  trap 'bash "$ROOT/stubs/SqlServer/sqlserver.sh" stop "$DATA"; [ -z "${LPID:-}" ] || kill $LPID' EXIT
   schema cyretia "$ROOT/001_4CLOCK/sql/cyretia.sql"
+  schema 4PAY "$ROOT/002_pay/sql/4PAY.sql"
+}
+
+# The licence server stand-in (stubs/LicenseServer, its log in LICENCE_LOG), and the payroll program's setting
+# (pay.exe.config in folder $1) pointed at it.
+licence() {
+  export LICENCE_LOG=$DATA/licence.log
+  mono "$ROOT/stubs/LicenseServer/bin/Debug/LicenseServer.exe" "$LICENCE_PORT" >>"$LICENCE_LOG" 2>&1 & LPID=$!
+  sed -i "s#http://127.0.0.1:[0-9]*/#http://127.0.0.1:$LICENCE_PORT/#" "$1/pay.exe.config"
 }
 
 # A database is made from its schema once, when it is new.
@@ -35,8 +49,10 @@ schema() {
 case "${1:-}" in
   test)
     dotnet build "$ROOT/stubs/SqlServer/SqlServer.vbproj" -v q -nologo || exit 1
+    dotnet build "$ROOT/stubs/LicenseServer/LicenseServer.vbproj" -v q -nologo || exit 1
     dotnet build "$ROOT/tests/Tests.vbproj" -v q -nologo || exit 1
     services
+    licence "$ROOT/tests/bin/Debug"
     cd "$DATA" && timeout 2400 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$ROOT/tests/Tests.vbproj" --no-build
     ;;
   4clock)
@@ -44,6 +60,14 @@ case "${1:-}" in
     dotnet build "$ROOT/001_4CLOCK/src/4CLOCK.vbproj" -v q -nologo || exit 1
     services
     cd "$DATA" && mono "$ROOT/001_4CLOCK/src/bin/Debug/4CLOCK.exe"
+    ;;
+  pay)
+    for p in stubs/SqlServer/SqlServer stubs/LicenseServer/LicenseServer 002_pay/src/pay; do
+      dotnet build "$ROOT/$p.vbproj" -v q -nologo || exit 1
+    done
+    services
+    licence "$ROOT/002_pay/src/bin/Debug"
+    cd "$DATA" && mono "$ROOT/002_pay/src/bin/Debug/pay.exe"
     ;;
   selnedex)
     for p in stubs/SqlServer/SqlServer stubs/cmd/cmd stubs/unrar/unrar 003_selneDex/src/selneDex; do

@@ -13,6 +13,8 @@ Public Class ClockTests
         For Each t In {"Person", "Clock", "Clock1", "ClockSum", "ClockForlogins"}
             Db.Exec("cyretia", "DELETE FROM " & t)
         Next
+        Db.Exec("cyretia", "DELETE FROM Company")
+        Db.Exec("cyretia", "INSERT INTO Company (Company_Name) VALUES ('Acme Clocks')")
         Db.Exec("cyretia", "INSERT INTO Person (PersonID,Person_QuickAccess,Person_FirstName,Person_LastName,Person_Disabled) VALUES (1,'000','Admin','',0),(2,'111','Ann','Lee',0),(3,'222','Bob','Roe',1),(4,'333','Cid','Moe',0)")
         ' As the program starts: the connection, then the console (default forms belong to the UI thread).
         Ui.Run(Sub()
@@ -33,20 +35,41 @@ Public Class ClockTests
                End Sub)
     End Sub
 
-    <Fact>
-    Public Sub StartOpensTheConsole()
-        Using p = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "4CLOCK.exe")) With {.UseShellExecute = False})
-            Dim shown = False
-            For i = 1 To 60
-                Threading.Thread.Sleep(500)
-                Dim x = Process.Start(New ProcessStartInfo("xwininfo", "-root -tree") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-                shown = x.StandardOutput.ReadToEnd().Contains("Manager - 4CLOCK")
-                If shown Then Exit For
-            Next
-            p.Kill()
-            Assert.True(shown)
-        End Using
+    ' Clocks in by code, moves the login back by the given hours, then clocks out for the reason.
+    Private Sub Worked(code As String, hours As Integer, reason As String)
+        Clock(code, Console.Command4)
+        Db.Exec("cyretia", "UPDATE Clock SET Tina_LoginDate=@p0 WHERE PersonID=(SELECT PersonID FROM Person WHERE Person_QuickAccess=@p1)", CStr(Now.AddHours(-hours)), code)
+        Ui.OnForm("frmlogout", Sub(f)
+                                   Dim box = Ui.Find(Of ComboBox)(f, "cmblogout")
+                                   box.SelectedIndex = box.Items.IndexOf(reason)
+                                   Ui.Find(Of Button)(f, "Command5").PerformClick()
+                                   Ui.Find(Of Button)(f, "Command1").PerformClick()
+                               End Sub)
+        Clock(code, Console.Command5)
     End Sub
+
+    ' Picks a name from the staff list, as the manager does before the per-person buttons.
+    Private Sub Pick(name As String)
+        Ui.Run(Sub()
+                   Console.cmdview.PerformClick()
+                   Console.DataList1.SelectedIndex = Console.DataList1.FindStringExact(name)
+                   Ui.Raise(Console.DataList1, "OnClick")
+               End Sub)
+    End Sub
+
+    ' The report that the button shows: its tables' rows by table name, and its texts.
+    Private Function Report(button As Button) As Dictionary(Of String, DataTable)
+        Dim tables As New Dictionary(Of String, DataTable)
+        Ui.OnForm("frmdetail", Sub(f)
+                                   Dim rpt = CType(CType(f, frmdetail).CRViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+                                   For Each t In rpt.Database.Tables
+                                       tables(t.Name) = t.Data
+                                   Next
+                                   CType(f, frmdetail).cmdclose.PerformClick()
+                               End Sub)
+        Ui.Run(Sub() button.PerformClick())
+        Return tables
+    End Function
 
     <Fact>
     Public Sub ViewListShowsEnabledStaffAndAPickSelects()
@@ -103,4 +126,126 @@ Public Class ClockTests
         Assert.StartsWith("02:00:", CStr(h("Tina_HrsWorked1")))
         Assert.StartsWith("2:00:", CStr(Db.Rows("cyretia", "SELECT * FROM ClockSum")(0)("Tina_TotalHrsWorkeds")).TrimStart("0"c))
     End Sub
+
+    <Fact>
+    Public Sub ManualClockingFixesAMissingLogoutAndRefusesWithoutOne()
+        Clock("111", Console.Command4)
+        For Each who In {"Ann", "Cid"}
+            For Each t In {#12/14/2026 08:00:00#, #12/14/2026 16:30:15#}
+                Ui.OnForm("frmdatepicker", Sub(d)
+                                               CType(d, frmdatepicker).DTPicker1.Value = t.Date
+                                               CType(d, frmdatepicker).DTPicker2.Value = t
+                                               CType(d, frmdatepicker).cmdok.PerformClick()
+                                           End Sub)
+            Next
+            Ui.OnForm("frmmaintaindb", Sub(f)
+                                           Ui.Find(Of Button)(f, "cmdin").PerformClick()
+                                           Ui.Find(Of Button)(f, "cmdout").PerformClick()
+                                           Ui.Find(Of Button)(f, "Command5").PerformClick()
+                                           Ui.Find(Of Button)(f, "Command1").PerformClick()
+                                       End Sub)
+            Pick(who)
+            Ui.Run(Sub() Console.cmdmaintaindb.PerformClick())
+        Next
+        Assert.Contains("Updated Successfully", Ui.Messages(1))
+        Assert.Contains("forgot to logout", Ui.Messages(2))
+        Dim h = Db.Rows("cyretia", "SELECT * FROM Clock1")(0)
+        Assert.Equal("2026/12/14 16:30:15", CStr(h("Tina_LogoutDate1")))
+        Assert.Equal("Maintenance", CStr(h("Tina_Reason1")))
+        Assert.Equal("08:30:15", CStr(h("Tina_HrsWorked1")))
+        Assert.False(CBool(Db.Rows("cyretia", "SELECT * FROM Clock")(0)("Tina_LoginCheck")))
+    End Sub
+
+    <Fact>
+    Public Sub StaffStatusReportsWhoIsInAndWhoWentOutForAReason()
+        Clock("111", Console.Command4)
+        Worked("333", 1, "Lunch")
+        Dim reports As New List(Of Dictionary(Of String, DataTable))
+        For Each choice In {"Logged In", "Lunch"}
+            Ui.OnForm("frmshow", Sub(f)
+                                     Dim box = Ui.Find(Of ComboBox)(f, "cmbshow")
+                                     box.SelectedIndex = box.Items.IndexOf(choice)
+                                     reports.Add(Report(Ui.Find(Of Button)(f, "Command5")))
+                                     Ui.Find(Of Button)(f, "Command1").PerformClick()
+                                 End Sub)
+            Ui.Run(Sub() Console.cmdshow.PerformClick())
+        Next
+        Assert.Equal("Ann", CStr(reports(0)("ado").Rows.Cast(Of DataRow).Single()("Name")))
+        Assert.Equal(4, CInt(reports(1)("ado").Rows.Cast(Of DataRow).Single()("PersonID")))
+        Assert.Equal(0, Db.Rows("cyretia", "SELECT * FROM ClockForlogins").Count)
+    End Sub
+
+    <Fact>
+    Public Sub ClockingReportsShowTheSelectedAndAllStaff()
+        Worked("111", 2, "Lunch")
+        Worked("333", 3, "Lunch")
+        Pick("Ann")
+        Dim detail = Report(Console.cmddetail)
+        Dim summary = Report(Console.cmdsel)
+        Dim all = Report(Console.cmdSummaryReport)
+        Dim allDetail = Report(Console.cmdall)
+        Assert.Equal(2, CInt(detail("Clock1").Rows.Cast(Of DataRow).Single()("PersonID")))
+        Assert.StartsWith("2:00:", CStr(summary("ClockSum").Rows(0)("Tina_TotalHrsWorkeds")).TrimStart("0"c))
+        Assert.Equal(2, all("Clocksum").Rows.Count)
+        Assert.Equal(2, allDetail("Person").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ExportAndMonthEndWriteTheHoursThenResetOnlyAfterYes()
+        Worked("111", 2, "Lunch")
+        Dim file = modRecordSet.serverPath & "4CLOCK" & Format(Today, "yyyyMMdd") & ".csv"
+        IO.File.Delete(file)
+        Ui.Run(Sub() Console.cmdexport.PerformClick())
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.Equal(2, lines.Length)
+        Assert.StartsWith("Ann,Lee,", lines(1))
+        Ui.Answers.Enqueue("No")
+        Ui.Run(Sub() Console.cmdmonthend.PerformClick())
+        Assert.Equal(1, Db.Rows("cyretia", "SELECT * FROM Clock1").Count)
+        IO.File.Delete(file)
+        Ui.Answers.Enqueue("Yes")
+        Ui.Run(Sub() Console.cmdmonthend.PerformClick())
+        Assert.True(IO.File.Exists(file))
+        Assert.Equal(0, Db.Rows("cyretia", "SELECT * FROM Clock1").Count)
+        Assert.Equal("0", CStr(Db.Rows("cyretia", "SELECT * FROM ClockSum")(0)("Tina_TotalHrsWorkeds")))
+    End Sub
+
+    <Fact>
+    Public Sub ExitLogsOutThoseStillClockedInOnePerClick()
+        Clock("111", Console.Command4)
+        Clock("333", Console.Command4)
+        Ui.Answers.Enqueue("Yes")
+        Ui.OnForm("frmformaintenaicenew", Sub(f)
+                                              Ui.Find(Of Button)(f, "Command5").PerformClick()
+                                              Ui.Find(Of Button)(f, "Command5").PerformClick()
+                                              Ui.Find(Of Button)(f, "Command1").PerformClick()
+                                          End Sub)
+        Ui.Run(Sub() Console.Command3.PerformClick())
+        Assert.Equal({"Going Home", "Going Home"}, Db.Rows("cyretia", "SELECT * FROM Clock1").Cast(Of DataRow).Select(Function(r) CStr(r("Tina_Reason1"))))
+        Assert.Equal(0, Db.Rows("cyretia", "SELECT * FROM Clock WHERE Tina_LoginCheck=1").Count)
+    End Sub
+End Class
+
+''' <summary>The console as its own program, started the way the user starts it.</summary>
+Public Class ClockStartTests
+    <Fact>
+    Public Sub StartOpensTheConsoleAndExitEndsIt()
+        Db.Exec("cyretia", "DELETE FROM Clock")
+        Using p = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "4CLOCK.exe")) With {.UseShellExecute = False})
+            Dim window = X("search --sync --name ""Manager - 4CLOCK""")
+            Assert.NotEqual("", window)
+            ' Nobody is clocked in, so Exit (Command3 at 304,456) ends the program.
+            X("mousemove --window " & window & " 344 484 click 1")
+            Dim ended = p.WaitForExit(20000)
+            If Not ended Then p.Kill()
+            Assert.True(ended)
+        End Using
+    End Sub
+
+    Private Function X(args As String) As String
+        Dim tool = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim out = tool.StandardOutput.ReadToEnd().Trim()
+        tool.WaitForExit()
+        Return out.Split(ChrW(10)).First()
+    End Function
 End Class

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 
 ''' <summary>Test helper: a database reached straight through the SQL Server stand-in.</summary>
 Public Module Db
-    Public ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQLSERVER_PORT"), "14330")
+    Public ReadOnly Port As String = If(Environment.GetEnvironmentVariable("SQLSERVER_PORT"), "1433")
 
     Public Sub Exec(database As String, sql As String, ParamArray values() As Object)
         Using c As New SqlConnection("Server=127.0.0.1," & Port & ";Database=" & database & ";User ID=sa;Password=sa")

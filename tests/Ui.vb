@@ -8,6 +8,7 @@ Imports System.Threading
 Public Module Ui
     Public ReadOnly Messages As New List(Of String)
     Public ReadOnly Answers As New Queue(Of String)
+    Private ReadOnly Failures As New List(Of String)
     Private ReadOnly Handlers As New List(Of KeyValuePair(Of String, Action(Of Form)))
     Private ReadOnly Seen As New HashSet(Of Form)
     Private Invoker As Control
@@ -24,11 +25,12 @@ Public Module Ui
                                              End Try
                                          End Sub))
         If failure IsNot Nothing Then Throw New Exception("on the UI thread: " & failure.Message, failure)
+        If Failures.Count > 0 Then Throw New Exception("in a dialog: " & String.Join(vbLf, Failures))
     End Sub
 
     ''' <summary>Clears what earlier tests left: messages, answers and dialog handlers.</summary>
     Public Sub Reset()
-        Messages.Clear() : Answers.Clear() : Handlers.Clear()
+        Messages.Clear() : Answers.Clear() : Handlers.Clear() : Failures.Clear()
     End Sub
 
     ''' <summary>Once a form of that name opens, the handler gets it (on the UI thread).</summary>
@@ -54,6 +56,7 @@ Public Module Ui
     End Sub
 
     Private Sub Poll(sender As Object, e As EventArgs)
+        Seen.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible OrElse Seen.Contains(f) Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
@@ -72,7 +75,17 @@ Public Module Ui
                         Seen.Add(f)
                         Handlers.Remove(h)
                         ' Posted, so a dialog that the handler opens doesn't block this timer.
-                        f.BeginInvoke(New MethodInvoker(Sub() h.Value.Invoke(f)))
+                        ' A failing handler closes its form, so the test fails instead of hanging.
+                        f.BeginInvoke(New MethodInvoker(Sub()
+                                                            Try
+                                                                h.Value.Invoke(f)
+                                                                ' Closed by the handler: the same default instance may be shown again.
+                                                                If Not f.Visible Then Seen.Remove(f)
+                                                            Catch ex As Exception
+                                                                Failures.Add(f.Name & ": " & ex.ToString())
+                                                                f.Close()
+                                                            End Try
+                                                        End Sub))
                         Exit For
                     End If
                 Next

@@ -187,7 +187,12 @@ VSE:
         Dim dt As DataTable = ds.Tables.Add(TableName)
         Dim i As Integer
         For i = 0 To rs.Fields.Count - 1
-            dt.Columns.Add(rs.Fields(i).Name, GetType(Object))
+            ' A repeated name (SELECT * over a join) gets a number, as the OleDb adapter names it.
+            Dim name As String = rs.Fields(i).Name, n As Integer = 0
+            Do While dt.Columns.Contains(name)
+                n += 1 : name = rs.Fields(i).Name & n
+            Loop
+            dt.Columns.Add(name, GetType(Object))
         Next
         Do While Not rs.EOF
             Dim row(rs.Fields.Count - 1) As Object

@@ -61,6 +61,7 @@ Module LicenseMgmt
         Dim endpoint As New EndpointAddress(My.Settings.LicenseServiceUrl)
 
         licenseClient = New LicensingServicereference.LicensingClient(binding, endpoint)
+        licenseClient.ClientCredentials.UserName.UserName = Environment.UserName ' the Windows user, named as Mono needs it
 
         If (endpoint.ToString.ToLower.Contains("dev")) Then
             MsgBox("Development Environment!")

@@ -786,11 +786,26 @@ FileLoadErr: FileClose(CInt(iFile))
     End Sub
     Public Function RsToDataSet(ByVal rs As ADODB.Recordset) As DataSet
         Dim saveDataSet As DataSet
-        Dim oledbDataAdapter1 As System.Data.OleDb.OleDbDataAdapter
-        saveDataSet = New DataSet
-        oledbDataAdapter1 = New System.Data.OleDb.OleDbDataAdapter
-        oledbDataAdapter1.Fill(saveDataSet, CType(rs, Object), "Table1")
+        saveDataSet = RsToDataTable(rs, "Table1").DataSet
         RsToDataSet = saveDataSet
+    End Function
+    'Fills a DataSet's table from the rows left in the recordset (OleDb cannot read ADO recordsets here).
+    Public Function RsToDataTable(ByVal rs As ADODB.Recordset, Optional ByVal TableName As String = "temp") As DataTable
+        Dim ds As New DataSet
+        Dim dt As DataTable = ds.Tables.Add(TableName)
+        Dim i As Integer
+        For i = 0 To rs.Fields.Count - 1
+            dt.Columns.Add(rs.Fields(i).Name, GetType(Object))
+        Next
+        Do While Not rs.EOF
+            Dim row(rs.Fields.Count - 1) As Object
+            For i = 0 To rs.Fields.Count - 1
+                row(i) = rs.Fields(i).Value
+            Next
+            dt.Rows.Add(row)
+            rs.MoveNext()
+        Loop
+        RsToDataTable = dt
     End Function
 
     Public Function GetConnectionStatus(Optional ByVal ShowMessage As Boolean = True)

@@ -85,7 +85,7 @@ Friend Class frmCompanyLogin
         da = New OleDb.OleDbDataAdapter
         ds = New DataSet
         ' Rows are copied into the DataTable, so the recordset can be released before binding.
-        da.Fill(ds, gRS, "CompanyList")
+        ds = RsToDataTable(gRS, "CompanyList").DataSet
 
         'UPGRADE_NOTE: Object gRS may not be destroyed until it is garbage collected. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"'
         gRS.ActiveConnection = Nothing
@@ -113,6 +113,10 @@ Friend Class frmCompanyLogin
                 Dim CurrCellID As Integer = gvCompanyList.Rows.Item(currentrow).Cells(0).Value
                 If CurrCellID > 0 Then
                     CompanyID = CurrCellID
+                    Load_CompanyData()
+                    ' No user login: the menus open to the permissions (SecurityBit) of the company's users.
+                    Dim rsUser As Recordset = getRSP("SELECT SecurityBit FROM UserPasswords WHERE Disabled = 0 AND CompanyID = ?", CompanyID)
+                    Do While Not rsUser.EOF : frmLogin1.gBit = frmLogin1.gBit Or Val(rsUser.Fields("SecurityBit").Value & "") : rsUser.MoveNext() : Loop
                     frmLogin1.ShowDialog()
                 Else
                     MsgBox("Please Select Company Name !", MsgBoxStyle.Information, "Select Company Name")

@@ -160,7 +160,7 @@ EventExitSub:
         datSetData = New DataSet
 
         'Fill the dapater
-        adpAdapter.Fill(datSetData, rsMaster, "PersonList")
+        datSetData = RsToDataTable(rsMaster, "PersonList").DataSet
 
         ' The rows are already copied into the DataSet, so the recordset is detached and released;
         ' the grid binds to the DataTable only.

@@ -87,7 +87,7 @@ Friend Class frmmaintainLreason
         rs = getRS("SELECT * FROM LogoutReason", False)
         prs = New OleDbDataAdapter
         ds = New DataSet
-        prs.Fill(ds, rs, "LogoutReason")
+        ds = RsToDataTable(rs, "LogoutReason").DataSet
         ' The adapter has already copied the rows into the DataTable, so the recordset is released
         ' and the grid holds no connection.
         rs.ActiveConnection = Nothing

@@ -95,11 +95,6 @@ Namespace ADODB
                 Return If(Db IsNot Nothing AndAlso Db.State = ConnectionState.Open, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
             End Get
         End Property
-        Public ReadOnly Property DefaultDatabase As String
-            Get
-                Return If(Db Is Nothing, "", Db.Database)
-            End Get
-        End Property
         ' Provider-specific properties are kept as set.
         Public ReadOnly Property Properties(Name As String) As [Property]
             Get
@@ -641,24 +636,10 @@ Namespace ADODB
     End Class
 
     Public Class Parameters
-        Implements IEnumerable
         Friend ReadOnly L As New List(Of Parameter)
         Public Sub Append(Object_ As Object)
             L.Add(DirectCast(Object_, Parameter))
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return L.Count
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(Index As Object) As Parameter
-            Get
-                Return If(TypeOf Index Is String, L.Find(Function(p) String.Equals(p.Name, CStr(Index), StringComparison.OrdinalIgnoreCase)), L(CInt(Index)))
-            End Get
-        End Property
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return L.GetEnumerator()
-        End Function
     End Class
 
     Public Class Parameter

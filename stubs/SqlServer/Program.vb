@@ -1,5 +1,6 @@
 ' Stands in for Microsoft SQL Server, the server that the programs reach through System.Data.SqlClient and ADO:
-' a TDS 7.4 server on 127.0.0.1 that runs each T-SQL statement on MariaDB (translation: TSql.vb).
+' a TDS 7.4 server on 127.0.0.1 that runs each T-SQL statement on MariaDB (translation: TSql.vb), with SQL Server
+' Browser on UDP 127.0.0.1:1434 (while no other server holds it) so that named instances (.\SQLEXPRESS2012) reach it.
 '   mono SqlServer.exe [--port N] [--mariadb N]            serve (ports also from App.config: Port, MariaDbPort)
 '   mono SqlServer.exe [--mariadb N] --apply <db> <file>   run a T-SQL script's GO-separated batches, creating <db>
 Imports System.Configuration
@@ -48,6 +49,12 @@ Module Program
         End Try
         Dim l As New TcpListener(IPAddress.Loopback, port)
         l.Start()
+        Try ' SQL Server Browser on UDP 1434 (SqlClient's fixed port), if no other server holds it: every named instance is this one
+            Dim u As New UdpClient(AddressFamily.InterNetwork) With {.ExclusiveAddressUse = True}
+            u.Client.Bind(New IPEndPoint(IPAddress.Loopback, 1434))
+            Call New Thread(Sub() Browser(u, port)) With {.IsBackground = True}.Start()
+        Catch ex As SocketException
+        End Try
         Console.WriteLine("SQL Server stand-in on 127.0.0.1:" & port & " over MariaDB on 127.0.0.1:" & MariaPort)
         Do
             Dim c = l.AcceptTcpClient()
@@ -55,6 +62,16 @@ Module Program
             t.Start()
         Loop
     End Function
+
+    ' answers CLNT_UCAST_INST (4, instance name, 0) with SVR_RESP (5, length, the instance's text with this server's TCP port)
+    Sub Browser(u As UdpClient, port As Integer)
+        Do
+            Dim from As New IPEndPoint(IPAddress.Any, 0), b = u.Receive(from)
+            If b.Length < 2 OrElse b(0) <> 4 Then Continue Do
+            Dim r = Encoding.ASCII.GetBytes("ServerName;localhost;InstanceName;" & Encoding.ASCII.GetString(b, 1, b.Length - 1).TrimEnd(ChrW(0)) & ";IsClustered;No;Version;11.0.2100.60;tcp;" & port & ";;")
+            u.Send({CByte(5), CByte(r.Length And 255), CByte(r.Length >> 8)}.Concat(r).ToArray(), r.Length + 3, from)
+        Loop
+    End Sub
 End Module
 
 Class SqlErr

@@ -216,7 +216,7 @@ Partial Class Session
             End If
             If StartKw.Contains(w0) Then
                 Dim has = Function(k As String) seen.Any(Function(n) IsW(n, k))
-                Dim cont As Boolean
+                Dim cont = False
                 Select Case w0
                     Case "SELECT" : cont = {"UNION", "ALL", "EXCEPT", "INTERSECT", "AS"}.Contains(prev) OrElse u0 = "WITH" OrElse (u0 = "INSERT" AndAlso Not has("SELECT") AndAlso Not has("VALUES"))
                     Case "SET" : cont = (u0 = "UPDATE" AndAlso Not has("SET")) OrElse u0 = "ALTER"
@@ -256,6 +256,13 @@ Partial Class Session
         Return If(n Is Nothing, "", n.T)
     End Function
 
+    Function Value(n As N) As String ' a name or text, or the value of a variable or parameter
+        If n Is Nothing OrElse n.K <> "w"c OrElse Not n.T.StartsWith("@") Then Return Name(n)
+        Using c = Cmd("SELECT " & n.T)
+            Return Convert.ToString(c.ExecuteScalar())
+        End Using
+    End Function
+
     Shared Function Qn(s As String) As String
         Return "`" & s.Replace("`", "``") & "`"
     End Function
@@ -267,14 +274,14 @@ Partial Class Session
             Case "USE" : UseDb(Name(at(1)))
             Case "CREATE", "DROP", "ALTER", "BACKUP", "RESTORE"
                 If u1 <> "DATABASE" Then Sql(l) : Return
-                Dim dbn = Name(at(If(U(l, 2) = "IF", 4, 2)))
+                Dim dbn = Value(at(If(U(l, 2) = "IF", 4, 2)))
                 Select Case u0
                     Case "CREATE"
                         Exec("CREATE DATABASE " & Qn(dbn)) : Exec("REPLACE INTO master.mssql_dbs VALUES ('" & dbn.Replace("'", "''") & "')")
                     Case "DROP"
                         Exec("DROP DATABASE " & If(U(l, 2) = "IF", "IF EXISTS ", "") & Qn(dbn)) : Exec("DELETE FROM master.mssql_dbs WHERE name = '" & dbn.Replace("'", "''") & "'")
                     Case "BACKUP", "RESTORE"
-                        Dim path = l.First(Function(n) n.K = "s"c).T
+                        Dim path = Value(at(l.FindIndex(Function(n) IsW(n, "DISK")) + 2))
                         If u0 = "BACKUP" Then
                             Using f As New FileStream(path, FileMode.Create)
                                 Tool("mariadb-dump", "--single-transaction --skip-comments " & Qn(dbn).Replace("`", """"), Nothing, f)
@@ -752,7 +759,7 @@ Partial Class Session
                     Dim acc = terms(0), at = ColType(acc)
                     For Each t In terms.Skip(1)
                         Dim tt = ColType(t)
-                        If (at = "s" AndAlso tt <> "n" AndAlso tt <> "d") OrElse (at = "" AndAlso tt = "s") Then
+                        If (at = "s" AndAlso tt <> "n" AndAlso tt <> "m" AndAlso tt <> "d") OrElse (at = "" AndAlso tt = "s") Then
                             acc = Lex("CONCAT(" & E(acc) & ", " & E(t) & ")") : at = "s"
                         ElseIf at = "d" AndAlso tt = "n" Then
                             acc = Lex("DATE_ADD(" & E(acc) & ", INTERVAL (" & E(t) & ") DAY)")
@@ -792,17 +799,21 @@ Partial Class Session
         Return o.GetRange(k, e0 - k + 1)
     End Function
 
-    ' a text literal in a place that takes a date (or bit), as SQL Server converts it
+    ' a text literal in a place that takes a date, bit or number, as SQL Server converts it ($ and 1,000 only to money)
     Shared Function Lit(n As N, t As String) As N
         If n.K <> "s"c Then Return n
-        Dim d As DateTime
+        Dim d As DateTime, m As Decimal
+        If (t = "m" OrElse t = "n") AndAlso Decimal.TryParse(RegularExpressions.Regex.Replace(n.T, "\p{Sc}", ""), NumberStyles.Number, CultureInfo.InvariantCulture, m) Then
+            If t = "m" Then Return New N("n"c, m.ToString(CultureInfo.InvariantCulture))
+            If Not Double.TryParse(n.T, NumberStyles.Float, CultureInfo.InvariantCulture, 0.0) Then Throw New SqlErr(8114, "Error converting data type varchar to numeric.")
+        End If
         If t = "d" AndAlso n.T.Trim() = "" Then Return New N("s"c, "1900-01-01")
         If t = "d" AndAlso DateTime.TryParse(n.T, US, DateTimeStyles.AllowWhiteSpaces, d) Then Return New N("s"c, d.ToString(If(d.TimeOfDay = TimeSpan.Zero, "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss.fff")))
         If t = "b" AndAlso (n.T.Equals("true", StringComparison.OrdinalIgnoreCase) OrElse n.T.Equals("false", StringComparison.OrdinalIgnoreCase)) Then Return New N("n"c, If(n.T.Length = 4, "1", "0"))
         Return n
     End Function
 
-    ' the type of an operand: s text, d date, b bit, n number, "" unknown
+    ' the type of an operand: s text, d date, b bit, m money, n other number, "" unknown
     Function ColType(t As List(Of N)) As String
         If t.Count = 0 Then Return ""
         If t.Count = 1 AndAlso t(0).K = "s"c Then Return "s"
@@ -847,7 +858,7 @@ Partial Class Session
         Using c As New MySqlCommand("SELECT TABLE_NAME, COLUMN_NAME, DATA_TYPE, COLUMN_TYPE, EXTRA FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() ORDER BY TABLE_NAME, ORDINAL_POSITION", db), r = c.ExecuteReader()
             While r.Read()
                 Dim dt = r.GetString(2).ToLowerInvariant()
-                Dim k = If(r.GetString(3).ToLowerInvariant() = "tinyint(1)", "b", If("char varchar text tinytext mediumtext longtext enum set".Split(" "c).Contains(dt), "s", If(dt = "date" OrElse dt = "datetime" OrElse dt = "timestamp", "d", "n")))
+                Dim k = If(r.GetString(3).ToLowerInvariant() = "tinyint(1)", "b", If("char varchar text tinytext mediumtext longtext enum set".Split(" "c).Contains(dt), "s", If(dt = "date" OrElse dt = "datetime" OrElse dt = "timestamp", "d", If({"decimal(19,4)", "decimal(10,4)"}.Contains(r.GetString(3)), "m", "n"))))
                 m(r.GetString(0) & "." & r.GetString(1)) = k
                 If Not m.ContainsKey(r.GetString(1)) Then m(r.GetString(1)) = k
                 If r.GetString(4).Contains("auto_increment") Then m(r.GetString(0) & ".#id") = r.GetString(1)

@@ -1,0 +1,98 @@
+Imports pay
+
+''' <summary>The payroll program's start (P1) and its Help menu (P30), on the stand-ins.</summary>
+Public Class PayStartTests
+    Implements IDisposable
+
+    Public Sub New()
+        Ui.Reset()
+        Payroll.Reset()
+        ' A trial install on its server: the server's POS row, no voucher.
+        Db.Exec("4PAY", "DELETE FROM POS")
+        Db.Exec("4PAY", "INSERT INTO POS (POS_Name, POS_IPAddress) VALUES ('Server', 'localhost')")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Payroll.Close()
+    End Sub
+
+    ''' <summary>What the licence server stand-in refused since the test began (its log, LICENCE_LOG).</summary>
+    Private ReadOnly LogStart As Long = New IO.FileInfo(Payroll.LicenceLog).Length
+    Private Function Refused() As String
+        Using f As New IO.FileStream(Payroll.LicenceLog, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
+            f.Seek(LogStart, IO.SeekOrigin.Begin)
+            Return New IO.StreamReader(f).ReadToEnd()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub StartShowsTheSplashWhoseLicenceCheckTheServerRefusesAndTheProgramEnds()
+        Using p = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "pay.exe")) With {.UseShellExecute = False})
+            Dim splash = X("search --sync --onlyvisible --name ""^About 4PAY$""")
+            ' The check's message box (titled with the program's name) once the licence server refused.
+            Dim message = X("search --sync --onlyvisible --name ""^pay$""")
+            Dim answer = Refused()
+            X("key Return")
+            ' Past the message the check fails on its trial expiry (LicenseMgmt's encryptObj is never made): the program ends.
+            Dim ended = p.WaitForExit(20000)
+            If Not ended Then p.Kill()
+            Assert.NotEqual("", splash)
+            Assert.NotEqual("", message)
+            Assert.Contains("GetUTCDate: refused", answer)
+            Assert.True(ended)
+            Assert.Equal("", X("search --onlyvisible --name ""^Select a Company$"""))
+        End Using
+    End Sub
+
+    Private Function X(args As String) As String
+        Dim tool = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim out = tool.StandardOutput.ReadToEnd().Trim()
+        tool.WaitForExit()
+        Return out.Split(ChrW(10)).First()
+    End Function
+
+    <Fact>
+    Public Sub CompanySearchFindsTheCompaniesAndLoginOpensTheMainFormWithMenusByPermission()
+        Payroll.AddCompany(2, "Acme Retail", 32 + 8)
+        Payroll.AddCompany(3, "Zenith Foods")
+        Payroll.Open("retail")
+        Assert.Equal({"Acme Payroll", "Acme Retail"}, Payroll.Search("acme "))
+        Dim enabled As New List(Of String)
+        Ui.Run(Sub()
+                   For Each m As MenuItem In Main.Menu.MenuItems
+                       If m.Enabled Then enabled.Add(m.Text.Replace("&", ""))
+                   Next
+               End Sub)
+        ' Help (32) and Utilities (8): the permissions of Acme Retail's user.
+        Assert.Equal({"Utilities", "Help"}, enabled)
+        Assert.Equal("Acme Retail", Main.lblCompany.Text)
+        Assert.Equal("Currently processing: January", Main.LblMonth.Text)
+    End Sub
+
+    <Fact>
+    Public Sub HelpAboutOpensTheAboutBoxWithoutTheLicenceCheck()
+        Payroll.Open()
+        Dim about As Form = Payroll.Opens("Help", "About 4PAY")
+        Dim version = ""
+        Ui.Run(Sub()
+                   version = Ui.Find(Of Label)(about, "LblApplicationVersionText").Text
+                   about.Close()
+               End Sub)
+        Assert.Equal("About 4PAY", about.Text)
+        Assert.Equal("Application Version: 1.0.0", version)
+        Assert.Equal("", Refused())
+    End Sub
+
+    <Fact>
+    Public Sub HelpVerifyLicenseRunsTheCheckAndTheLicenceServerRefuses()
+        Payroll.Open()
+        Try
+            Payroll.Click("Help", "Verify License")
+        Catch ex As Exception
+            ' The check goes on past the refusal to its trial expiry message, which fails (LicenseMgmt's encryptObj is never made).
+        End Try
+        Assert.Contains("GetUTCDate: refused", Refused())
+        Assert.Contains("There occured some error while establishing 4Pay license cloud, please contact with 4Pay support!", Ui.Messages)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("successfully verified"))
+    End Sub
+End Class
