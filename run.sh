@@ -50,6 +50,7 @@ case "${1:-}" in
   test)
     dotnet build "$ROOT/stubs/SqlServer/SqlServer.vbproj" -v q -nologo || exit 1
     dotnet build "$ROOT/stubs/LicenseServer/LicenseServer.vbproj" -v q -nologo || exit 1
+    dotnet build "$ROOT/stubs/SmtpServer/SmtpServer.vbproj" -v q -nologo || exit 1
     dotnet build "$ROOT/tests/Tests.vbproj" -v q -nologo || exit 1
     services
     licence "$ROOT/tests/bin/Debug"
@@ -62,12 +63,16 @@ case "${1:-}" in
     cd "$DATA" && mono "$ROOT/001_4CLOCK/src/bin/Debug/4CLOCK.exe"
     ;;
   pay)
-    for p in stubs/SqlServer/SqlServer stubs/LicenseServer/LicenseServer 002_pay/src/pay; do
+    for p in stubs/SqlServer/SqlServer stubs/LicenseServer/LicenseServer stubs/cmd/cmd stubs/unrar/unrar stubs/4Paybackup/4Paybackup 002_pay/src/pay; do
       dotnet build "$ROOT/$p.vbproj" -v q -nologo || exit 1
     done
     services
     licence "$ROOT/002_pay/src/bin/Debug"
-    cd "$DATA" && mono "$ROOT/002_pay/src/bin/Debug/pay.exe"
+    # Backup DB and Restore DB: the backup program, unrar and the server's folder, as the code names them; cmd.exe on PATH.
+    mkdir -p "$DATA/C:\\4PAYServer\\SqlData" && cp "$ROOT/stubs/4Paybackup/bin/Debug/4Paybackup.exe" "$DATA/c:\\4Pay\\4Paybackup.exe" && cp "$ROOT/stubs/unrar/bin/Debug/unrar.exe" "$DATA/C:\\4PAY\\unrar.exe"
+    # Letter templates in the program's server folder (as named before and after AuditTrack upper-cases it).
+    for f in "$ROOT"/002_pay/templates/*.txt; do for d in 'c:\4PayServer\' 'C:\4PAYSERVER\'; do cp "$f" "$DATA/$d${f##*/}"; done; done
+    cd "$DATA" && PATH="$ROOT/stubs/cmd/bin/Debug:$PATH" mono "$ROOT/002_pay/src/bin/Debug/pay.exe"
     ;;
   selnedex)
     for p in stubs/SqlServer/SqlServer stubs/cmd/cmd stubs/unrar/unrar 003_selneDex/src/selneDex; do

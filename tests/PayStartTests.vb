@@ -27,12 +27,13 @@ Public Class PayStartTests
 
     <Fact>
     Public Sub StartShowsTheSplashWhoseLicenceCheckTheServerRefusesAndTheProgramEnds()
+        Dim before = X("search --onlyvisible --name .")
         Using p = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "pay.exe")) With {.UseShellExecute = False})
-            Dim splash = X("search --sync --onlyvisible --name ""^About 4PAY$""")
+            Dim splash = NewWindow("About 4PAY", before)
             ' The check's message box (titled with the program's name) once the licence server refused.
-            Dim message = X("search --sync --onlyvisible --name ""^pay$""")
+            Dim message = NewWindow("pay", before)
             Dim answer = Refused()
-            X("key Return")
+            X("windowfocus --sync " & message & " key Return")
             ' Past the message the check fails on its trial expiry (LicenseMgmt's encryptObj is never made): the program ends.
             Dim ended = p.WaitForExit(20000)
             If Not ended Then p.Kill()
@@ -40,15 +41,25 @@ Public Class PayStartTests
             Assert.NotEqual("", message)
             Assert.Contains("GetUTCDate: refused", answer)
             Assert.True(ended)
-            Assert.Equal("", X("search --onlyvisible --name ""^Select a Company$"""))
+            Assert.Equal("", NewWindow("Select a Company", before, 1))
         End Using
     End Sub
+
+    ''' <summary>A visible window of that name (its xdotool id) that was not among those before; waits for it.</summary>
+    Private Function NewWindow(name As String, before As String, Optional tries As Integer = 60) As String
+        For i = 1 To tries
+            Dim id = X("search --onlyvisible --name ""^" & name & "$""").Split(ChrW(10)).FirstOrDefault(Function(w) w <> "" AndAlso Not before.Split(ChrW(10)).Contains(w))
+            If id IsNot Nothing Then Return id
+            Threading.Thread.Sleep(500)
+        Next
+        Return ""
+    End Function
 
     Private Function X(args As String) As String
         Dim tool = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim out = tool.StandardOutput.ReadToEnd().Trim()
         tool.WaitForExit()
-        Return out.Split(ChrW(10)).First()
+        Return out
     End Function
 
     <Fact>

@@ -101,12 +101,17 @@ Friend Module Payroll
     End Function
 
     ''' <summary>
-    ''' Closes the main form and the company login. The main form's own close (log off, backup
-    ''' offer, then Application.Exit) would end the test's UI thread, so its close handlers are left out.
+    ''' Closes what the test left open (dialogs, newest first), the main form and the company login. The
+    ''' main form's own close (log off, backup offer, then Application.Exit) would end the test's UI
+    ''' thread, so its close handlers are left out.
     ''' </summary>
     Public Sub Close()
-        If Main Is Nothing Then Return
+        If Login Is Nothing Then Return
         Ui.Run(Sub()
+                   For Each f In Application.OpenForms.Cast(Of Form).Reverse().ToList()
+                       If f IsNot Main AndAlso f IsNot Login Then f.Dispose()
+                   Next
+                   If Main Is Nothing Then Return
                    For Each h In {"frmLogin1_FormClosing", "frmLogin1_FormClosed"}
                        Dim m = GetType(frmLogin1).GetMethod(h, BindingFlags.NonPublic Or BindingFlags.Instance)
                        Dim ev = GetType(Form).GetEvent(h.Substring(10))
@@ -115,7 +120,10 @@ Friend Module Payroll
                    Main.Close()
                    Main.Dispose()
                End Sub)
-        Ui.Run(Sub() If Not Login.IsDisposed Then Login.Close())
+        Ui.Run(Sub()
+                   If Not Login.IsDisposed Then Login.Close()
+                   Login.Dispose()
+               End Sub)
         Main = Nothing : Login = Nothing
     End Sub
 

@@ -91,11 +91,11 @@ CREATE TABLE PersonEarnDeduct (PersonID int, CodeID int, AddSubID int, CompanyEa
 GO
 CREATE TABLE PersonAdd (PersonAddID int IDENTITY(1,1) PRIMARY KEY, PersonAdd_PersonID int, PersonAdd_AdditionID int,
   PersonAdd_AdditionCode nvarchar(10), PersonAdd_AdditionName nvarchar(50), PersonAdd_Amount money, Naration nvarchar(255),
-  PercAmountID int NOT NULL DEFAULT 2, Percentage float, BasedOnID int)
+  PercAmountID int NOT NULL DEFAULT 2, Percentage float DEFAULT 0, BasedOnID int)
 GO
 CREATE TABLE PersonSub (PersonSubID int IDENTITY(1,1) PRIMARY KEY, PersonSub_PersonID int, PersonSub_SubtractionID int,
   PersonSub_SubtractionCode nvarchar(10), PersonSub_SubtractionName nvarchar(50), PersonSub_Amount money, Naration nvarchar(255),
-  PercAmountID int NOT NULL DEFAULT 2, Percentage float, BasedOnID int)
+  PercAmountID int NOT NULL DEFAULT 2, Percentage float DEFAULT 0, BasedOnID int)
 GO
 CREATE TABLE Wages (WageID int IDENTITY(1,1) PRIMARY KEY, Wage_PersonID int, Wage_PayPeriod nvarchar(50), Wage_PayPeriodNumber int,
   [Interval] int, Start_Date nvarchar(30), End_Date nvarchar(30), PayDate datetime, WageType nvarchar(20),
@@ -108,11 +108,11 @@ CREATE TABLE Wages (WageID int IDENTITY(1,1) PRIMARY KEY, Wage_PersonID int, Wag
 GO
 CREATE TABLE WageAdd (WageAddID int IDENTITY(1,1) PRIMARY KEY, WageAdd_WageID int, WageAdd_PersonID int, WageAdd_AdditionID int,
   WageAdd_AdditionCode nvarchar(10), WageAdd_AdditionName nvarchar(50), WageAdd_Amount money, Naration nvarchar(255),
-  PercAmountID int NOT NULL DEFAULT 2, Percentage float, BasedOnID int)
+  PercAmountID int NOT NULL DEFAULT 2, Percentage float DEFAULT 0, BasedOnID int)
 GO
 CREATE TABLE WageSub (WageSubID int IDENTITY(1,1) PRIMARY KEY, WageSub_WageID int, WageSub_PersonID int, WageSub_SubtractionID int,
   WageSub_SubtractionCode nvarchar(10), WageSub_SubtractionName nvarchar(50), WageSub_Amount money, Naration nvarchar(255),
-  PercAmountID int NOT NULL DEFAULT 2, Percentage float, BasedOnID int)
+  PercAmountID int NOT NULL DEFAULT 2, Percentage float DEFAULT 0, BasedOnID int)
 GO
 CREATE TABLE AllAdd (AddID int IDENTITY(1,1) PRIMARY KEY, Add_WageID int, Add_AddCode nvarchar(10), Add_AddName nvarchar(50),
   Add_AddAmount money, Wage_PeriodNumber int)

@@ -186,7 +186,7 @@ Public Class FrmRestoreProgress
 
             DeleteBrokenDatabaseReferences()
 
-            RestoreDataBaseLodge("4PAY", "4PAY", "C:\4PAYServer\SqlData\RestoreBackup\")
+            RestoreDataBaseLodge("4PAY", "4PAY", "C:\4PAYServer\SqlData\RestoreBackup")
 
             WriteLog("Processing completed, a progress log has been saved at directory[" + logFilePath + "]")
             Try

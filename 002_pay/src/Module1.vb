@@ -549,6 +549,7 @@ Module Module1
             strEmail = "Email: " & IIf(IsDBNull(Settlement.Fields("Company_Email").Value), "", Settlement.Fields("Company_Email").Value)
             strFax = "Fax: " & IIf(IsDBNull(Settlement.Fields("Company_Fax").Value), "", Settlement.Fields("Company_Fax").Value)
             CType(crv1.ReportDefinition.Sections("Section1").ReportObjects("txttelEmail"), TextObject).Text = strPhone & "/ " & strFax & "/ " & strEmail
+            rsAggNotes.MoveFirst() ' the letter from its first line, not from the last one added
             crv1.Database.Tables(0).SetDataSource(RsToDataSet(rsAggNotes).Tables(0))
             frmdetail.CRViewer1.ReportSource = crv1
             frmdetail.mReport = crv1
@@ -604,6 +605,7 @@ Module Module1
             strFax = "Fax: " & IIf(IsDBNull(Settlement.Fields("Company_Fax").Value), "", Settlement.Fields("Company_Fax").Value)
             CType(crv1.ReportDefinition.Sections("Section1").ReportObjects("txttelEmail"), TextObject).Text = strPhone & "/ " & strFax & "/ " & strEmail
 
+            rsAggNotes.MoveFirst() ' the letter from its first line, not from the last one added
             crv1.Database.Tables(0).SetDataSource(RsToDataSet(rsAggNotes).Tables(0))
             frmdetail.CRViewer1.ReportSource = crv1
             frmdetail.mReport = crv1
@@ -626,10 +628,10 @@ Module Module1
         Dim s As String
         intFileNo = FreeFile()
         FileOpen(intFileNo, strPath, OpenMode.Binary, OpenAccess.Read)  ' Load new file
-        FileLength = LOF(intFileNo)
+        FileLength = FileLen(strPath) ' LOF gives 0 under Mono
         If Not (FileLength = 0) Then
             s = New [String](" "c, FileLength) ' Reserve length
-            FileGet(intFileNo, s, 1, False)    ' Read file into string s
+            FileClose(intFileNo) : s = IO.File.ReadAllText(strPath) ' Read file into string s (FileGet reads nothing under Mono)
             asLines = Split(s, vbCrLf) ' Break file into lines
         End If
         FileClose(intFileNo) : Return ""
@@ -770,6 +772,7 @@ FileLoadErr: FileClose(CInt(iFile))
             strEmail = "Email: " & IIf(IsDBNull(Settlement.Fields("Company_Email").Value), "", Settlement.Fields("Company_Email").Value)
             strFax = "Fax: " & IIf(IsDBNull(Settlement.Fields("Company_Fax").Value), "", Settlement.Fields("Company_Fax").Value)
             CType(crv1.ReportDefinition.Sections("Section1").ReportObjects("txttelEmail"), TextObject).Text = strPhone & "/ " & strFax & "/ " & strEmail
+            rsAggNotes.MoveFirst() ' the letter from its first line, not from the last one added
             crv1.Database.Tables(0).SetDataSource(RsToDataSet(rsAggNotes).Tables(0))
             frmdetail.CRViewer1.ReportSource = crv1
             frmdetail.mReport = crv1

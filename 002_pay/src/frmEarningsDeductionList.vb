@@ -21,6 +21,7 @@ Friend Class frmEarningsDeductionList
     Private cmdExit As New Button With {.DialogResult = DialogResult.Cancel}
 
     Public Sub New()
+        Name = "frmEarningsDeductionList"
         ClientSize = New Size(420, 380)
         FormBorderStyle = FormBorderStyle.FixedDialog
         StartPosition = FormStartPosition.CenterScreen

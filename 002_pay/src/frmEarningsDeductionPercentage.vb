@@ -137,7 +137,7 @@ Friend Partial Class frmEarningsDeductionPercentage
 
         frmLogin1.Activate()
         frmLogin1.Focus()
-        Dispose()
+        Close() ' FormClosed disposes it (disposing inside ShowDialog leaves Mono's other forms disabled)
 
     End Sub
 

@@ -223,8 +223,9 @@ Friend Class frmEarningsDeductionsAmount
         frmLogin1.Activate()
         frmLogin1.Focus()
 
-        ' Disposing ends this instance. The next DefInstance access builds a fresh form.
-        Me.Dispose()
+        ' Closing ends the dialog (under Mono, disposing it inside its own ShowDialog leaves the other
+        ' forms disabled); FormClosed then disposes it, so the next access builds a fresh form.
+        Me.Close()
 	End Sub
 	
 	Private Sub DisplayForEditing()

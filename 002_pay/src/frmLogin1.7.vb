@@ -92,6 +92,7 @@ Partial Friend Class frmLogin1
 
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
         focusMdi()
+        openPricingConnection() ' the clock data (getRS1), as the other clock reports open it
         frmClockingReport.ShowDialog(Me)
         focusMdi()
     End Sub

@@ -265,6 +265,7 @@ EventExitSub:
             With frmEmployDet
                 .blnAdd = False
                 .Load_EDetails((lIDc))
+                .ShowDialog(frmLogin1)
             End With
         ElseIf CallInt = 2 Then
             With frmWages

@@ -15,6 +15,7 @@ Module Backup
         Dim dbs = If(args.Length > 0, args, {CStr(dsn.GetValue("Database"))})
         Dim s As New SqlConnectionStringBuilder With {.DataSource = CStr(dsn.GetValue("Server")), .UserID = CStr(dsn.GetValue("UserName")), .Password = CStr(dsn.GetValue("Password")), .InitialCatalog = "master", .Pooling = False}
         Dim rar = dbs(0) & Date.Now.ToString("_yyyyMMdd_HHmmss") & ".rar"
+        File.Delete(rar) ' a second backup within the same second replaces the first
         Using con As New SqlConnection(s.ConnectionString), zip = ZipFile.Open(rar, ZipArchiveMode.Create)
             con.Open()
             Dim cmd As New SqlCommand("EXECUTE master.dbo.xp_instance_regread N'HKEY_LOCAL_MACHINE', N'SOFTWARE\Microsoft\MSSQLServer\MSSQLServer', N'BackupDirectory'", con)

@@ -43,7 +43,7 @@ Partial Class Session
     End Function
 
     Shared Function Cs(Optional d As String = "") As String
-        Return "Server=127.0.0.1;Port=" & MariaPort & ";User ID=root;Password=;Database=" & d & ";SslMode=None;AllowUserVariables=true;ConvertZeroDateTime=true;GuidFormat=None;Pooling=false;DefaultCommandTimeout=0;IgnoreCommandTransaction=true;CharacterSet=utf8mb4"
+        Return "Server=127.0.0.1;Port=" & MariaPort & ";User ID=root;Password=;Database=" & d & ";SslMode=None;AllowUserVariables=true;ConvertZeroDateTime=true;GuidFormat=None;Pooling=false;DefaultCommandTimeout=0;IgnoreCommandTransaction=true;CharacterSet=utf8mb4;NoBackslashEscapes=true"
     End Function
 
     Sub Open(dbn As String)
