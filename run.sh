@@ -2,7 +2,8 @@
 # Builds, tests and starts the programs. Everything runs from one data folder (data/), where the
 # programs' Windows paths (c:\cyretiaServer\...) are plain file names, beside the SQL Server
 # stand-in (stubs/SqlServer) and its MariaDB.
-#   ./run.sh test      build everything and run the tests (starts and stops the services itself)
+#   ./run.sh test      build everything and run the tests (starts and stops the services itself; more
+#                      arguments go to dotnet test, e.g. --filter PayEmployeeTests)
 #   ./run.sh 4clock    the clocking manager console
 #   ./run.sh pay       the payroll program (its licence check asks the licence server stand-in, which refuses)
 #   ./run.sh selnedex  the restore tool (a server PC: C:\DALRAZOServer\SqlData, unrar and cmd.exe stand-ins)
@@ -54,7 +55,7 @@ case "${1:-}" in
     dotnet build "$ROOT/tests/Tests.vbproj" -v q -nologo || exit 1
     services
     licence "$ROOT/tests/bin/Debug"
-    cd "$DATA" && timeout 2400 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$ROOT/tests/Tests.vbproj" --no-build
+    cd "$DATA" && timeout 2400 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$ROOT/tests/Tests.vbproj" --no-build "${@:2}"
     ;;
   4clock)
     dotnet build "$ROOT/stubs/SqlServer/SqlServer.vbproj" -v q -nologo || exit 1

@@ -27,7 +27,7 @@ Public Class BackupRestoreTests
         Payroll.Close()
     End Sub
 
-    <Fact(Skip:="Passes alone; in the whole suite a dialog that disposes itself under Mono leaves the next company login disabled (see README)")>
+    <Fact>
     Public Sub BackupDbWritesABackupOfThePayrollDatabase()
         Array.ForEach(Directory.GetFiles(".", "4PAY_*.rar"), AddressOf File.Delete)
         Payroll.Open()

@@ -38,7 +38,7 @@ Public Class PayEmployeeTests
         Ui.Raise(c, "OnLeave")
     End Sub
 
-    <Fact(Skip:="Passes alone; in the whole suite a dialog that disposes itself under Mono leaves the next company login disabled (see README)")>
+    <Fact>
     Public Sub StaticInformationEditsAnEmployeeAddsStaticAdditionAndDeductionAndCreatesANewOne()
         Db.Exec("4PAY", "INSERT INTO Department (Department_Name, CompanyID) VALUES ('Sales', 1)")
         Db.Exec("4PAY", "INSERT INTO Addition (Addition_Code, Addition_Name) VALUES ('601', 'Bonus')")
@@ -93,7 +93,7 @@ Public Class PayEmployeeTests
         Assert.Equal(40D, CDec(Db.Rows("4PAY", "SELECT PersonSub_Amount FROM PersonSub WHERE PersonSub_PersonID = 1 AND PersonSub_SubtractionCode = '100'")(0)(0)))
         Assert.Equal({"Ann Lee", "Bob Ray"}, relisted)
     End Sub
-    <Fact(Skip:="Passes alone; in the whole suite a dialog that disposes itself under Mono leaves the next company login disabled (see README)")>
+    <Fact>
     Public Sub LeaveInputsCountWorkingDaysRefuseLeaveBeyondWhatIsDueAndRemoveUnprocessedLeave()
         Db.Exec("4PAY", "INSERT INTO LeaveTypes (LeaveTypeID, LeaveType, Duration, CompanyID) VALUES (1, 'Annual', 15, 1)")
         Db.Exec("4PAY", "INSERT INTO PersonAllowedLeave (PersonID, LeaveTypeID, Duration) VALUES (1, 1, 15)")
@@ -134,7 +134,7 @@ Public Class PayEmployeeTests
         Assert.Equal("9", days)
         Assert.Equal(1, Db.Rows("4PAY", "SELECT * FROM LeaveTran").Count)
     End Sub
-    <Fact(Skip:="Mono: frmLeaveTypesAE's Save & Exit disposes the modal form inside its own ShowDialog, which leaves frmLeaveTypes disabled and unable to close")>
+    <Fact>
     Public Sub LeaveTypesAddsAndEditsALeaveType()
         Payroll.Open()
         Dim listed As List(Of String) = Nothing

@@ -37,7 +37,7 @@ Public Class PayListsTests
         Return Db.Rows("4PAY", sql).Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToList()
     End Function
 
-    <Fact(Skip:="Passes alone; its dialogs Dispose themselves while modal, which leaves Mono's later windows disabled, so the next Payroll.Open fails")>
+    <Fact>
     Public Sub AdditionListListsSearchesAddsAndEditsAndWarnsOfADuplicateCode()
         Db.Exec("4PAY", "INSERT INTO Addition (Addition_Code, Addition_Name, PercAmountID, EarningTypeID, Active, Visible, Editable, CompanyID) VALUES " &
                 "('020','Bonus',3,4,0,1,1,1), ('010','Overtime',2,1,1,1,1,1), ('015','Elsewhere',2,1,1,1,1,2)")
@@ -88,7 +88,7 @@ Public Class PayListsTests
                      Rows("SELECT Addition_Code, Addition_Name, PercAmountID, EarningTypeID, Active, CompanyID FROM Addition WHERE CompanyID = 1 ORDER BY Addition_Code"))
     End Sub
 
-    <Fact(Skip:="Passes alone; its dialogs Dispose themselves while modal, which leaves Mono's later windows disabled, so the next Payroll.Open fails")>
+    <Fact>
     Public Sub SubtractionListListsSearchesAddsAndEditsAndRefusesADuplicateCode()
         Db.Exec("4PAY", "INSERT INTO Subtraction (Subtraction_Code, Subtraction_Name, PercAmountID, DeductionTypeID, Active, Visible, Editable, CompanyID) VALUES " &
                 "('060','Union',2,1,1,1,1,1), ('070','Pension',3,3,1,1,1,1)")
@@ -137,7 +137,7 @@ Public Class PayListsTests
                      Rows("SELECT Subtraction_Code, Subtraction_Name, PercAmountID, DeductionTypeID, Active FROM Subtraction WHERE CompanyID = 1 ORDER BY Subtraction_Code"))
     End Sub
 
-    <Fact(Skip:="Passes alone; its dialogs Dispose themselves while modal, which leaves Mono's later windows disabled, so the next Payroll.Open fails")>
+    <Fact>
     Public Sub HolidaysAreAddedEditedAndDeleted()
         Db.Exec("4PAY", "INSERT INTO Holidays (Description, HolidayDate, CompanyID) VALUES ('Christmas Day', '2026-12-25', 1), ('Elsewhere', '2026-01-02', 2)")
         Dim list = CType(Payroll.Opens("Wages Maintenance", "Edit Holidays"), frmHolidaysList)
@@ -180,7 +180,7 @@ Public Class PayListsTests
         Assert.Equal({"Boxing Day|12/26/2026 12:00:00 AM"}, Rows("SELECT Description, HolidayDate FROM Holidays WHERE CompanyID = 1"))
     End Sub
 
-    <Fact(Skip:="Passes alone; its dialogs Dispose themselves while modal, which leaves Mono's later windows disabled, so the next Payroll.Open fails")>
+    <Fact>
     Public Sub DepartmentsAreAddedAndEdited()
         Db.Exec("4PAY", "INSERT INTO Department (Department_Name, CompanyID) VALUES ('Sales', 1), ('Elsewhere', 2)")
         Dim list = CType(Payroll.Opens("Wages Maintenance", "Edit Departments"), frmDepartments)
@@ -212,7 +212,7 @@ Public Class PayListsTests
         Assert.Equal({"Accounts|1", "Elsewhere|2", "Sales & Marketing|1"}, Rows("SELECT Department_Name, CompanyID FROM Department ORDER BY 1"))
     End Sub
 
-    <Fact(Skip:="Passes alone; its dialogs Dispose themselves while modal, which leaves Mono's later windows disabled, so the next Payroll.Open fails")>
+    <Fact>
     Public Sub PositionsAreAddedAndEdited()
         Db.Exec("4PAY", "INSERT INTO Positions (Position, CompanyID) VALUES ('Clerk', 1), ('Driver', 1)")
         Dim list = CType(Payroll.Opens("Wages Maintenance", "Edit Positions"), frmPositionsEdit)

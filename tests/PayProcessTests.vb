@@ -77,7 +77,7 @@ Public Class PayProcessTests
         Assert.Equal(1, Db.Rows("4PAY", "SELECT * FROM WageUpdated WHERE CompanyID=1").Count)
     End Sub
 
-    <Fact(Skip:="Passes alone; in the whole suite a dialog that disposes itself under Mono leaves the next company login disabled (see README)")>
+    <Fact>
     Public Sub PeriodEndBacksUpMarksWagesProcessedDisablesResignedStaffAdvancesThePeriodAndLogsIt()
         Employee(1, "Ann", 17300, 173)
         Employee(2, "Bob", 8650, 173)

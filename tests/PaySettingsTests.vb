@@ -54,7 +54,7 @@ Public Class PaySettingsTests
         Assert.Null(Failure)
     End Sub
 
-    <Fact(Skip:="Passes alone; after it, Mono leaves the next login form disabled (nested modal dialogs), so later tests time out")>
+    <Fact>
     Public Sub CompanyParametersAddsACompanyThenEditsItsPeriodsAndContributions()
         Payroll.Open()
         Parameters("cmdAdd", Sub(p)
@@ -78,7 +78,7 @@ Public Class PaySettingsTests
         Assert.Equal({"4", "1", "1"}, c(0).ItemArray.Select(Function(v) CStr(v)))
     End Sub
 
-    <Fact(Skip:="Passes alone; after it, Mono leaves the next login form disabled (nested modal dialogs), so later tests time out")>
+    <Fact>
     Public Sub CompanyParametersImportsATaxTableFromACsvFileAndListsItsRows()
         Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "paysettings-tax.csv")
         IO.File.WriteAllLines(csv, {"0,7000,0,0,0,0", "7000.01,12000,1260,18,0,0", "12000.01,99999,2160,26,0,0"})
@@ -102,7 +102,7 @@ Public Class PaySettingsTests
         Dim rows = Db.Rows("4PAY", "SELECT [Min], [Anual], U65, FrequencyID, CompanyID FROM TaxTables ORDER BY [Min]")
         Assert.Equal({"7000.01", "1260", "18", "3", "1"}, rows(1).ItemArray.Select(Function(v) CStr(v)))
     End Sub
-    <Fact(Skip:="Passes alone; after it, Mono leaves the next login form disabled (nested modal dialogs), so later tests time out")>
+    <Fact>
     Public Sub CompanyNameChangeAsksTheLicenceServiceWhichRefuses()
         Payroll.Open()
         Ui.Answers.Enqueue("Yes")
@@ -119,7 +119,7 @@ Public Class PaySettingsTests
         Assert.Equal(2, Ui.Messages.Count)
     End Sub
 
-    <Fact(Skip:="Passes alone; in the whole suite a dialog that disposes itself under Mono leaves the next company login disabled (see README)")>
+    <Fact>
     Public Sub MaintainTerminalsListsAndEditsTheTerminals()
         Db.Exec("4PAY", "INSERT INTO POS (POS_Name, POS_IPAddress) VALUES ('Server', 'localhost')")
         Payroll.Open()
@@ -136,7 +136,7 @@ Public Class PaySettingsTests
         Ui.Run(Sub() f.Close())
     End Sub
 
-    <Fact(Skip:="Passes alone; after it, Mono leaves the next login form disabled (nested modal dialogs), so later tests time out")>
+    <Fact>
     Public Sub MaintainPasswordsAddsAUserWithPermissionsThatTheMenusFollow()
         Payroll.Reset(8)
         Payroll.Open()
@@ -174,7 +174,7 @@ Public Class PaySettingsTests
         Assert.False(Payroll.Menu("Reports").Enabled)
     End Sub
 
-    <Fact(Skip:="Passes alone; in the whole suite a dialog that disposes itself under Mono leaves the next company login disabled (see README)")>
+    <Fact>
     Public Sub HelpItemsDoWhatTheirCodeSays()
         Payroll.Open()
         Payroll.Click("Help", "Show Help")

@@ -128,7 +128,7 @@ Public Class PayWagesTests
         Return {tax, uif}
     End Function
 
-    <Fact(Skip:="Passes alone; in the whole suite a dialog that disposes itself under Mono leaves the next company login disabled (see README)")>
+    <Fact>
     Public Sub TaxComesFromTheIntervalsBracketAndUifStopsAtTheCeiling()
         Payroll.Open()
         ' A form with no employee loaded has no date of birth (0001): the 75-and-over column (O75).
@@ -141,7 +141,7 @@ Public Class PayWagesTests
         Assert.Equal({1600.0, 177.12}, TaxAndUif(30000, 3))
     End Sub
 
-    <Fact(Skip:="Passes alone; in the whole suite a dialog that disposes itself under Mono leaves the next company login disabled (see README)")>
+    <Fact>
     Public Sub ClockSummaryShowsTheClockHoursAndWritesThemIntoThePeriodsWages()
         For Each t In {"Clock1", "ClockSum"}
             Db.Exec("cyretia", "DELETE FROM " & t)

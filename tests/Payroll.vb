@@ -47,6 +47,7 @@ Friend Module Payroll
         Global.pay.My.MySettings.Default("LicenseServiceUrl") = LicenceUrl
         Ui.Run(Sub()
                    modRecordSet.OpenConnection()
+                   DialogOwners.Watch()
                    Login = Global.pay.My.MyProject.Forms.frmCompanyLogin
                    Login.Show()
                    Search(name)

@@ -137,7 +137,7 @@ Friend Partial Class frmEarningsDeductionPercentage
 
         frmLogin1.Activate()
         frmLogin1.Focus()
-        Close() ' FormClosed disposes it (disposing inside ShowDialog leaves Mono's other forms disabled)
+        Dispose()
 
     End Sub
 

@@ -223,9 +223,8 @@ Friend Class frmEarningsDeductionsAmount
         frmLogin1.Activate()
         frmLogin1.Focus()
 
-        ' Closing ends the dialog (under Mono, disposing it inside its own ShowDialog leaves the other
-        ' forms disabled); FormClosed then disposes it, so the next access builds a fresh form.
-        Me.Close()
+        ' Disposing ends this instance. The next DefInstance access builds a fresh form.
+        Me.Dispose()
 	End Sub
 	
 	Private Sub DisplayForEditing()

@@ -3,6 +3,7 @@ Namespace My
     Partial Friend Class MyApplication
         Protected Overrides Sub OnCreateMainForm()
             OpenConnection()
+            DialogOwners.Watch()
             FrmAbout.SplashScreen = True
             FrmAbout.ShowDialog()
             Me.MainForm = Global.pay.frmCompanyLogin
