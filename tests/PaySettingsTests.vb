@@ -45,10 +45,7 @@ Public Class PaySettingsTests
                    OnOpen(Of frmCompanyParameters)(act)
                    Ui.Find(Of Button)(list, button).PerformClick()
                End Sub)
-        ' Mono leaves the list disabled once the parameters form (shown modally over the main form, disposed in its
-        ' own click) has gone: it is enabled again here, as Windows does, before its Exit.
         Ui.Run(Sub()
-                   list.Enabled = True
                    Ui.Find(Of Button)(list, "Command2").PerformClick()
                End Sub)
         Assert.Null(Failure)
@@ -104,19 +101,23 @@ Public Class PaySettingsTests
     End Sub
     <Fact>
     Public Sub CompanyNameChangeAsksTheLicenceServiceWhichRefuses()
+        Db.Exec("4PAY", "INSERT INTO CompanyExt (CompanyID, Company_VNO) VALUES (1, 'V1001')")
+        Db.Exec("4PAY", "UPDATE Company SET Company_Email = 'pay@acme.test' WHERE CompanyID = 1")
         Payroll.Open()
         Ui.Answers.Enqueue("Yes")
         Parameters("cmdEdit", Sub(p)
                                   OnOpen(Of FrmChangeCompanyName)(Sub(c)
                                                                       c.TxtCompanyName.Text = "Acme Payroll Holdings"
                                                                       c.cmdOK.PerformClick()
+                                                                      c.cmdCancel.PerformClick()
                                                                   End Sub)
                                   p.cmdChangeCompanyName.PerformClick()
                                   p.cmdUndo.PerformClick()
                               End Sub)
         Assert.Equal("Are you sure to change the Company Name!", Ui.Messages(0))
+        Assert.Equal("The licence server refuses SendMailtoCompanyNameChange.", Ui.Messages(1))
+        Assert.Contains("SendMailtoCompanyNameChange: refused", IO.File.ReadAllText(Payroll.LicenceLog))
         Assert.Equal("Acme Payroll", Db.Rows("4PAY", "SELECT Company_Name FROM Company WHERE CompanyID = 1")(0)(0))
-        Assert.Equal(2, Ui.Messages.Count)
     End Sub
 
     <Fact>

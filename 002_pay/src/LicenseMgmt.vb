@@ -59,6 +59,7 @@ Module LicenseMgmt
         Dim binding = New BasicHttpBinding(BasicHttpSecurityMode.TransportCredentialOnly)
         binding.Security.Transport.ClientCredentialType = HttpClientCredentialType.Windows
         Dim endpoint As New EndpointAddress(My.Settings.LicenseServiceUrl)
+        serviceHostAddress = endpoint.Uri.Host
 
         licenseClient = New LicensingServicereference.LicensingClient(binding, endpoint)
         licenseClient.ClientCredentials.UserName.UserName = Environment.UserName ' the Windows user, named as Mono needs it
