@@ -217,6 +217,7 @@ GO
 INSERT INTO SecurityBit (SecurityBitID, SecurityBit_Value, SecurityBit_Name, SecurityBit_Type) VALUES
 (1,1,'Wages Maintenance',0), (2,2,'Update',0), (3,4,'Reports',0), (4,8,'Utilities',0), (5,16,'Period End',0), (6,32,'Help',0)
 INSERT INTO UserGroups (GroupID, GroupName) VALUES (1,'Administrators'), (2,'Users')
+INSERT INTO POS (POS_Name, POS_IPAddress) VALUES ('Server','localhost')
 INSERT INTO GroupMenus (MenuID, GroupID) SELECT MenuID, 1 FROM Menus
 INSERT INTO PayFrequencies (PayFrequencyID, PayFrequency) VALUES (1,'Weekly'), (2,'Fortnightly'), (3,'Monthly')
 INSERT INTO WeekDays (WeekDayID, WeekDayName) VALUES
