@@ -7,7 +7,7 @@ Public Class PaySettingsTests
     Public Sub New()
         Ui.Reset()
         Payroll.Reset()
-        For Each t In {"CompanyContributions", "TaxTables", "POS"}
+        For Each t In {"CompanyContributions", "TaxTables", "POS", "LeaveTypes", "Addition", "Subtraction", "CompanyAdditions", "CompanySubtractions", "EarnDeduct"}
             Db.Exec("4PAY", "DELETE FROM " & t)
         Next
     End Sub
@@ -73,6 +73,57 @@ Public Class PaySettingsTests
                               End Sub, 1)
         c = Db.Rows("4PAY", "SELECT d.CompanyData_Period, u.EmployeeUIFPercAmount, u.EmployeeUIFRate FROM CompanyData d JOIN CompanyContributions u ON u.CompanyID = d.CompanyID WHERE d.CompanyID = 2")
         Assert.Equal({"4", "1", "1"}, c(0).ItemArray.Select(Function(v) CStr(v)))
+    End Sub
+
+    <Fact>
+    Public Sub CompanyParametersSavesEarningsDeductionsAndLeaveDurations()
+        Db.Exec("4PAY", "INSERT INTO Addition (Addition_Code, Addition_Name, PercAmountID, CompanyID) VALUES ('601', 'Bonus', 2, 1), ('602', 'Overtime', 3, 1)")
+        Db.Exec("4PAY", "INSERT INTO Subtraction (Subtraction_Code, Subtraction_Name, PercAmountID, CompanyID) VALUES ('100', 'Stock', 2, 1)")
+        Db.Exec("4PAY", "INSERT INTO LeaveTypes (LeaveTypeID, LeaveType, Duration, CompanyID) VALUES (1, 'Annual', 15, 1)")
+        Payroll.Open()
+        ' Pick the code from the list, give its rate (a percentage, based on the bonus, or an amount) and save.
+        Dim pick = Sub(code As String, rate As String, perc As Boolean)
+                       OnOpen(Of frmEarningsDeductionList)(Sub(l)
+                                                               Dim grid = l.Controls.OfType(Of DataGridView).First()
+                                                               grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = code).Cells(1)
+                                                               l.Controls.OfType(Of Button).First(Function(b) b.Text = "&Select").PerformClick()
+                                                           End Sub)
+                       OnOpen(Of frmCompanyEarnDeduct)(Sub(e)
+                                                           e.txtRate.Text = rate : e.optAmt.Checked = Not perc : e.optPerc.Checked = perc
+                                                           If perc Then e.cmdEarnDeduct.PerformClick()
+                                                           e.cmdSave.PerformClick()
+                                                       End Sub)
+                   End Sub
+        Dim grids As New List(Of String)
+        Parameters("cmdEdit", Sub(p)
+                                  p.txtCompanyAddress.Text = "1 Main Road" : p.txtEmailAddress.Text = "pay@acme.test"
+                                  p.SSTab1.SelectedIndex = 2
+                                  OnOpen(Of frmBaseEarnDeduct)(Sub(b)
+                                                                   b.lstBaseEarnDeduct.SetItemChecked(b.lstBaseEarnDeduct.FindStringExact("601-Bonus"), True)
+                                                                   b.cmdSave.PerformClick()
+                                                               End Sub)
+                                  pick("602", "10", True)
+                                  p.cmdAdd.PerformClick()
+                                  pick("100", "25", False)
+                                  p.cmdAddSubs.PerformClick()
+                                  ' A double-click on the listed addition opens it again: the rate is changed.
+                                  OnOpen(Of frmCompanyEarnDeduct)(Sub(e)
+                                                                      Assert.Equal("602-Overtime", e.txtCode.Text)
+                                                                      e.txtRate.Text = "12"
+                                                                      e.cmdSave.PerformClick()
+                                                                  End Sub)
+                                  p.grdAdd.Row = 1
+                                  Ui.Raise(p.grdAdd, "OnDoubleClick")
+                                  grids.Add(p.grdAdd.get_TextMatrix(1, 2) & " " & p.grdAdd.get_TextMatrix(1, 3))
+                                  grids.Add(p.grdSubtract.get_TextMatrix(1, 2) & " " & p.grdSubtract.get_TextMatrix(1, 3))
+                                  p.lvwLeaveTypes.Rows(0).Cells(2).Value = "21"
+                                  p.cmdExit.PerformClick()
+                              End Sub)
+        Assert.Equal({"Overtime 12.0000", "Stock 25.0000"}, grids)
+        Assert.Equal("602/12/1", CStr(Db.Rows("4PAY", "SELECT a.Addition_Code + '/' + CAST(CAST(c.Rate AS int) AS varchar) + '/' + CAST(c.PercAmt AS varchar) FROM CompanyAdditions c JOIN Addition a ON a.AdditionID = c.CodeID")(0)(0)))
+        Assert.Equal("100/25/2", CStr(Db.Rows("4PAY", "SELECT s.Subtraction_Code + '/' + CAST(CAST(c.Rate AS int) AS varchar) + '/' + CAST(c.PercAmt AS varchar) FROM CompanySubtractions c JOIN Subtraction s ON s.SubtractionID = c.CodeID")(0)(0)))
+        Assert.Equal("601/602/1", CStr(Db.Rows("4PAY", "SELECT b.Addition_Code + '/' + a.Addition_Code + '/' + CAST(e.AddSubID AS varchar) FROM EarnDeduct e JOIN Addition b ON b.AdditionID = e.EarnDeductID JOIN Addition a ON a.AdditionID = e.CodeID")(0)(0)))
+        Assert.Equal("21", CStr(Db.Rows("4PAY", "SELECT Duration FROM LeaveTypes WHERE LeaveTypeID = 1")(0)(0)))
     End Sub
 
     <Fact>
