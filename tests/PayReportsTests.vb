@@ -12,7 +12,7 @@ Public Class PayReportsTests
     Public Sub New()
         Ui.Reset()
         Payroll.Reset()
-        For Each t In {"Person", "PersonData", "Wages", "WageUpdated", "LoanTran", "LeaveTran", "LeaveTypes", "Warning", "Coin"}
+        For Each t In {"Person", "PersonData", "Wages", "WageUpdated", "LoanTran", "LeaveTran", "LeaveTypes", "Warning", "Coin", "AllAdd", "AllSub", "WageSub", "MedicalAidSchemes"}
             Db.Exec("4PAY", "DELETE FROM " & t)
         Next
         Dim y = Today.Year
@@ -195,5 +195,101 @@ Public Class PayReportsTests
         Assert.Contains(",8.5" & vbLf, text)
         Assert.Contains(",7" & vbLf, text)
         Assert.DoesNotContain(",9" & vbLf, text)
+    End Sub
+    ''' <summary>Puts the project's template where the program looks for it (its server folder, as it is named now).</summary>
+    Private Shared Sub Template(name As String)
+        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "002_pay", "templates", name), Global.pay.modRecordSet.serverPath & name, True)
+    End Sub
+
+    <Fact>
+    Public Sub CheckStaffStatusShowsWhoIsLoggedInAndWhoIsOutForAReason()
+        Db.Exec("4PAY", "DELETE FROM LogoutReason")
+        Db.Exec("4PAY", "SET IDENTITY_INSERT LogoutReason ON")
+        Db.Exec("4PAY", "INSERT INTO LogoutReason (LogoutID, LogoutReason) VALUES (1, 'Lunch')")
+        For Each t In {"Person", "Clock1"}
+            Db.Exec("cyretia", "DELETE FROM " & t)
+        Next
+        Db.Exec("cyretia", "SET IDENTITY_INSERT Person ON")
+        Db.Exec("cyretia", "INSERT INTO Person (PersonID, Person_QuickAccess, Person_FirstName, Person_LastName) VALUES (1, '1', 'Anna', 'Smith'), (2, '2', 'Ben', 'Jones')")
+        Db.Exec("cyretia", "INSERT INTO Clock1 (Tina1_TinaID, PersonID, Tina_LoginDate1, Tina_LogoutDate1, Tina_LoginCheck1, Tina_LogoutCheck1, Tina_Reason1) VALUES (1, 1, '1/10/2026 8:00:00 AM', NULL, 1, 0, NULL), (2, 2, '1/10/2026 8:00:00 AM', '1/10/2026 12:00:00 PM', 0, 1, 'Lunch')")
+        Payroll.Open()
+        Dim shown = {"Logged In", "Lunch"}.Select(Function(choice) Report(Sub()
+                                                                            Ui.OnForm("frmshow", Sub(f)
+                                                                                                     Dim box = Ui.Find(Of ComboBox)(f, "cmbshow")
+                                                                                                     box.SelectedIndex = box.Items.IndexOf(choice)
+                                                                                                     Ui.Find(Of Button)(f, "Command5").PerformClick()
+                                                                                                     Ui.Find(Of Button)(f, "Command1").PerformClick()
+                                                                                                 End Sub)
+                                                                            Payroll.Click("Reports", "Check Staff Status")
+                                                                        End Sub)).ToList()
+        Assert.Contains("txtRepname: Logged in Employees", shown(0))
+        Assert.Contains(vbLf & "1,1,Anna,Smith,1/10/2026 8:00:00 AM,", shown(0))
+        Assert.DoesNotContain("Ben", shown(0))
+        Assert.Contains(vbLf & "2,2,,1/10/2026 8:00:00 AM,1/10/2026 12:00:00 PM,False,True,Lunch,", shown(1))
+    End Sub
+
+    <Fact>
+    Public Sub Irp5OfOneEmployeeTotalsTheirYear()
+        Db.Exec("4PAY", "UPDATE PersonData SET PersonData_EmployDate = @p0, PersonData_DOB = @p1 WHERE PersonData_PersonID = 1", New Date(2020, 1, 15), New Date(1990, 5, 1))
+        Db.Exec("4PAY", "UPDATE Person SET Person_IDNo = '9005010000000' WHERE PersonID = 1")
+        Payroll.Open()
+        Dim text = Report(Sub()
+                              Ui.OnForm("frmReportIRP5", Sub(f)
+                                                             Ui.Find(Of DateTimePicker)(f, "dtpFrom").Value = New Date(Today.Year, 1, 1)
+                                                             Ui.Find(Of DateTimePicker)(f, "dtpto").Value = New Date(Today.Year, 12, 31)
+                                                             Ui.Find(Of CheckBox)(f, "chkIndividual").Checked = True
+                                                             Ui.Find(Of ComboBox)(f, "cboEmployee").SelectedValue = 1
+                                                             Ui.Find(Of Button)(f, "cmdPreview").PerformClick()
+                                                             f.Close()
+                                                         End Sub)
+                              Payroll.Click("Reports", "Yearly Reports", "IRP 5 Report")
+                          End Sub)
+        Assert.Contains("txtEmpname: Anna Smith", text)
+        Assert.Contains("txtPeriodsWorked: 1", text)
+        ' January: 4200 gross, 420 tax, 42 UIF (doubled for the employer's share).
+        Assert.Contains("3699,GROSS TOTAL,4200.0000,", text)
+        Assert.Contains("4101,STANDARD INCOME TAX ON EMPLOYEES-SITE,420.0000,", text)
+        Assert.Contains("4141,EMPLOYEE AND EMPLOYER UIF CONTRIBUTION,84.0000,", text)
+    End Sub
+
+    <Fact>
+    Public Sub SettlementAndLeaveFormFillTheirTemplates()
+        Db.Exec("4PAY", "UPDATE PersonData SET PersonData_EmployDate = @p0 WHERE PersonData_PersonID = 1", New Date(2020, 1, 15))
+        Payroll.Open()
+        Template("4PAYSettlement.txt")
+        Dim settlement = Filtered("Anna-Smith", "Utilities", "4PAY Settlement")
+        Template("4PAYLeave.txt")
+        Dim leave = Filtered("Anna-Smith", "Utilities", "4PAY Leave Form")
+        Assert.Contains("Acme Payroll pays Anna Smith, employed from 1/15/2020, a final settlement.", settlement)
+        Assert.Contains("Last net pay: $3,738.00", settlement)
+        ' A year's 18 days less the 3 taken, at 4000 / 173 an hour.
+        Assert.Contains("Leave not taken: 15 days, paid as $346.82.", settlement)
+        Assert.Contains("employed from 1/15/2020.", leave)
+        Assert.Contains("Annual leave already taken: 3 days.", leave)
+    End Sub
+
+    ''' <summary>The other periodic reports on January's rows that each reads (one line of it checked).</summary>
+    <Theory>
+    <InlineData("Print Coinage Analysis Report", ",Anna,Smith,1,Cash,,,,,18,1,0,1,1,1,1,1,0,0,0,0,0,0,3738.0000")>
+    <InlineData("Print Bank Transfers", "Ben,Jones,,First Bank,12345,,2720.0000,1,")>
+    <InlineData("UIF", "1,Ms,Anna,Smith,,42.0000,84.0000,January,1")>
+    <InlineData("Tax", "2,Ben,Jones,250.0000,January,1")>
+    <InlineData("Totals", "1,January,Ms,Anna,Smith,0,160,4200.0000,3738.0000,0.0000,0.0000,42.0000,420.0000,4200.0000")>
+    <InlineData("Additions Report", "Anna,Smith,Bonus,200.0000,")>
+    <InlineData("Deductions Report", "Anna,Smith,Medical Aid,300.0000,1,")>
+    <InlineData("Contributions Report", "Anna Smith,1,")>
+    <InlineData("Stock Deductions", "2,Ms,Ben,Jones,100,Stock,75.0000")>
+    Public Sub PeriodicReportShowsTheRowsOfThePeriod(item As String, row As String)
+        Db.Exec("4PAY", "UPDATE PersonData SET Person_PayMethod = 'Bank', PersonData_BankName = 'First Bank', PersonData_AccountNumber = '12345' WHERE PersonData_PersonID = 2")
+        Db.Exec("4PAY", "UPDATE Wages SET BankTransfer = TotNetPay WHERE Wage_PersonID = 2")
+        Db.Exec("4PAY", "INSERT INTO AllAdd (Add_WageID, Add_AddCode, Add_AddName, Add_AddAmount, Wage_PeriodNumber) SELECT WageID, '001', 'Bonus', 200, 1 FROM Wages WHERE Wage_PersonID = 1")
+        Db.Exec("4PAY", "INSERT INTO AllSub (Sub_WageID, Sub_SubCode, Sub_SubName, Sub_SubAmount, Wage_PeriodNumber) SELECT WageID, '051', 'Medical Aid', 300, 1 FROM Wages WHERE Wage_PersonID = 1")
+        Db.Exec("4PAY", "INSERT INTO MedicalAidSchemes (PersonID, Scheme, SubscriptionAmount, EmployeeRate, EmployerRate) VALUES (1, 'Health', 300, 40, 60)")
+        Db.Exec("4PAY", "INSERT INTO WageSub (WageSub_WageID, WageSub_PersonID, WageSub_SubtractionCode, WageSub_SubtractionName, WageSub_Amount) SELECT WageID, 2, '100', 'Stock', 75 FROM Wages WHERE Wage_PersonID = 2")
+        Payroll.Open()
+        Dim text = If(item = "Stock Deductions", Report(Sub() Payroll.Click("Reports", "Periodic Reports", item)), Periodic(item))
+        Assert.Contains(row, text)
+        ' Medical aid: 300 from Anna at a 40/60 split, so 450 from the employer.
+        If item = "Contributions Report" Then Assert.Contains(",300.0000,450" & vbLf, text)
     End Sub
 End Class

@@ -32,7 +32,8 @@ CREATE TABLE Clock1 (
     Tina_LogoutCheck1 bit NOT NULL DEFAULT 0,
     Tina_Reason1 nvarchar(100) NULL,
     Tina_HrsWorked1 nvarchar(50) NULL,
-    Tina_TotalHrsWorked1 nvarchar(50) NULL)
+    Tina_TotalHrsWorked1 nvarchar(50) NULL,
+    Tina_year int NULL)
 GO
 CREATE TABLE ClockSum (
     TinaSum_TinaID int IDENTITY(1,1) PRIMARY KEY,

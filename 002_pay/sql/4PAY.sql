@@ -167,6 +167,8 @@ GO
 CREATE TABLE Warning (WarningID int IDENTITY(1,1) PRIMARY KEY, PersonID int, IssuedBy nvarchar(50), Designation nvarchar(50),
   Description nvarchar(1000), ActionToBeTaken nvarchar(1000), IssuedDate datetime, ExpiryDate datetime)
 GO
+CREATE TABLE LogoutReason (LogoutID int IDENTITY(1,1) PRIMARY KEY, LogoutReason nvarchar(100))
+GO
 CREATE TABLE VISADetails (VisaNo nvarchar(50), VisaPersonID int PRIMARY KEY, VisaDesc nvarchar(255), DocumentNo nvarchar(50),
   PermitNo nvarchar(50), Conditions nvarchar(255), VisaDateOfIssue datetime, VisaDateOfexpiry datetime, IssuedAt nvarchar(50),
   PassportDateOfIssue datetime, PassportDateOfexpiry datetime, Other nvarchar(255))

@@ -723,7 +723,7 @@ FileLoadErr: FileClose(CInt(iFile))
             strFax = "Fax: " & IIf(IsDBNull(Settlement.Fields("Company_Fax").Value), "", Settlement.Fields("Company_Fax").Value)
             CType(crv1.ReportDefinition.Sections("Section1").ReportObjects("txttelEmail"), TextObject).Text = strPhone & "/ " & strFax & "/ " & strEmail
 
-
+            rsAggNotes.MoveFirst() ' the letter from its first line, not from the end the loop above left
             crv1.Database.Tables(0).SetDataSource(RsToDataSet(rsAggNotes).Tables(0))
             frmdetail.CRViewer1.ReportSource = crv1
             frmdetail.mReport = crv1

@@ -13,7 +13,7 @@ Partial Friend Class frmdetail
         RptObj = New cryStockDeductions
         Dim rsDeds, rs As ADODB.Recordset
         rsDeds = getRS("SELECT Person.PersonID FROM (Person INNER JOIN Wages ON Person.PersonID = Wages.Wage_PersonID) INNER JOIN WageSub ON Wages.WageID = WageSub.WageSub_WageID" & _
-        " WHERE WageSub.WageSub_SubtractionCode='100' AND Wage_PayPeriodNumber = " & MonthlyPeriod & " and year(Start_date)=" & glngCompanyYear & " And Person.CompanyId=" & CompanyID & ";", False) : rs = getRS("SELECT Person.PersonID, Person.Person_Title, Person.Person_FirstName, Person.Person_LastName, WageSub.WageSub_SubtractionCode, WageSub.WageSub_SubtractionName, WageSub.WageSub_Amount" & _
+        " WHERE WageSub.WageSub_SubtractionCode='100' AND Wage_PayPeriodNumber = " & gintCompanyPeriod & " and year(Start_date)=" & glngCompanyYear & " And Person.CompanyId=" & CompanyID & ";", False) : rs = getRS("SELECT Person.PersonID, Person.Person_Title, Person.Person_FirstName, Person.Person_LastName, WageSub.WageSub_SubtractionCode, WageSub.WageSub_SubtractionName, WageSub.WageSub_Amount" & _
                                            " FROM (Person INNER JOIN Wages ON Person.PersonID = Wages.Wage_PersonID) INNER JOIN WageSub ON Wages.WageID = WageSub.WageSub_WageID" & _
         " WHERE WageSub.WageSub_SubtractionCode='100' and Wage_PayPeriodNumber = " & gintCompanyPeriod & " and year(Start_date)=" & glngCompanyYear & " And Person.CompanyId=" & CompanyID & ";", False)
         ' rsDeds serves only as the row-count gate. After this point it is reused to hold the

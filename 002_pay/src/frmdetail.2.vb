@@ -236,6 +236,7 @@ Partial Friend Class frmdetail
                 ' With no matching employee, the form is never shown and the report stays unbound.
                 Exit Sub
             End If
+            rsIRPRecordset.MoveFirst() ' the form from its first row, not from the last one added
             .Database.Tables(0).SetDataSource(RsToDataSet(rsIRPRecordset).Tables(0))
 
         End With
