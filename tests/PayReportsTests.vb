@@ -161,9 +161,7 @@ Public Class PayReportsTests
     Public Sub AgreementLetterFillsTheTemplateWithTheEmployeesTerms()
         Db.Exec("4PAY", "UPDATE PersonData SET PersonData_EmployDate = @p0, PersonData_Department = 'Sales' WHERE PersonData_PersonID = 1", New Date(2020, 1, 15))
         Payroll.Open()
-        ' The template the project ships, where the program looks for it (its server folder).
-        Dim template = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "002_pay", "templates", "4PAYAgreement.txt")
-        IO.File.Copy(template, Global.pay.modRecordSet.serverPath & "4PAYAgreement.txt", True)
+        Template("4PAYAgreement.txt")
         Dim text = Filtered("Anna-Smith", "Utilities", "4PAY Agreement")
         Assert.Contains("Acme Payroll employs Anna Smith as Clerk in the Sales department from 1/15/2020.", text)
         Assert.Contains("Annual leave: 1.5 days a month; sick leave: 10 days", text)

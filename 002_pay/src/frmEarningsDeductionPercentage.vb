@@ -137,7 +137,7 @@ Friend Partial Class frmEarningsDeductionPercentage
 
         frmLogin1.Activate()
         frmLogin1.Focus()
-        Dispose()
+        Close() ' FormClosed disposes it (under Mono, disposed here inside its ShowDialog, it stayed on screen and its caller waited)
 
     End Sub
 

@@ -223,8 +223,9 @@ Friend Class frmEarningsDeductionsAmount
         frmLogin1.Activate()
         frmLogin1.Focus()
 
-        ' Disposing ends this instance. The next DefInstance access builds a fresh form.
-        Me.Dispose()
+        ' Closing ends the dialog (under Mono, disposed here inside its own ShowDialog, it stayed on screen
+        ' and its caller waited); FormClosed then disposes it, so the next access builds a fresh form.
+        Me.Close()
 	End Sub
 	
 	Private Sub DisplayForEditing()

@@ -33,7 +33,7 @@ Friend Class frm_Addition
 		frmEmployDet.Load_EDetails(gQUICKID)
 		frmLogin1.Activate()
 		frmLogin1.Focus()
-		Me.Dispose()
+		Me.Close()
 	End Sub
 	
 	Private Sub frm_Addition_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
