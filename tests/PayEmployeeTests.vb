@@ -42,7 +42,8 @@ Public Class PayEmployeeTests
     Public Sub StaticInformationEditsAnEmployeeAddsStaticAdditionAndDeductionAndCreatesANewOne()
         Db.Exec("4PAY", "INSERT INTO Department (Department_Name, CompanyID) VALUES ('Sales', 1)")
         Db.Exec("4PAY", "INSERT INTO Addition (Addition_Code, Addition_Name) VALUES ('601', 'Bonus')")
-        Db.Exec("4PAY", "INSERT INTO Subtraction (Subtraction_Code, Subtraction_Name) VALUES ('100', 'Stock')")
+        Db.Exec("4PAY", "SET IDENTITY_INSERT Subtraction ON") ' not 2, the static loan repayment
+        Db.Exec("4PAY", "INSERT INTO Subtraction (SubtractionID, Subtraction_Code, Subtraction_Name) VALUES (10, '100', 'Stock')")
         Payroll.Open()
         Dim listed As List(Of String) = Nothing, relisted As List(Of String) = Nothing
         Ui.OnForm("frmStaffList", Sub(list)

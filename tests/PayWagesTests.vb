@@ -16,8 +16,11 @@ Public Class PayWagesTests
         Db.Exec("4PAY", "INSERT INTO CompanyContributions (CompanyID, EmployeeUIFRate) VALUES (1, 1)")
         ' Monthly (3) brackets: 15000-20000 pays 2000 (U65); weekly (1): 3000-5000 pays 400.
         Db.Exec("4PAY", "INSERT INTO TaxTables (FrequencyID, CompanyID, [Min], [Max], U65, O65, O75) VALUES (3, 1, 0, 14999, 0, 0, 0), (3, 1, 15000, 20000, 2000, 1800, 1600), (1, 1, 3000, 5000, 400, 300, 200)")
-        Db.Exec("4PAY", "INSERT INTO Addition (Addition_Code, Addition_Name, PercAmountID, EarningTypeID, CompanyID) VALUES ('601', 'Bonus', 2, 1, 1)")
-        Db.Exec("4PAY", "INSERT INTO Subtraction (Subtraction_Code, Subtraction_Name, PercAmountID, DeductionTypeID, CompanyID) VALUES ('100', 'Stock', 2, 1, 1)")
+        ' IDs of their own: Subtraction 2 is the static loan repayment to frmEarningsDeductionsAmount.
+        Db.Exec("4PAY", "SET IDENTITY_INSERT Addition ON")
+        Db.Exec("4PAY", "INSERT INTO Addition (AdditionID, Addition_Code, Addition_Name, PercAmountID, EarningTypeID, CompanyID) VALUES (10, '601', 'Bonus', 2, 1, 1)")
+        Db.Exec("4PAY", "SET IDENTITY_INSERT Subtraction ON")
+        Db.Exec("4PAY", "INSERT INTO Subtraction (SubtractionID, Subtraction_Code, Subtraction_Name, PercAmountID, DeductionTypeID, CompanyID) VALUES (10, '100', 'Stock', 2, 1, 1)")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
