@@ -137,7 +137,7 @@ Friend Partial Class frmEarningsDeductionPercentage
 
         frmLogin1.Activate()
         frmLogin1.Focus()
-        Close() ' FormClosed disposes it (under Mono, disposed here inside its ShowDialog, it stayed on screen and its caller waited)
+        Close() ' FormClosed disposes it (disposing inside ShowDialog leaves Mono's other forms disabled)
 
     End Sub
 

@@ -223,8 +223,8 @@ Friend Class frmEarningsDeductionsAmount
         frmLogin1.Activate()
         frmLogin1.Focus()
 
-        ' Closing ends the dialog (under Mono, disposed here inside its own ShowDialog, it stayed on screen
-        ' and its caller waited); FormClosed then disposes it, so the next access builds a fresh form.
+        ' Closing ends the dialog (under Mono, disposing it inside its own ShowDialog leaves the other
+        ' forms disabled); FormClosed then disposes it, so the next access builds a fresh form.
         Me.Close()
 	End Sub
 	
