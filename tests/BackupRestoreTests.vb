@@ -132,7 +132,7 @@ Public Class BackupRestoreTests
         If rar IsNot Nothing Then Type("^Browse Backup File$", Path.GetFullPath(rar))
         For i = 1 To 60
             If p.WaitForExit(1000) Then Return True
-            Dim box = X("search --onlyvisible --name ""^selneDex$""")
+            Dim box = X("search --onlyvisible --name ""^selneDex$""").Split(ChrW(10)).First()
             If box <> "" Then X("windowfocus --sync " & box & " key Return")
         Next
         p.Kill()
@@ -140,15 +140,9 @@ Public Class BackupRestoreTests
     End Function
 
     Private Sub Type(window As String, text As String)
-        Dim w = X("search --sync --onlyvisible --name """ & window & """")
+        Dim w = X("search --sync --onlyvisible --name """ & window & """").Split(ChrW(10)).First()
         X("windowfocus --sync " & w & " type --delay 50 """ & text & """")
         X("windowfocus --sync " & w & " key Return")
     End Sub
 
-    Private Function X(args As String) As String
-        Dim tool = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out = tool.StandardOutput.ReadToEnd().Trim()
-        tool.WaitForExit()
-        Return out.Split(ChrW(10)).First()
-    End Function
 End Class

@@ -232,7 +232,7 @@ Public Class ClockStartTests
     Public Sub StartOpensTheConsoleAndExitEndsIt()
         Db.Exec("cyretia", "DELETE FROM Clock")
         Using p = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "4CLOCK.exe")) With {.UseShellExecute = False})
-            Dim window = X("search --sync --name ""Manager - 4CLOCK""")
+            Dim window = X("search --sync --name ""Manager - 4CLOCK""").Split(ChrW(10)).First()
             Assert.NotEqual("", window)
             ' Nobody is clocked in, so Exit (Command3 at 304,456) ends the program.
             X("mousemove --window " & window & " 344 484 click 1")
@@ -242,10 +242,4 @@ Public Class ClockStartTests
         End Using
     End Sub
 
-    Private Function X(args As String) As String
-        Dim tool = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out = tool.StandardOutput.ReadToEnd().Trim()
-        tool.WaitForExit()
-        Return out.Split(ChrW(10)).First()
-    End Function
 End Class

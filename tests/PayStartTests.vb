@@ -55,12 +55,6 @@ Public Class PayStartTests
         Return ""
     End Function
 
-    Private Function X(args As String) As String
-        Dim tool = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out = tool.StandardOutput.ReadToEnd().Trim()
-        tool.WaitForExit()
-        Return out
-    End Function
 
     <Fact>
     Public Sub CompanySearchFindsTheCompaniesAndLoginOpensTheMainFormWithMenusByPermission()

@@ -98,6 +98,14 @@ Public Module Ui
         c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(EventArgs)}, Nothing).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Runs xdotool with these arguments (at most 30 s) and gives what it printed.</summary>
+    Public Function X(args As String) As String
+        Dim tool = Process.Start(New ProcessStartInfo("timeout", "30 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim out = tool.StandardOutput.ReadToEnd().Trim()
+        tool.WaitForExit()
+        Return out
+    End Function
+
     ''' <summary>The named control on the form, wherever it sits.</summary>
     Public Function Find(Of T As Control)(f As Control, name As String) As T
         Return CType(f.Controls.Find(name, True).First(), T)
