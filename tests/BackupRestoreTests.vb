@@ -44,13 +44,11 @@ Public Class BackupRestoreTests
         Dim rar = Backup("4PAY")
         Payroll.AddCompany(2, "Added after the backup")
         Using p = StartHost()
-            Assert.True(Drive(p, "01##13"))
-            Assert.Contains("The password you provided is incorrect!", p.StandardOutput.ReadToEnd())
-        End Using
-        Assert.Equal(2, Db.Rows("4PAY", "SELECT * FROM Company").Count)
-        Using p = StartHost()
-            Assert.True(Drive(p, Password, rar))
+            ' Refused: its message, then the error dialog (Continue), and the payroll stays open for the second try.
+            Dim refused = Type("^Restore Authorization$", "01##13")
+            Assert.True(Drive(p, Password, rar, refused))
             Assert.Equal(0, p.ExitCode)
+            Assert.Contains("The password you provided is incorrect!" & vbLf & "Cannot access a disposed object.", p.StandardOutput.ReadToEnd())
         End Using
         Assert.Equal({"Acme Payroll"}, Db.Rows("4PAY", "SELECT Company_Name FROM Company").Cast(Of DataRow).Select(Function(r) CStr(r(0))))
     End Sub
@@ -94,17 +92,17 @@ Public Class BackupRestoreTests
 
     ''' <summary>
     ''' PayHost.exe's Main: the payroll program behind its licence check (tests/Payroll.vb) clicks Restore Database
-    ''' and writes the messages it answered. A restore ends the process (End) before; a refusal disposes the form in
-    ''' its Load, so its ShowDialog throws ObjectDisposedException after the message, as the program does.
+    ''' (twice, as a user does) and writes the messages it answered. A restore ends the process (End) before; a
+    ''' refusal disposes the form in its Load, so its ShowDialog throws ObjectDisposedException after the message,
+    ''' which the program's error dialog shows.
     ''' </summary>
     Public Shared Sub Host()
-        Try
-            Payroll.Open()
-            ServerPc()
-            Payroll.Click("Utilities", "Restore Database")
-        Finally
+        Payroll.Open()
+        ServerPc()
+        For i = 1 To 2
+            Ui.Run(Sub() Ui.AsUser(AddressOf Payroll.Menu("Utilities", "Restore Database").PerformClick))
             Console.WriteLine(String.Join(vbLf, Ui.Messages))
-        End Try
+        Next
     End Sub
 
     ' The payroll program in a process of its own: PayHost.exe, written here, whose Main runs Host.
@@ -125,10 +123,10 @@ Public Class BackupRestoreTests
         Return Process.Start(New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
     End Function
 
-    ' Types the password into the restore's password box and, if given, the archive into its file dialog, then
-    ' answers the program's message boxes with Return; true once the program ended.
-    Private Function Drive(p As Process, pwd As String, Optional rar As String = Nothing) As Boolean
-        Type("^Restore Authorization$", pwd)
+    ' Types the password into the restore's password box (another than the one given) and, if given, the archive into
+    ' its file dialog, then answers the program's message boxes with Return; true once the program ended.
+    Private Function Drive(p As Process, pwd As String, Optional rar As String = Nothing, Optional before As String = "") As Boolean
+        Type("^Restore Authorization$", pwd, before)
         If rar IsNot Nothing Then Type("^Browse Backup File$", Path.GetFullPath(rar))
         For i = 1 To 60
             If p.WaitForExit(1000) Then Return True
@@ -139,10 +137,17 @@ Public Class BackupRestoreTests
         Return False
     End Function
 
-    Private Sub Type(window As String, text As String)
-        Dim w = X("search --sync --onlyvisible --name """ & window & """").Split(ChrW(10)).First()
+    ' Types the text into the visible window of that name (another than the one given) and presses Return; gives the window.
+    Private Function Type(window As String, text As String, Optional before As String = "") As String
+        Dim w = ""
+        For i = 1 To 60
+            w = X("search --sync --onlyvisible --name """ & window & """").Split(ChrW(10)).First()
+            If w <> before Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
         X("windowfocus --sync " & w & " type --delay 50 """ & text & """")
         X("windowfocus --sync " & w & " key Return")
-    End Sub
+        Return w
+    End Function
 
 End Class

@@ -19,6 +19,7 @@ Public Class ClockTests
         ' As the program starts: the connection, then the console (default forms belong to the UI thread).
         Ui.Run(Sub()
                    modRecordSet.OpenConnection()
+                   ThreadErrors.Watch()
                    Console = Global._4CLOCK.My.MyProject.Forms.frmLogin1
                    Console.Show()
                End Sub)
@@ -160,6 +161,14 @@ Public Class ClockTests
     Public Sub StaffStatusReportsWhoIsInAndWhoWentOutForAReason()
         Clock("111", Console.Command4)
         Worked("333", 1, "Lunch")
+        ' Without the Company row "Logged In" fails: the error dialog, Continue, and the console goes on.
+        Db.Exec("cyretia", "DELETE FROM Company")
+        Ui.OnForm("frmshow", Sub(f)
+                                 Ui.AsUser(AddressOf Ui.Find(Of Button)(f, "Command5").PerformClick)
+                                 Ui.Find(Of Button)(f, "Command1").PerformClick()
+                             End Sub)
+        Ui.Run(Sub() Console.cmdshow.PerformClick())
+        Db.Exec("cyretia", "INSERT INTO Company (Company_Name) VALUES ('Acme Clocks')")
         Dim reports As New List(Of Dictionary(Of String, DataTable))
         For Each choice In {"Logged In", "Lunch"}
             Ui.OnForm("frmshow", Sub(f)
@@ -173,6 +182,7 @@ Public Class ClockTests
         Assert.Equal("Ann", CStr(reports(0)("ado").Rows.Cast(Of DataRow).Single()("Name")))
         Assert.Equal(4, CInt(reports(1)("ado").Rows.Cast(Of DataRow).Single()("PersonID")))
         Assert.Equal(0, Db.Rows("cyretia", "SELECT * FROM ClockForlogins").Count)
+        Assert.StartsWith("Either BOF or EOF is True", Ui.Messages(3))
     End Sub
 
     <Fact>
@@ -232,7 +242,8 @@ Public Class ClockStartTests
     Public Sub StartOpensTheConsoleAndExitEndsIt()
         Db.Exec("cyretia", "DELETE FROM Clock")
         Using p = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "4CLOCK.exe")) With {.UseShellExecute = False})
-            Dim window = X("search --sync --name ""Manager - 4CLOCK""").Split(ChrW(10)).First()
+            ' Visible, so the console is shown and takes clicks.
+            Dim window = X("search --sync --onlyvisible --name ""Manager - 4CLOCK""").Split(ChrW(10)).First()
             Assert.NotEqual("", window)
             ' Nobody is clocked in, so Exit (Command3 at 304,456) ends the program.
             X("mousemove --window " & window & " 344 484 click 1")

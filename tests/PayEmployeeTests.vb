@@ -45,9 +45,16 @@ Public Class PayEmployeeTests
         Db.Exec("4PAY", "SET IDENTITY_INSERT Subtraction ON") ' not 2, the static loan repayment
         Db.Exec("4PAY", "INSERT INTO Subtraction (SubtractionID, Subtraction_Code, Subtraction_Name) VALUES (10, '100', 'Stock')")
         Payroll.Open()
-        Dim listed As List(Of String) = Nothing, relisted As List(Of String) = Nothing
+        Dim listed As List(Of String) = Nothing, relisted As List(Of String) = Nothing, colours = 0
         Ui.OnForm("frmStaffList", Sub(list)
-                                      listed = Ui.Find(Of DataGridView)(list, "DataList3").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToList()
+                                      Dim grid = Ui.Find(Of DataGridView)(list, "DataList3")
+                                      listed = grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToList()
+                                      ' The colours in the first name's cell as drawn: its background and border, and the name's.
+                                      Dim cell = grid.GetCellDisplayRectangle(0, 0, True)
+                                      Using bmp As New Drawing.Bitmap(grid.Width, grid.Height)
+                                          grid.DrawToBitmap(bmp, New Drawing.Rectangle(Drawing.Point.Empty, grid.Size))
+                                          colours = (From x In Enumerable.Range(cell.Left, cell.Width) From y In Enumerable.Range(cell.Top, cell.Height) Select bmp.GetPixel(x, y)).Distinct().Count()
+                                      End Using
                                       Ui.OnForm("frmEmployDet", Sub(f)
                                                                     Leave(f, "txtAddress01", "12 Main Rd")
                                                                     Leave(f, "txtBankName", "First Bank")
@@ -62,6 +69,8 @@ Public Class PayEmployeeTests
                                                                                                  End Sub)
                                                                     Ui.Find(Of Button)(f, "cmdAdd_Subtraction").PerformClick()
                                                                     Ui.OnForm("frm_Addition", Sub(a)
+                                                                                                  ' Save without an amount: the error dialog, Continue, and the dialog goes on.
+                                                                                                  Ui.AsUser(AddressOf Ui.Find(Of Button)(a, "cmdSave").PerformClick)
                                                                                                   Ui.Find(Of ComboBox)(a, "cboAddList").SelectedIndex = 0
                                                                                                   Ui.Find(Of TextBox)(a, "txtAmount").Text = "250.00"
                                                                                                   Ui.Find(Of Button)(a, "cmdSave").PerformClick()
@@ -84,6 +93,8 @@ Public Class PayEmployeeTests
                                   End Sub)
         Payroll.Click("Wages Maintenance", "Maintain Static Information")
         Assert.Equal({"Ann Lee"}, listed)
+        Assert.True(colours > 2, "the name is not drawn")
+        Assert.Contains("Conversion from string """" to type 'Double' is not valid.", Ui.Messages)
         Assert.Equal("12 Main Rd", PersonData("PersonData_Address1"))
         Assert.Equal("First Bank", PersonData("PersonData_BankName"))
         Assert.Equal(6500D, CDec(PersonData("PersonData_Salary")))

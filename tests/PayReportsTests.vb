@@ -251,6 +251,23 @@ Public Class PayReportsTests
     End Sub
 
     <Fact>
+    Public Sub WarningLetterSavesTheWarningAndFillsTheTemplate()
+        Db.Exec("4PAY", "UPDATE PersonData SET PersonData_EmployDate = @p0 WHERE PersonData_PersonID = 1", New Date(2020, 1, 15))
+        Payroll.Open()
+        Template("4PAYWarning.txt")
+        Ui.OnForm("frm4PAYWarning", Sub(f)
+                                        Ui.Find(Of TextBox)(f, "txtIssuedBy").Text = "Pat Clerk"
+                                        Ui.Find(Of TextBox)(f, "txtDisgnation").Text = "Manager"
+                                        Ui.Find(Of TextBox)(f, "txtOffenceDescription").Text = "Late again"
+                                        Ui.Find(Of Button)(f, "cmdPrint").PerformClick()
+                                    End Sub)
+        Dim text = Filtered("Anna-Smith", "Utilities", "4PAY Warning")
+        Assert.Contains("Acme Payroll warns Anna Smith (employee 1, Clerk, employed from 1/15/2020).", text)
+        Assert.Contains("Offence: Late again", text)
+        Assert.Equal("Pat Clerk", CStr(Db.Rows("4PAY", "SELECT IssuedBy FROM Warning WHERE PersonId = 1")(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub SettlementAndLeaveFormFillTheirTemplates()
         Db.Exec("4PAY", "UPDATE PersonData SET PersonData_EmployDate = @p0 WHERE PersonData_PersonID = 1", New Date(2020, 1, 15))
         Payroll.Open()

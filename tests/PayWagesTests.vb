@@ -92,6 +92,9 @@ Public Class PayWagesTests
         ' Gross 18000: tax 2000; UIF 1% of the ceiling 17712.
         Assert.Equal({500D, 18000D, 177.12D, 15822.88D}, {Wage("TotAdd"), Wage("TotGPay"), Wage("UIF"), Wage("TotNetPay")})
         EditItem(w.grdAdd, "800")
+        ' frmWages takes clicks again after the edit dialog and after the payslip.
+        Dim enabled As New List(Of Boolean)
+        Ui.Run(Sub() enabled.Add(w.Enabled))
         Assert.Equal({800D, 18300D, 177.12D, 16122.88D}, {Wage("TotAdd"), Wage("TotGPay"), Wage("UIF"), Wage("TotNetPay")})
         DeleteItem(w.grdAdd, w.cmdAddDell)
         Assert.Equal({0D, 17500D, 15325D}, {Wage("TotAdd"), Wage("TotGPay"), Wage("TotNetPay")})
@@ -113,10 +116,12 @@ Public Class PayWagesTests
                    t.Start()
                    Ui.Raise(w.Command1, "OnClick")
                End Sub)
+        Ui.Run(Sub() enabled.Add(w.Enabled))
         DeleteItem(w.grdSub, w.cmdSubRemove)
         Assert.Equal({2175D, 15325D}, {Wage("TotSub"), Wage("TotNetPay")})
         Assert.Equal(0, Db.Rows("4PAY", "SELECT * FROM WageAdd").Count + Db.Rows("4PAY", "SELECT * FROM WageSub").Count)
         Assert.Equal(15075D, CDec(slip.Rows(0)("TotNetPay")))
+        Assert.Equal({True, True}, enabled)
         Assert.Empty(Ui.Messages.Where(Function(m) m.Contains("error")))
         Ui.Run(Sub() Ui.Raise(w.cmdBM, "OnClick"))
     End Sub

@@ -49,6 +49,7 @@ Friend Module Payroll
         Ui.Run(Sub()
                    modRecordSet.OpenConnection()
                    DialogOwners.Watch()
+                   ThreadErrors.Watch()
                    Login = Global.pay.My.MyProject.Forms.frmCompanyLogin
                    Login.Show()
                    Search(name)

@@ -59,14 +59,16 @@ Public Module Ui
         Seen.RemoveWhere(Function(x) Not x.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible OrElse Seen.Contains(f) Then Continue For
-            If f.GetType().Name = "MessageBoxForm" Then
+            If f.GetType().Name = "MessageBoxForm" OrElse TypeOf f Is ThreadExceptionDialog Then
                 Seen.Add(f)
                 Dim text = TryCast(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f), String)
+                ' The error dialog: its exception's message; Continue (Mono's Ignore) unless answered otherwise.
+                If TypeOf f Is ThreadExceptionDialog Then text = CType(f.GetType().GetField("e", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Exception).Message
                 Messages.Add(text)
                 Dim wanted = If(Answers.Count > 0, Answers.Dequeue(), Nothing)
                 Dim buttons = f.Controls.OfType(Of Button)().ToList()
                 Dim pick = buttons.FirstOrDefault(Function(b) wanted IsNot Nothing AndAlso b.Text.Replace("&", "") = wanted)
-                If pick Is Nothing Then pick = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK")
+                If pick Is Nothing Then pick = buttons.FirstOrDefault(Function(b) {"OK", "Ignore"}.Contains(b.Text.Replace("&", "")))
                 If pick Is Nothing Then pick = buttons.FirstOrDefault()
                 pick.PerformClick()
             Else
@@ -91,6 +93,18 @@ Public Module Ui
                 Next
             End If
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action (on the UI thread) as the message loop runs a user's click: an exception that it leaves goes to
+    ''' Application.OnThreadException, as Mono's NativeWindow.WndProc hands it on, not to the test.
+    ''' </summary>
+    Public Sub AsUser(action As Action)
+        Try
+            action()
+        Catch ex As Exception
+            GetType(Application).GetMethod("OnThreadException", BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {ex})
+        End Try
     End Sub
 
     ''' <summary>Raises a control's event as a user's action would (e.g. "OnClick").</summary>

@@ -3,8 +3,8 @@ Imports System.Reflection
 ''' <summary>
 ''' Under Mono, the forms that ShowDialog disables are enabled again only when the dialog raises FormClosed; many
 ''' of this program's dialogs end with Me.Dispose() inside their own ShowDialog, which raises none, so their owner
-''' stayed disabled. When such a dialog is disposed, this hands those forms back as .NET does (to a dialog still
-''' open, if any, else enabled). Dialogs are watched from the first message of their ShowDialog, before any click
+''' stayed disabled. When such a dialog is disposed, this enables again the forms that its ShowDialog disabled, as
+''' .NET does. Dialogs are watched from the first message of their ShowDialog, before any click
 ''' reaches them. It finds nothing to do on .NET.
 ''' </summary>
 Friend Class DialogOwners
@@ -37,14 +37,9 @@ Friend Class DialogOwners
         Watched.Remove(sender)
         If Not dialogs.Contains(sender) Then Return ' closed, so Mono handed them back
         dialogs.Remove(sender)
-        Dim open = dialogs.Cast(Of Form).LastOrDefault(Function(f) Not f.IsDisposed)
         Dim owners = CType(DisabledByShowDialog.GetValue(sender), ArrayList)
         For Each owner As Form In owners
-            If open Is Nothing OrElse dialogs.Contains(owner) Then
-                owner.Enabled = True
-            Else
-                CType(DisabledByShowDialog.GetValue(open), ArrayList).Add(owner)
-            End If
+            owner.Enabled = True
         Next
         owners.Clear()
     End Sub

@@ -229,14 +229,14 @@ Friend Class frmFilter
                             .IsShow = False
 
                             .strPassKey = VB6.GetItemData(Me.lstFilter, Me.lstFilter.SelectedIndex)
-                            ' This form closes and disposes itself before the warning dialog
-                            ' opens. After this line only frm4PAYWarning members may be used, not
-                            ' this form's controls.
-                            Me.Close()
+                            ' This form is hidden while the warning dialog is open and closes and
+                            ' disposes itself after it (closed before, its modal loop would take the
+                            ' quit message of the dialog's under Mono).
+                            Me.Hide()
                             Call focusMdi()
-                            ' The dialog is owned by frmLogin1, because this form is already
-                            ' closed.
+                            ' The dialog is owned by frmLogin1, because this form is hidden.
                             .ShowDialog(frmLogin1)
+                            Me.Close()
                             Call focusMdi()
 
                         End With

@@ -243,7 +243,7 @@ Partial Class frmStaffList
 		Me.DataList3.MultiSelect = False
 		Me.DataList3.Name = "DataList3"
 		Me.DataList3.ReadOnly = True
-		Me.DataList3.RowTemplate.Height = 16
+		Me.DataList3.RowTemplate.Height = 18 ' not 16: lower, Mono's DataGridView draws no text in Arial 8
 		Me.DataList3.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
 		Me.DataList3.ShowCellToolTips = False
 		Me.DataList3.Size = New System.Drawing.Size(500, 476)

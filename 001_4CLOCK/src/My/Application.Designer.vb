@@ -3,6 +3,7 @@ Namespace My
     Partial Friend Class MyApplication
         Protected Overrides Sub OnCreateMainForm()
             OpenConnection()
+            ThreadErrors.Watch()
             Me.MainForm = Global._4CLOCK.frmLogin1
         End Sub
     End Class

@@ -4,6 +4,7 @@ Namespace My
         Protected Overrides Sub OnCreateMainForm()
             OpenConnection()
             DialogOwners.Watch()
+            ThreadErrors.Watch()
             FrmAbout.SplashScreen = True
             FrmAbout.ShowDialog()
             Me.MainForm = Global.pay.frmCompanyLogin
