@@ -3,7 +3,7 @@ Imports System.Threading
 
 ''' <summary>
 ''' Test helper: runs test code on one UI thread (the program's forms live there), answers the
-''' program's message boxes (recording their texts) and drives the dialogs it opens.
+''' program's message boxes and error dialogs (recording their texts) and drives the dialogs it opens.
 ''' </summary>
 Public Module Ui
     Public ReadOnly Messages As New List(Of String)
