@@ -230,8 +230,8 @@ Friend Class frmFilter
 
                             .strPassKey = VB6.GetItemData(Me.lstFilter, Me.lstFilter.SelectedIndex)
                             ' This form is hidden while the warning dialog is open and closes and
-                            ' disposes itself after it (closed before, its modal loop would take the
-                            ' quit message of the dialog's under Mono).
+                            ' disposes itself after it: closed before, under Mono the quit message
+                            ' that ends its own modal loop would end the dialog's at once.
                             Me.Hide()
                             Call focusMdi()
                             ' The dialog is owned by frmLogin1, because this form is hidden.
