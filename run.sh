@@ -13,6 +13,7 @@ DATA=${DATA:-$ROOT/data}
 export SQLSERVER_PORT=${SQLSERVER_PORT:-1433}
 PORT=$SQLSERVER_PORT
 export LICENCE_PORT=${LICENCE_PORT:-$((PORT + 2))}
+SMTP_PORT=${SMTP_PORT:-$((PORT + 3))}
 export LANG=en_US.UTF-8
 mkdir -p "$DATA"
 
@@ -27,16 +28,18 @@ dsn() {
 
 services() {
   bash "$ROOT/stubs/SqlServer/sqlserver.sh" start "$DATA" || exit 1
-  trap 'bash "$ROOT/stubs/SqlServer/sqlserver.sh" stop "$DATA"; [ -z "${LPID:-}" ] || kill $LPID' EXIT
+  trap 'bash "$ROOT/stubs/SqlServer/sqlserver.sh" stop "$DATA"; [ -z "${LPID:-}" ] || kill $LPID; [ -z "${MPID:-}" ] || kill $MPID' EXIT
   schema cyretia "$ROOT/001_4CLOCK/sql/cyretia.sql"
   schema 4PAY "$ROOT/002_pay/sql/4PAY.sql"
 }
 
-# The licence server stand-in (stubs/LicenseServer, its log in LICENCE_LOG), and the payroll program's setting
-# (pay.exe.config in folder $1) pointed at it.
+# The licence server stand-in (stubs/LicenseServer, its log in LICENCE_LOG), also the update server with the upgrade
+# stand-in (stubs/4PAYSQLEXEUpgrades) in its folder data/4POSUpdate, and the payroll program's settings (pay.exe.config
+# in folder $1) pointed at it.
 licence() {
   export LICENCE_LOG=$DATA/licence.log
-  mono "$ROOT/stubs/LicenseServer/bin/Debug/LicenseServer.exe" "$LICENCE_PORT" >>"$LICENCE_LOG" 2>&1 & LPID=$!
+  mkdir -p "$DATA/4POSUpdate" && cp "$ROOT/stubs/4PAYSQLEXEUpgrades/bin/Debug/4PAYSQLEXEUpgrades.exe" "$DATA/4POSUpdate/"
+  mono "$ROOT/stubs/LicenseServer/bin/Debug/LicenseServer.exe" "$LICENCE_PORT" "$DATA/4POSUpdate" >>"$LICENCE_LOG" 2>&1 & LPID=$!
   sed -i "s#http://127.0.0.1:[0-9]*/#http://127.0.0.1:$LICENCE_PORT/#" "$1/pay.exe.config"
 }
 
@@ -64,11 +67,14 @@ case "${1:-}" in
     cd "$DATA" && mono "$ROOT/001_4CLOCK/src/bin/Debug/4CLOCK.exe"
     ;;
   pay)
-    for p in stubs/SqlServer/SqlServer stubs/LicenseServer/LicenseServer stubs/cmd/cmd stubs/unrar/unrar stubs/4Paybackup/4Paybackup 002_pay/src/pay; do
+    for p in stubs/SqlServer/SqlServer stubs/LicenseServer/LicenseServer stubs/SmtpServer/SmtpServer stubs/cmd/cmd stubs/unrar/unrar stubs/4Paybackup/4Paybackup stubs/4PAYSQLEXEUpgrades/4PAYSQLEXEUpgrades 002_pay/src/pay; do
       dotnet build "$ROOT/$p.vbproj" -v q -nologo || exit 1
     done
     services
     licence "$ROOT/002_pay/src/bin/Debug"
+    # E-mail: the mail server stand-in on SMTP_PORT, each message a .eml in data/mail; the SmtpPort setting pointed at it.
+    mono "$ROOT/stubs/SmtpServer/bin/Debug/SmtpServer.exe" "$SMTP_PORT" "$DATA/mail" >>"$DATA/smtp.log" 2>&1 & MPID=$!
+    sed -i "/name=\"SmtpPort\"/{n;s#<value>[0-9]*</value>#<value>$SMTP_PORT</value>#}" "$ROOT/002_pay/src/bin/Debug/pay.exe.config"
     # Backup DB and Restore DB: the backup program, unrar and the server's folder, as the code names them; cmd.exe on PATH.
     mkdir -p "$DATA/C:\\4PAYServer\\SqlData" && cp "$ROOT/stubs/4Paybackup/bin/Debug/4Paybackup.exe" "$DATA/c:\\4Pay\\4Paybackup.exe" && cp "$ROOT/stubs/unrar/bin/Debug/unrar.exe" "$DATA/C:\\4PAY\\unrar.exe"
     # Letter templates in the program's server folder (as named before and after AuditTrack upper-cases it).

@@ -107,12 +107,12 @@ Public Class BackupRestoreTests
         End Try
     End Sub
 
-    ' The payroll program in a process of its own: PayHost.exe, written here, whose Main runs Host.
-    Private Function StartHost() As Process
+    ' The payroll program in a process of its own: PayHost.exe, written here, whose Main runs Host (or the Shared Sub given).
+    Friend Shared Function StartHost(Optional host As MethodInfo = Nothing) As Process
         Dim asm = AppDomain.CurrentDomain.DefineDynamicAssembly(New AssemblyName("PayHost"), AssemblyBuilderAccess.Save, Bin)
         Dim t = asm.DefineDynamicModule("PayHost", "PayHost.exe").DefineType("PayHost")
         Dim main = t.DefineMethod("Main", MethodAttributes.Public Or MethodAttributes.Static)
-        main.GetILGenerator().Emit(OpCodes.Call, GetType(BackupRestoreTests).GetMethod(NameOf(Host)))
+        main.GetILGenerator().Emit(OpCodes.Call, If(host, GetType(BackupRestoreTests).GetMethod(NameOf(BackupRestoreTests.Host))))
         main.GetILGenerator().Emit(OpCodes.Ret)
         t.CreateType()
         asm.SetEntryPoint(main, PEFileKinds.WindowApplication)
@@ -121,7 +121,7 @@ Public Class BackupRestoreTests
         Return Start("mono", Bin & "PayHost.exe")
     End Function
 
-    Private Function Start(exe As String, args As String) As Process
+    Private Shared Function Start(exe As String, args As String) As Process
         Return Process.Start(New ProcessStartInfo(exe, args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
     End Function
 

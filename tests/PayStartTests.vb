@@ -89,6 +89,40 @@ Public Class PayStartTests
     End Sub
 
     <Fact>
+    Public Sub HelpDownloadLatestUpgradeDownloadsItEndsTheProgramAndRunsTheUpgrade()
+        Dim exe = "C:\4PAYUpgrade\4PAYSQLEXEUpgrades.exe", log = "4PAYSQLEXEUpgrades.log"
+        IO.File.Delete(exe) : IO.File.Delete(log)
+        Using p = BackupRestoreTests.StartHost(GetType(PayStartTests).GetMethod(NameOf(DownloadHost)))
+            Assert.True(p.WaitForExit(60000))
+            Assert.Equal("progress 100", p.StandardOutput.ReadToEnd().Trim())
+        End Using
+        Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "4PAYSQLEXEUpgrades.exe")), IO.File.ReadAllBytes(exe))
+        ' The upgrade stand-in, run by the payroll as it ended, writes its line.
+        For i = 1 To 50
+            If IO.File.Exists(log) Then Exit For
+            Threading.Thread.Sleep(200)
+        Next
+        Assert.Contains("4PAYSQLEXEUpgrades: ", IO.File.ReadAllText(log))
+    End Sub
+
+    ''' <summary>
+    ''' PayHost.exe's Main (the payroll ends itself): behind the licence check, Help, Download Latest 4PAY Upgrade, its
+    ''' button; once the program ended, writes how far the download's progress bar came.
+    ''' </summary>
+    Public Shared Sub DownloadHost()
+        Payroll.Open()
+        Dim bar As ProgressBar = Nothing
+        Ui.Run(Sub() bar = Global.pay.My.MyProject.Forms.frmShowDownloadProgress.ProgressBar1)
+        Dim upgrade = Payroll.Opens("Help", "Download Latest 4PAY Upgrade")
+        Ui.Run(Sub() CType(upgrade, frmCheckforUpdate).btnInstall.PerformClick())
+        For i = 1 To 300
+            If Payroll.Main.IsDisposed Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Console.WriteLine("progress " & bar.Value)
+    End Sub
+
+    <Fact>
     Public Sub HelpVerifyLicenseRunsTheCheckAndTheLicenceServerRefuses()
         Payroll.Open()
         Try

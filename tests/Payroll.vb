@@ -45,6 +45,7 @@ Friend Module Payroll
     ''' </summary>
     Public Function Open(Optional name As String = Company) As frmLogin1
         Global.pay.My.MySettings.Default("LicenseServiceUrl") = LicenceUrl
+        Global.pay.My.MySettings.Default("UpdateServerUrl") = New Uri(LicenceUrl).GetLeftPart(UriPartial.Authority) & "/"
         LicenseMgmt.ConfigureLicenseClient() ' the licence check's first step, before its verdict
         Ui.Run(Sub()
                    modRecordSet.OpenConnection()

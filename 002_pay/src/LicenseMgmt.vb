@@ -18,7 +18,7 @@ Module LicenseMgmt
     Public LoginSucceeded As Boolean
     Public licenseClient As LicensingServicereference.LicensingClient
     Public serviceHostAddress As String
-    Private WithEvents objWebClient As WebClient
+    Private WithEvents objWebClient As New WebClient
     Private encryptObj As EncodingByteArray
     Friend ServerNotFoundMessage As String
 
@@ -233,7 +233,7 @@ Module LicenseMgmt
 
         frmShowDownloadProgress.Show()
 
-        objWebClient.DownloadFileAsync(New Uri("http://203.0.113.10/4POSUpdate/4PAYSQLEXEUpgrades.exe"), UpdateFileDirectory & "4PAYSQLEXEUpgrades.exe")
+        objWebClient.DownloadFileAsync(New Uri(My.Settings.UpdateServerUrl & "4POSUpdate/4PAYSQLEXEUpgrades.exe"), UpdateFileDirectory & "4PAYSQLEXEUpgrades.exe")
 
     End Function
 
@@ -321,7 +321,7 @@ Module LicenseMgmt
 
         Directory.CreateDirectory(UpdateFileDirectory)
         frmShowDownloadProgress.Show()
-        objWebClient.DownloadFile(New Uri("http://203.0.113.10/4PayUpdate/" & VersionNumber & ".zip"), UpdateFileDirectory & VersionNumber & ".zip")
+        objWebClient.DownloadFile(New Uri(My.Settings.UpdateServerUrl & "4PayUpdate/" & VersionNumber & ".zip"), UpdateFileDirectory & VersionNumber & ".zip")
 
         If File.Exists(UpdateFileDirectory & "\" & VersionNumber & ".zip") Then
 

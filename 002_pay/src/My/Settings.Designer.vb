@@ -27,6 +27,15 @@ Namespace My
             End Get
         End Property
 
+        ''' <summary>The update server (the licence service's host) that Help, Download Latest 4PAY Upgrade downloads from.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:1435/")>
+        Public ReadOnly Property UpdateServerUrl() As String
+            Get
+                Return CType(Me("UpdateServerUrl"), String)
+            End Get
+        End Property
+
         ''' <summary>The SMTP server that e-mails pay slips and IRP5 forms.</summary>
         <Global.System.Configuration.ApplicationScopedSettingAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>
