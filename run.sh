@@ -43,6 +43,15 @@ licence() {
   sed -i "s#http://127.0.0.1:[0-9]*/#http://127.0.0.1:$LICENCE_PORT/#" "$1/pay.exe.config"
 }
 
+# The letter templates (002_pay/templates) in folder $1: one copy each, c:\4PayServer\<name>, which the other names
+# that the code gives it (C:\4PayServer\, C:\4PAYSERVER\, one file on Windows) link to. An edited copy is kept.
+templates() {
+  for f in "$ROOT"/002_pay/templates/*.txt; do
+    [ -e "$1/c:\\4PayServer\\${f##*/}" ] || cp "$f" "$1/c:\\4PayServer\\${f##*/}"
+    for d in 'C:\4PayServer\' 'C:\4PAYSERVER\'; do ln -sfn "c:\\4PayServer\\${f##*/}" "$1/$d${f##*/}"; done
+  done
+}
+
 # A database is made from its schema once, when it is new.
 schema() {
   dsn "$1" "$1"
@@ -58,6 +67,7 @@ case "${1:-}" in
     dotnet build "$ROOT/tests/Tests.vbproj" -v q -nologo || exit 1
     services
     licence "$ROOT/tests/bin/Debug"
+    templates "$ROOT/tests/bin/Debug"
     cd "$DATA" && timeout 2400 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test "$ROOT/tests/Tests.vbproj" --no-build "${@:2}"
     ;;
   4clock)
@@ -77,8 +87,7 @@ case "${1:-}" in
     sed -i "/name=\"SmtpPort\"/{n;s#<value>[0-9]*</value>#<value>$SMTP_PORT</value>#}" "$ROOT/002_pay/src/bin/Debug/pay.exe.config"
     # Backup DB and Restore DB: the backup program, unrar and the server's folder, as the code names them; cmd.exe on PATH.
     mkdir -p "$DATA/C:\\4PAYServer\\SqlData" && cp "$ROOT/stubs/4Paybackup/bin/Debug/4Paybackup.exe" "$DATA/c:\\4Pay\\4Paybackup.exe" && cp "$ROOT/stubs/unrar/bin/Debug/unrar.exe" "$DATA/C:\\4PAY\\unrar.exe"
-    # Letter templates in the program's server folder (as named before and after AuditTrack upper-cases it).
-    for f in "$ROOT"/002_pay/templates/*.txt; do for d in 'c:\4PayServer\' 'C:\4PAYSERVER\'; do cp "$f" "$DATA/$d${f##*/}"; done; done
+    templates "$DATA"
     cd "$DATA" && PATH="$ROOT/stubs/cmd/bin/Debug:$PATH" mono "$ROOT/002_pay/src/bin/Debug/pay.exe"
     ;;
   selnedex)

@@ -169,6 +169,25 @@ Public Class PayReportsTests
     End Sub
 
     <Fact>
+    Public Sub EditTextChangesTheTemplateThatTheNextLetterFills()
+        Db.Exec("4PAY", "UPDATE PersonData SET PersonData_EmployDate = @p0, PersonData_Department = 'Sales'", New Date(2020, 1, 15))
+        Payroll.Open()
+X, Sub(t)
+                                                                                               Ui.Find(Of TextBox)(t, "TextBox1").AppendText(vbCrLf & "Signed by $Name$.")
+                                                                                               Ui.Find(Of Button)(t, "cmdExit").PerformClick()
+                                                                                           End Sub)
+                                                         Ui.Find(Of Button)(f, "Button1").PerformClick()
+                                                         Ui.Find(Of RadioButton)(f, "optSelectEmployee").Checked = True
+                                                         Ui.Find(Of ListBox)(f, "lstFilter").SelectedIndex = 0
+                                                         Ui.Find(Of Button)(f, "cmdPreview").PerformClick()
+                                                         f.Close()
+                                                     End Sub)
+                              Payroll.Click("Utilities", "4PAY Agreement")
+                          End Sub)
+        Assert.Contains("Signed by Anna Smith.", text)
+    End Sub
+
+    <Fact>
     Public Sub ClockSummaryForAllSumsEachEmployeesClockedHoursInTheRange()
         Db.Exec("cyretia", "DELETE FROM Person")
         Db.Exec("cyretia", "DELETE FROM ClockSum")
