@@ -172,7 +172,11 @@ Public Class PayReportsTests
     Public Sub EditTextChangesTheTemplateThatTheNextLetterFills()
         Db.Exec("4PAY", "UPDATE PersonData SET PersonData_EmployDate = @p0, PersonData_Department = 'Sales'", New Date(2020, 1, 15))
         Payroll.Open()
-X, Sub(t)
+        Template("4PAYAgreement.txt")
+        ' Edit Text File edits C:\4PayServer\4PAYAgreement.txt; the letter reads the server folder's name for it (run.sh links them to one file).
+        Dim text = Report(Sub()
+                              Ui.OnForm("frmFilter", Sub(f)
+                                                         Ui.OnForm("frmReadWriteTextFile", Sub(t)
                                                                                                Ui.Find(Of TextBox)(t, "TextBox1").AppendText(vbCrLf & "Signed by $Name$.")
                                                                                                Ui.Find(Of Button)(t, "cmdExit").PerformClick()
                                                                                            End Sub)
