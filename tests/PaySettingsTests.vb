@@ -189,9 +189,18 @@ Public Class PaySettingsTests
     End Sub
 
     <Fact>
-    Public Sub MaintainPasswordsAddsAUserWithPermissionsThatTheMenusFollow()
-        Payroll.Reset(8)
+    Public Sub ACompanyAddedInParametersGetsItsFirstUserInMaintainPasswordsWhosePermissionsTheMenusFollow()
         Payroll.Open()
+        Parameters("cmdAdd", Sub(p)
+                                 p.txtCompanyName.Text = "Beta Foods" : p.txtCompanyAddress.Text = "1 Main Road" : p.txtEmailAddress.Text = "pay@beta.test"
+                                 p.txtMonthlyWorkingHours.Text = "160" : p.txtMonthlyPeriodNo.Text = "1" : p.txtMonthlyPeriodsinYear.Text = "12"
+                                 p.optUIFPerc.Checked = True : p.txtUIFEmployerRate.Text = "1" : p.optEmployeeUIFPerc.Checked = True : p.txtUIFEmployeeRate.Text = "1"
+                                 p.cmdExit.PerformClick()
+                             End Sub)
+        Payroll.Close()
+        ' No user yet: the menus open to Utilities, where Maintain Passwords is.
+        Payroll.Open("Beta Foods")
+        Assert.True(Payroll.Menu("Utilities").Enabled)
         Assert.False(Payroll.Menu("Help").Enabled)
         Dim list = Payroll.Opens("Utilities", "Mantain Passwords")
         Ui.Run(Sub()
@@ -217,13 +226,13 @@ Public Class PaySettingsTests
                    Ui.Find(Of Button)(list, "Command2").PerformClick()
                End Sub)
         Assert.Null(Failure)
-        Assert.Equal({"clerk1", "sam"}, names)
-        Assert.Equal("32", CStr(Db.Rows("4PAY", "SELECT SecurityBit FROM UserPasswords WHERE UserName = 'sam'")(0)(0)))
-        ' Logged in again, the menus open to both users' permissions.
+        Assert.Equal({"sam"}, names)
+        Assert.Equal("32", CStr(Db.Rows("4PAY", "SELECT SecurityBit FROM UserPasswords WHERE UserName = 'sam' AND CompanyID = 2")(0)(0)))
+        ' Logged in again, the menus open to that user's permissions.
         Payroll.Close()
-        Payroll.Open()
+        Payroll.Open("Beta Foods")
         Assert.True(Payroll.Menu("Help").Enabled)
-        Assert.False(Payroll.Menu("Reports").Enabled)
+        Assert.False(Payroll.Menu("Utilities").Enabled)
     End Sub
 
     <Fact>

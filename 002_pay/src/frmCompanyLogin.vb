@@ -114,9 +114,11 @@ Friend Class frmCompanyLogin
                 If CurrCellID > 0 Then
                     CompanyID = CurrCellID
                     Load_CompanyData()
-                    ' No user login: the menus open to the permissions (SecurityBit) of the company's users.
+                    ' No user login: the menus open to the permissions (SecurityBit) of the company's users; a company with no user
+                    ' yet opens Utilities (8), where Maintain Passwords gives it its first.
                     Dim rsUser As Recordset = getRSP("SELECT SecurityBit FROM UserPasswords WHERE Disabled = 0 AND CompanyID = ?", CompanyID)
                     Do While Not rsUser.EOF : frmLogin1.gBit = frmLogin1.gBit Or Val(rsUser.Fields("SecurityBit").Value & "") : rsUser.MoveNext() : Loop
+                    If rsUser.RecordCount = 0 Then frmLogin1.gBit = 8
                     frmLogin1.ShowDialog()
                 Else
                     MsgBox("Please Select Company Name !", MsgBoxStyle.Information, "Select Company Name")
