@@ -94,7 +94,7 @@ Public Class PayStartTests
         IO.File.Delete(exe) : IO.File.Delete(log)
         Using p = BackupRestoreTests.StartHost(GetType(PayStartTests).GetMethod(NameOf(DownloadHost)))
             Assert.True(p.WaitForExit(60000))
-            Assert.Equal("progress 100", p.StandardOutput.ReadToEnd().Trim())
+            Assert.Equal("progress 100, ended True", p.StandardOutput.ReadToEnd().Trim())
         End Using
         Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "4PAYSQLEXEUpgrades.exe")), IO.File.ReadAllBytes(exe))
         ' The upgrade stand-in, run by the payroll as it ended, writes its line.
@@ -107,9 +107,10 @@ Public Class PayStartTests
 
     ''' <summary>
     ''' PayHost.exe's Main (the payroll ends itself): behind the licence check, Help, Download Latest 4PAY Upgrade, its
-    ''' button; once the program ended, writes how far the download's progress bar came.
+    ''' button; writes how far the download's progress bar came and whether the program ended (no backup on the way).
     ''' </summary>
     Public Shared Sub DownloadHost()
+        Ui.Answers.Enqueue("No")
         Payroll.Open()
         Dim bar As ProgressBar = Nothing
         Ui.Run(Sub() bar = Global.pay.My.MyProject.Forms.frmShowDownloadProgress.ProgressBar1)
@@ -119,7 +120,7 @@ Public Class PayStartTests
             If Payroll.Main.IsDisposed Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Console.WriteLine("progress " & bar.Value)
+        Console.WriteLine("progress " & bar.Value & ", ended " & Payroll.Main.IsDisposed)
     End Sub
 
     <Fact>
