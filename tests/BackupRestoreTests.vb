@@ -75,6 +75,13 @@ Public Class BackupRestoreTests
             Assert.True(Drive(p, Password, rar))
         End Using
         Assert.Equal({"backed up"}, Db.Rows("DALRAZO", "SELECT Name FROM Marker").Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+        ' A second restore, from an archive without DALRAZO.bak (the payroll's), is refused: the database stays as it is.
+        Db.Exec("DALRAZO", "INSERT INTO Marker VALUES ('added after')")
+        rar = Backup("4PAY")
+        Using p = Start("mono", Bin & "selneDex.exe")
+            Assert.True(Drive(p, Password, rar))
+        End Using
+        Assert.Equal(2, Db.Rows("DALRAZO", "SELECT * FROM Marker").Count)
     End Sub
 
     ' The DSN's server is this PC as "." (port 1433); the tests' DSN names a port, so the program is told it runs on its server.

@@ -7,7 +7,7 @@ Public Class PayEmployeeTests
     Public Sub New()
         Ui.Reset()
         Payroll.Reset()
-        For Each t In {"Person", "PersonData", "PersonAdd", "PersonSub", "Addition", "Subtraction", "Department", "Positions", "Loan", "Wages", "LeaveTypes", "LeaveTran", "PersonAllowedLeave", "Person_WorkingDays", "Holidays"}
+        For Each t In {"Person", "PersonData", "PersonAdd", "PersonSub", "Addition", "Subtraction", "Department", "Positions", "Loan", "Wages", "LeaveTypes", "LeaveTran", "Person_WorkingDays", "Holidays"}
             Db.Exec("4PAY", "DELETE FROM " & t)
         Next
         Db.Exec("4PAY", "INSERT INTO Person (PersonID, CompanyID, Person_FirstName, Person_LastName, Person_QuickAccess, Person_Disabled) VALUES (1, 1, 'Ann', 'Lee', '1', 0)")
@@ -96,8 +96,8 @@ Public Class PayEmployeeTests
     End Sub
     <Fact>
     Public Sub LeaveInputsCountWorkingDaysRefuseLeaveBeyondWhatIsDueAndRemoveUnprocessedLeave()
+        ' The company's leave type is all that the employee's entitlement (PersonAllowedLeave) takes.
         Db.Exec("4PAY", "INSERT INTO LeaveTypes (LeaveTypeID, LeaveType, Duration, CompanyID) VALUES (1, 'Annual', 15, 1)")
-        Db.Exec("4PAY", "INSERT INTO PersonAllowedLeave (PersonID, LeaveTypeID, Duration) VALUES (1, 1, 15)")
         Db.Exec("4PAY", "INSERT INTO Person_WorkingDays (PersonID, Mon, Tue, Wed, Thur, Fri, Sat, Sun) VALUES (1, 1, 1, 1, 1, 1, 0, 0)")
         ' Monday 2 March 2026 to Friday 13 March: ten weekdays, one of them a holiday.
         Db.Exec("4PAY", "INSERT INTO Holidays (Description, HolidayDate, CompanyID, HolidayRate) VALUES ('Fair', '2026-03-04', 1, 2)")

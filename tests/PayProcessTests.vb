@@ -123,23 +123,53 @@ Public Class PayProcessTests
     <Fact>
     Public Sub ExportCsvWritesTheClockHoursOfTheDateRange()
         Employee(5, "Ann", 17300)
-        For Each t In {"Person", "Clock1", "ClockSum"}
+        Employee(6, "Bob", 8650)
+        For Each t In {"Person", "Clock", "Clock1", "ClockSum"}
             Db.Exec("cyretia", "DELETE FROM " & t)
         Next
-        Db.Exec("cyretia", "SET IDENTITY_INSERT Person ON; INSERT INTO Person (PersonID, Person_QuickAccess, Person_FirstName, Person_LastName, Person_Disabled) VALUES (5, '111', 'Ann', 'Lee', 0); SET IDENTITY_INSERT Person OFF")
-        Db.Exec("cyretia", "INSERT INTO Clock1 (Tina1_TinaID, PersonID, Tina_Date) VALUES (1, 5, @p0)", CStr(Today))
-        Db.Exec("cyretia", "INSERT INTO ClockSum (PersonID, Tina_LogoutDates, Tina_TotalHrsWorkeds) VALUES (5, @p0, '7.5')", CStr(Today.AddHours(17)))
-        Db.Exec("cyretia", "INSERT INTO ClockSum (PersonID, Tina_LogoutDates, Tina_TotalHrsWorkeds) VALUES (5, @p0, '3')", CStr(Today.AddDays(-40)))
-        Payroll.Open()
-        Ui.OnForm("frmDateRange", Sub(f)
-                                      CType(f, frmDateRange).dtpStart.Value = Today.AddDays(-1)
-                                      CType(f, frmDateRange).dtpEnd.Value = Today
-                                      Ui.Find(Of Button)(f, "cmdOk").PerformClick()
-                                  End Sub)
-        Payroll.Click("Utilities", "Export CSV")
+        Db.Exec("cyretia", "SET IDENTITY_INSERT Person ON; INSERT INTO Person (PersonID, Person_QuickAccess, Person_FirstName, Person_LastName, Person_Disabled) VALUES (5, '111', 'Ann', 'Lee', 0), (6, '222', 'Bob', 'Lee', 0); SET IDENTITY_INSERT Person OFF")
+        ' Bob last clocked out 40 days ago.
+        Db.Exec("cyretia", "INSERT INTO ClockSum (PersonID, Tina_LogoutDates, Tina_TotalHrsWorkeds) VALUES (6, @p0, '3')", Today.AddDays(-40).ToString("yyyy/MM/dd h:mm:ss tt"))
+        ' As on the PC, each program keeps the date format that its start sets (Ui.Run would carry the test's into each call).
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Using Threading.ExecutionContext.SuppressFlow()
+            Try
+                ' Ann clocks in and out at the clock console (001_4CLOCK), as it starts.
+                Dim console As Global._4CLOCK.frmLogin1 = Nothing
+                Ui.Run(Sub()
+                           Global._4CLOCK.modRecordSet.OpenConnection()
+                           console = Global._4CLOCK.My.MyProject.Forms.frmLogin1
+                           console.Show()
+                           console.txtaccesscode.Text = "111"
+                           console.Command4.PerformClick()
+                       End Sub)
+                Ui.OnForm("frmlogout", Sub(f)
+                                           Dim box = Ui.Find(Of ComboBox)(f, "cmblogout")
+                                           box.SelectedIndex = box.Items.IndexOf("Lunch")
+                                           Ui.Find(Of Button)(f, "Command5").PerformClick()
+                                           Ui.Find(Of Button)(f, "Command1").PerformClick()
+                                       End Sub)
+                Ui.Run(Sub()
+                           console.txtaccesscode.Text = "111"
+                           console.Command5.PerformClick()
+                           console.Dispose()
+                       End Sub)
+                Payroll.Open()
+                Ui.OnForm("frmDateRange", Sub(f)
+                                              CType(f, frmDateRange).dtpStart.Value = Today.AddDays(-1)
+                                              CType(f, frmDateRange).dtpEnd.Value = Today
+                                              Ui.Find(Of Button)(f, "cmdOk").PerformClick()
+                                          End Sub)
+                Payroll.Click("Utilities", "Export CSV")
+            Finally
+                Ui.Run(Sub() Threading.Thread.CurrentThread.CurrentCulture = culture)
+            End Try
+        End Using
         Dim file = modRecordSet.serverPath & "4CLOCK" & Today.ToString("yyyyMMdd") & ".csv"
         Assert.Contains("successfully exported to : " & file, Ui.Messages.Last())
-        Assert.Equal({"""Person_FirstName"",""Person_LastName"",""Tina_TotalHrsWorkeds"",", "Ann,Lee,7.5"}, IO.File.ReadAllLines(file))
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.Equal({"""Person_FirstName"",""Person_LastName"",""Tina_TotalHrsWorkeds"","}, lines.Take(1))
+        Assert.StartsWith("Ann,Lee,00:00:0", lines.Skip(1).Single())
     End Sub
 
     <Fact>
@@ -158,15 +188,13 @@ Public Class PayProcessTests
     End Sub
 
     <Fact>
-    Public Sub ImportEmployeeAddsEachRowAndReportsBlankAndShortLines()
+    Public Sub ImportEmployeeAddsEachRowToTheCompanyAndReportsBlankLines()
         Payroll.Open()
         Import("Import Employee Details", "FirstName,LastName,Mobile,Email,IdNo,Salary,PayInterval,Hours,Sex,DateEmployed,MaritalStatus,Children,DOB" & vbCrLf &
                "Cleo,Ngubane,0821234567,cleo@x.co,8001015009087,12000,Monthly,173,F,3/1/2020,Married,2,1/1/1980" & vbCrLf &
                ",Nobody,,,,,,,,,,," & vbCrLf &
-               "Dan,Roe,,,,900,Weekly,45,m,,Single,0," & vbCrLf &
-               "Eve,Short,,,,100,Monthly,40,F,,Single,0" & vbCrLf)
-        ' The last line has 12 columns (the form's label omits Sex): it fails at its 13th, after its Person row, and ends the import.
-        Assert.Equal({"First Name is blank at row no : 3", "Index was outside the bounds of the array."}, Ui.Messages)
+               "Dan,Roe,,,,900,Weekly,45,m,,Single,0," & vbCrLf)
+        Assert.Equal({"First Name is blank at row no : 3", "Import process completed."}, Ui.Messages)
         Dim p = Db.Rows("4PAY", "SELECT * FROM Person INNER JOIN PersonData ON PersonID=PersonData_PersonID ORDER BY PersonID")
         Assert.Equal(2, p.Count)
         Assert.Equal({"Cleo", "Ngubane", "0821234567", "Female", "Monthly", "Married"}, {"Person_FirstName", "Person_LastName", "Person_Cell", "PersonData_Sex", "PersonData_Interval", "PersonData_MStatus"}.Select(Function(c) CStr(p(0)(c))))
@@ -174,5 +202,13 @@ Public Class PayProcessTests
         Assert.Equal(#3/1/2020#, CDate(p(0)("PersonData_EmployDate")))
         Assert.Equal(CStr(p(0)("PersonID")), CStr(p(0)("Person_QuickAccess")))
         Assert.Equal({"Dan", "Male", "Weekly"}, {"Person_FirstName", "PersonData_Sex", "PersonData_Interval"}.Select(Function(c) CStr(p(1)(c))))
+        ' They belong to the company logged in: Periodic Inputs lists them.
+        Dim listed As List(Of String) = Nothing
+        Ui.OnForm("frmStaffList", Sub(list)
+                                      listed = Ui.Find(Of DataGridView)(list, "DataList3").Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToList()
+                                      list.Close()
+                                  End Sub)
+        Payroll.Click("Wages Maintenance", "Maintain Periodic Inputs")
+        Assert.Equal({"Cleo Ngubane", "Dan Roe"}, listed)
     End Sub
 End Class

@@ -201,9 +201,7 @@ Public Class PayReportsTests
 
     <Fact>
     Public Sub CheckStaffStatusShowsWhoIsLoggedInAndWhoIsOutForAReason()
-        Db.Exec("4PAY", "DELETE FROM LogoutReason")
-        Db.Exec("4PAY", "SET IDENTITY_INSERT LogoutReason ON")
-        Db.Exec("4PAY", "INSERT INTO LogoutReason (LogoutID, LogoutReason) VALUES (1, 'Lunch')")
+        ' The reasons are the payroll database's own (4PAY.sql), those that 4CLOCK's logout writes.
         For Each t In {"Person", "Clock1"}
             Db.Exec("cyretia", "DELETE FROM " & t)
         Next

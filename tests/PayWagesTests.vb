@@ -39,7 +39,6 @@ Public Class PayWagesTests
                                       GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})
                                       list.Close()
                                   End Sub)
-        Payroll.Open()
         Payroll.Click("Wages Maintenance", "Maintain Periodic Inputs")
         Dim w As frmWages = Nothing
         Ui.Run(Sub() w = Global.pay.My.MyProject.Forms.frmWages)
@@ -81,6 +80,7 @@ Public Class PayWagesTests
 
     <Fact>
     Public Sub PeriodicInputsLoadTheWageRecalculateOnHoursAndTakeAdditionsDeductionsAndAPayslip()
+        Payroll.Open()
         Dim w = OpenWages()
         Ui.Run(Sub()
                    w.txtHrs.Text = "160"
@@ -120,6 +120,38 @@ Public Class PayWagesTests
         Assert.Empty(Ui.Messages.Where(Function(m) m.Contains("error")))
         Ui.Run(Sub() Ui.Raise(w.cmdBM, "OnClick"))
     End Sub
+    <Fact>
+    Public Sub StaticAdditionOfTheEmployeeFormCountsInTheWage()
+        Payroll.Open()
+        ' Maintain Static Information: Ann's form, Add Addition (frm_Addition): 500 of the Bonus.
+        Ui.OnForm("frmStaffList", Sub(list)
+                                      Ui.OnForm("frmEmployDet", Sub(f)
+                                                                    Ui.OnForm("frm_Addition", Sub(a)
+                                                                                                  Ui.Find(Of ComboBox)(a, "cboAddList").SelectedIndex = 0
+                                                                                                  Ui.Find(Of TextBox)(a, "txtAmount").Text = "500.00"
+                                                                                                  Ui.Find(Of Button)(a, "cmdSave").PerformClick()
+                                                                                              End Sub)
+                                                                    Ui.Find(Of Button)(f, "cmdAdd_Addition").PerformClick()
+                                                                    f.Close()
+                                                                End Sub)
+                                      Dim grid = Ui.Find(Of DataGridView)(list, "DataList3")
+                                      grid.CurrentCell = grid.Rows(0).Cells(0)
+                                      GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, 0)})
+                                      Global.pay.My.MyProject.Forms.frmEmployDet.Dispose()
+                                      list.Close()
+                                  End Sub)
+        Payroll.Click("Wages Maintenance", "Maintain Static Information")
+        Dim w = OpenWages()
+        Dim shown = ""
+        Ui.Run(Sub()
+                   shown = w.grdCurrAdd.get_TextMatrix(1, 2)
+                   w.txtHrs.Text = "173"
+               End Sub)
+        ' 173 h at 100 and the 500: gross 17800, tax 2000, UIF 1% of the ceiling 17712.
+        Assert.Equal("Bonus", shown)
+        Assert.Equal({17800D, 15622.88D}, {Wage("TotGPay"), Wage("TotNetPay")})
+    End Sub
+
     ' Tax and UIF as frmWages works them out (CalculateTaxAndUIF) for a taxable amount and interval.
     Private Function TaxAndUif(taxable As Double, interval As Integer) As Double()
         Dim tax, uif As Double

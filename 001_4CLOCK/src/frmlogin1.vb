@@ -466,6 +466,7 @@ Friend Class frmLogin1
     End Sub
     Private Sub frmLogin1_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
       lblname.Text = "Hi " & Myname
+      setShortDateFormat()
 
 
     End Sub

@@ -210,4 +210,12 @@ VSE:
         End If
     End Function
 
+    ''' <summary>Dates show and convert as yyyy/MM/dd on this thread, as the payroll's start sets them.</summary>
+    Public Sub setShortDateFormat()
+        Dim ci As Globalization.CultureInfo = CType(Threading.Thread.CurrentThread.CurrentCulture.Clone(), Globalization.CultureInfo)
+        ci.DateTimeFormat.ShortDatePattern = "yyyy/MM/dd"
+        ci.DateTimeFormat.DateSeparator = "/"
+        Threading.Thread.CurrentThread.CurrentCulture = ci
+    End Sub
+
 End Module

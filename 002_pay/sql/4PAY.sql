@@ -146,8 +146,6 @@ GO
 CREATE TABLE LeaveTran (LeaveTranID int IDENTITY(1,1) PRIMARY KEY, PersonID int, WagePeriodNumber int, LeaveType int, Days int,
   DateStarted datetime, DateEnded datetime, Processed bit NOT NULL DEFAULT 0)
 GO
-CREATE TABLE PersonAllowedLeave (PersonID int, LeaveTypeID int, Duration int)
-GO
 CREATE TABLE Holidays (HolidayID int IDENTITY(1,1) PRIMARY KEY, Description nvarchar(100), HolidayDate datetime, CompanyID int,
   HolidayRate float)
 GO
@@ -179,6 +177,9 @@ GO
 CREATE VIEW QRY_GET_Menus AS SELECT GroupMenus.GroupID, Menus.MenuID, Menus.MnuName FROM GroupMenus INNER JOIN Menus ON GroupMenus.MenuID = Menus.MenuID
 GO
 CREATE VIEW QRY_GET_USERS AS SELECT UserID, UserName, FirstName, LastName, Disabled FROM UserPasswords
+GO
+-- Each person's leave entitlement: the leave types (and durations) of the person's company.
+CREATE VIEW PersonAllowedLeave AS SELECT Person.PersonID, LeaveTypes.LeaveTypeID, LeaveTypes.Duration FROM Person INNER JOIN LeaveTypes ON LeaveTypes.CompanyID = Person.CompanyID
 GO
 INSERT INTO Menus (MenuID, MnuName, MnuCaption, Mnu_Bit) VALUES
 (1,'mnuWagesMaintenance','Wages Maintenance',1), (2,'mnuMaintainStaticInformation','Maintain Static Information',1),
@@ -230,6 +231,7 @@ INSERT INTO PercAmounts (PercAmountID, PercAmount) VALUES (2,'Amount'), (3,'Perc
 INSERT INTO EarningTypes (EarningTypeID, EarningType) VALUES (1,'Earning'), (4,'Fringe Benefit'), (5,'Non-Taxable')
 INSERT INTO DeductionTypes (DeductionTypeID, DeductionDescr) VALUES (1,'Deduction'), (3,'Contribution')
 INSERT INTO CompanyEarnDeduct (AUTOID, Description) VALUES (1,'Basic Salary'), (2,'Basic + Additions'), (3,'Basic + Additions - Deductions')
+INSERT INTO LogoutReason (LogoutReason) VALUES ('Lunch'), ('Going Home'), ('Meeting'), ('Sick')
 INSERT INTO PensionTypes (PensionTypeID, PensionType) VALUES (1,'Pension Fund'), (2,'Provident Fund')
 INSERT INTO LoanTranTypes (LoanTranTypeID, TranType, EffectOnBalance) VALUES (1,'Loan',1), (2,'Repayment',-1)
 INSERT INTO RepaymentIntervals (IntervalID, RepaymentInterval) VALUES (1,'Weekly'), (2,'Monthly')

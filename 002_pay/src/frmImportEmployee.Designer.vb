@@ -94,7 +94,7 @@ Partial Class frmImportEmployee
         Me.Label1.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.Label1.Size = New System.Drawing.Size(431, 64)
         Me.Label1.TabIndex = 15
-        Me.Label1.Text = "FirstName, LastName, Mobile, Email, IdNo, Salary, PayInterval,  Hours, Date Emplo" & _
+        Me.Label1.Text = "FirstName, LastName, Mobile, Email, IdNo, Salary, PayInterval,  Hours, Sex, Date Emplo" & _
     "yed, Marital status, Number of Children, Date of Birth"
         '
         'frmImportEmployee

@@ -37,8 +37,8 @@ Friend Class frmImportEmployee
                                     If (LTrim(RTrim(mystr3(0)))) <> "" Then
                                         'add employee....
 
-                                        strSql = "INSERT INTO Person(Person_FirstName, Person_LastName, Person_Cell, Person_Email,Person_IDNo, Person_Disabled) " & _
-                                " VALUES ('" & Convert.ToString(mystr3(0)).Replace("'", "''") & "', '" & Convert.ToString(mystr3(1)).Replace("'", "''") & "', '" & Convert.ToString(mystr3(2)).Replace("'", "''") & "',  '" & Convert.ToString(mystr3(3)).Replace("'", "''") & "', '" & Convert.ToString(mystr3(4)).Replace("'", "''") & "', " & "0" & ")"
+                                        strSql = "INSERT INTO Person(Person_FirstName, Person_LastName, Person_Cell, Person_Email,Person_IDNo, Person_Disabled, CompanyID) " & _
+                                " VALUES ('" & Convert.ToString(mystr3(0)).Replace("'", "''") & "', '" & Convert.ToString(mystr3(1)).Replace("'", "''") & "', '" & Convert.ToString(mystr3(2)).Replace("'", "''") & "',  '" & Convert.ToString(mystr3(3)).Replace("'", "''") & "', '" & Convert.ToString(mystr3(4)).Replace("'", "''") & "', " & "0" & ", " & CompanyID & ")"
 
                                         getRS(strSql, False)
 

@@ -26,7 +26,7 @@ Friend Class frm_Addition
 		
 		' Numbers are written with the invariant culture so a comma decimal separator cannot break
 		' the SQL. Single quotes in the code and name are doubled.
-		rsAdd = getRS("Insert into PersonAdd (PersonAdd_PersonID, PersonAdd_AdditionID, PersonAdd_AdditionCode, PersonAdd_AdditionName, PersonAdd_Amount) Values(" & CLng(txtTmpPersonID.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CLng(txtTmpAddID.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & Replace(txtTmpAddCode.Text, "'", "''") & "', '" & Replace(txtAddName.Text, "'", "''") & "', " & CDec(txtAmount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")", False)
+		rsAdd = getRS("Insert into PersonAdd (PersonAdd_PersonID, PersonAdd_AdditionID, PersonAdd_AdditionCode, PersonAdd_AdditionName, PersonAdd_Amount, Naration) Values(" & CLng(txtTmpPersonID.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", " & CLng(txtTmpAddID.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & Replace(txtTmpAddCode.Text, "'", "''") & "', '" & Replace(txtAddName.Text, "'", "''") & "', " & CDec(txtAmount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", '" & Replace(txtAmount.Text, "'", "''") & "')", False)
 		
 
 		frmEmployDet.Load_AddGrid(CInt(txtTmpPersonID.Text))

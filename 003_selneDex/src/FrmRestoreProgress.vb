@@ -213,8 +213,8 @@ Public Class FrmRestoreProgress
                         System.IO.Directory.CreateDirectory("C:\DALRAZOServer\SqlData\RestoreBackup\Completed")
                     End If
 
-                    If System.IO.File.Exists("C:\DALRAZOServer\SqlData\RestoreBackup\TFM.bak") Then
-                        System.IO.File.Move("C:\DALRAZOServer\SqlData\RestoreBackup\TFM.bak", "C:\DALRAZOServer\SqlData\RestoreBackup\Completed\" & DateTime.UtcNow.ToString("UTC_dd_MMM_yyyy_H_mm_ss_") + "TFM.bak")
+                    If System.IO.File.Exists("C:\DALRAZOServer\SqlData\RestoreBackup\DALRAZO.bak") Then
+                        System.IO.File.Move("C:\DALRAZOServer\SqlData\RestoreBackup\DALRAZO.bak", "C:\DALRAZOServer\SqlData\RestoreBackup\Completed\" & DateTime.UtcNow.ToString("UTC_dd_MMM_yyyy_H_mm_ss_") + "DALRAZO.bak")
                     End If
                     For Each file As System.IO.FileInfo In dirInfo.GetFiles("TFMmonth*.bak")
                         If file.Length <> 0 Then
