@@ -150,6 +150,7 @@ Public Class PayWagesTests
         ' 173 h at 100 and the 500: gross 17800, tax 2000, UIF 1% of the ceiling 17712.
         Assert.Equal("Bonus", shown)
         Assert.Equal({17800D, 15622.88D}, {Wage("TotGPay"), Wage("TotNetPay")})
+        Ui.Run(Sub() Ui.Raise(w.cmdBM, "OnClick"))
     End Sub
 
     ' Tax and UIF as frmWages works them out (CalculateTaxAndUIF) for a taxable amount and interval.
