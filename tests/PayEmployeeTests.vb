@@ -69,7 +69,8 @@ Public Class PayEmployeeTests
                                                                                                  End Sub)
                                                                     Ui.Find(Of Button)(f, "cmdAdd_Subtraction").PerformClick()
                                                                     Ui.OnForm("frm_Addition", Sub(a)
-                                                                                                  ' Save without an amount: the error dialog, Continue, and the dialog goes on.
+                                                                                                  ' Save without an amount (the dialog, closed before, keeps its last): the error dialog, Continue, and the dialog goes on.
+                                                                                                  Ui.Find(Of TextBox)(a, "txtAmount").Text = ""
                                                                                                   Ui.AsUser(AddressOf Ui.Find(Of Button)(a, "cmdSave").PerformClick)
                                                                                                   Ui.Find(Of ComboBox)(a, "cboAddList").SelectedIndex = 0
                                                                                                   Ui.Find(Of TextBox)(a, "txtAmount").Text = "250.00"
