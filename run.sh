@@ -2,8 +2,8 @@
 # Builds, tests and starts the programs. Everything runs from one data folder (data/), where the
 # programs' Windows paths (c:\cyretiaServer\...) are plain file names, beside the SQL Server
 # stand-in (stubs/SqlServer) and its MariaDB.
-#   ./run.sh test      build everything and run the tests (starts and stops the services itself; more
-#                      arguments go to dotnet test, e.g. --filter PayEmployeeTests)
+#   ./run.sh test      build everything and run the tests in data/test/ (starts and stops the services itself;
+#                      more arguments go to dotnet test, e.g. --filter PayEmployeeTests)
 #   ./run.sh 4clock    the clocking manager console
 #   ./run.sh pay       the payroll program (its licence check asks the licence server stand-in, which refuses)
 #   ./run.sh selnedex  the restore tool (a server PC: C:\DALRAZOServer\SqlData, unrar and cmd.exe stand-ins)
@@ -61,6 +61,7 @@ schema() {
 
 case "${1:-}" in
   test)
+    DATA=$DATA/test && mkdir -p "$DATA"   # a data folder of the tests' own: they empty and rewrite tables
     dotnet build "$ROOT/stubs/SqlServer/SqlServer.vbproj" -v q -nologo || exit 1
     dotnet build "$ROOT/stubs/LicenseServer/LicenseServer.vbproj" -v q -nologo || exit 1
     dotnet build "$ROOT/stubs/SmtpServer/SmtpServer.vbproj" -v q -nologo || exit 1

@@ -111,10 +111,21 @@ Public Class PayEmployeeTests
         ' The company's leave type is all that the employee's entitlement (PersonAllowedLeave) takes.
         Db.Exec("4PAY", "INSERT INTO LeaveTypes (LeaveTypeID, LeaveType, Duration, CompanyID) VALUES (1, 'Annual', 15, 1)")
         Db.Exec("4PAY", "INSERT INTO Person_WorkingDays (PersonID, Mon, Tue, Wed, Thur, Fri, Sat, Sun) VALUES (1, 1, 1, 1, 1, 1, 0, 0)")
-        ' Monday 2 March 2026 to Friday 13 March: ten weekdays, one of them a holiday.
-        Db.Exec("4PAY", "INSERT INTO Holidays (Description, HolidayDate, CompanyID, HolidayRate) VALUES ('Fair', '2026-03-04', 1, 2)")
         Db.Exec("4PAY", "INSERT INTO LeaveTran (LeaveTranID, PersonID, WagePeriodNumber, LeaveType, Days, DateStarted, DateEnded, Processed) VALUES (1, 1, 1, 1, 4, '2025-01-06', '2025-01-09', 1), (2, 1, 1, 1, 3, '2025-02-03', '2025-02-05', 0)")
         Payroll.Open()
+        ' Monday 2 March 2026 to Friday 13 March: ten weekdays, one of them a holiday added in Edit Holidays,
+        ' its day picked in the calendar (which keeps the picker's time of day).
+        Dim holidays = CType(Payroll.Opens("Wages Maintenance", "Edit Holidays"), frmHolidaysList)
+        Ui.OnForm("frmHolidays", Sub(f)
+                                     Dim e = CType(f, frmHolidays)
+                                     e.txtHolidays.Text = "Fair"
+                                     e.DTPicker1.Value = #3/4/2026#.Add(CDate(e.DTPicker1.Value).TimeOfDay)
+                                     e.cmdClose.PerformClick()
+                                 End Sub)
+        Ui.Run(Sub()
+                   holidays.cmdNew.PerformClick()
+                   holidays.Close()
+               End Sub)
         Dim days = "", due = "", left As List(Of Object) = Nothing
         Ui.OnForm("frmStaffList", Sub(list)
                                       Ui.OnForm("frmLeavemanagement", Sub(f)

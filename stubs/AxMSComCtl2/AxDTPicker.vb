@@ -15,8 +15,10 @@ Namespace AxMSComCtl2
         Public Event Change As EventHandler
         Public Event ClickEvent As EventHandler
 
+        ' Starts on today's date with no time of day, as the ActiveX picker holds a date.
         Public Sub New()
             MyBase.Format = DateTimePickerFormat.Short
+            MyBase.Value = Today
         End Sub
         ' The designer's saved ActiveX state is accepted; its contents are not read.
         Public Property OcxState As AxHost.State
