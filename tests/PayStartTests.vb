@@ -32,16 +32,42 @@ Public Class PayStartTests
             Dim splash = NewWindow("About 4PAY", before)
             ' The check's message box (titled with the program's name) once the licence server refused.
             Dim message = NewWindow("pay", before)
-            Dim answer = Refused()
             X("windowfocus --sync " & message & " key Return")
-            ' Past the message the check fails on its trial expiry (LicenseMgmt's encryptObj is never made): the program ends.
+            ' Past the message the trial has expired: the registration's date check asks the server again, is refused, and the program ends.
             Dim ended = p.WaitForExit(20000)
             If Not ended Then p.Kill()
             Assert.NotEqual("", splash)
             Assert.NotEqual("", message)
-            Assert.Contains("GetUTCDate: refused", answer)
+            Assert.Equal(2, Text.RegularExpressions.Regex.Matches(Refused(), "GetUTCDate: refused").Count)
             Assert.True(ended)
             Assert.Equal("", NewWindow("Select a Company", before, 1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub StartWithoutInternetShowsTheRegistrationWhoseRegisterLaterEndsTheExpiredTrial()
+        ' A copy of the program whose licence server's host does not resolve.
+        Dim bin = IO.Path.Combine(IO.Path.GetTempPath(), "pay-offline")
+        IO.Directory.CreateDirectory(bin)
+        For Each f In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Where(Function(n) n.EndsWith(".dll") OrElse n.EndsWith("pay.exe"))
+            IO.File.Copy(f, IO.Path.Combine(bin, IO.Path.GetFileName(f)), True)
+        Next
+        Dim config = IO.File.ReadAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "pay.exe.config"))
+        IO.File.WriteAllText(IO.Path.Combine(bin, "pay.exe.config"), config.Replace(New Uri(LicenceUrl).GetLeftPart(UriPartial.Authority), "http://licence.invalid"))
+        Dim before = X("search --onlyvisible --name .")
+        Using p = Process.Start(New ProcessStartInfo("mono", IO.Path.Combine(bin, "pay.exe")) With {.UseShellExecute = False})
+            ' No connection to the licence cloud: its message, then the registration.
+            X("windowfocus --sync " & NewWindow("pay", before) & " key Return")
+            Dim register = NewWindow("4PAY Registration", before)
+            Dim shown = X("search --onlyvisible --name .")
+            X("windowfocus --sync " & register & " key alt+l")
+            Dim expired = NewWindow("pay", shown)
+            X("windowfocus --sync " & expired & " key Return")
+            Dim ended = p.WaitForExit(20000)
+            If Not ended Then p.Kill()
+            Assert.NotEqual("", register)
+            Assert.NotEqual("", expired)
+            Assert.True(ended)
         End Using
     End Sub
 
@@ -124,15 +150,21 @@ Public Class PayStartTests
     End Sub
 
     <Fact>
-    Public Sub HelpVerifyLicenseRunsTheCheckAndTheLicenceServerRefuses()
+    Public Sub HelpVerifyLicenseRunsTheCheckWhichTheLicenceServerRefusesAndTheProgramEnds()
+        Using p = BackupRestoreTests.StartHost(GetType(PayStartTests).GetMethod(NameOf(VerifyHost)))
+            Assert.True(p.WaitForExit(60000))
+            Dim messages = p.StandardOutput.ReadToEnd()
+            Assert.Contains("There occured some error while establishing 4Pay license cloud, please contact with 4Pay support!", messages)
+            Assert.DoesNotContain("successfully verified", messages)
+        End Using
+        ' Asked twice: the trial's date check, then the registration's, refused again, which ends the program.
+        Assert.Equal(2, Text.RegularExpressions.Regex.Matches(Refused(), "GetUTCDate: refused").Count)
+    End Sub
+
+    ''' <summary>PayHost.exe's Main: behind the licence check, Help, Verify License; writes the messages answered as the program ends.</summary>
+    Public Shared Sub VerifyHost()
         Payroll.Open()
-        Try
-            Payroll.Click("Help", "Verify License")
-        Catch ex As Exception
-            ' The check goes on past the refusal to its trial expiry message, which fails (LicenseMgmt's encryptObj is never made).
-        End Try
-        Assert.Contains("GetUTCDate: refused", Refused())
-        Assert.Contains("There occured some error while establishing 4Pay license cloud, please contact with 4Pay support!", Ui.Messages)
-        Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("successfully verified"))
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Console.WriteLine(String.Join(vbLf, Ui.Messages))
+        Payroll.Click("Help", "Verify License")
     End Sub
 End Class

@@ -19,7 +19,7 @@ Module LicenseMgmt
     Public licenseClient As LicensingServicereference.LicensingClient
     Public serviceHostAddress As String
     Private WithEvents objWebClient As New WebClient
-    Private encryptObj As EncodingByteArray
+    Private encryptObj As New EncodingByteArray
     Friend ServerNotFoundMessage As String
 
 
