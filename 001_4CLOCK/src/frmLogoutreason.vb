@@ -10,7 +10,7 @@ Partial Friend Class frmLogoutreason
 	End Sub
 
     Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdClose.Click
-        On Error Resume Next
+        On Error GoTo ErrHandler
         Dim RS As ADODB.Recordset
         Dim Barry2 As Short
         Dim Lary2, Lary3 As String
@@ -41,6 +41,8 @@ Partial Friend Class frmLogoutreason
         ' Empty text skips the insert, but text of only spaces is not empty and is saved.
         If Text1.Text = "" Then GoTo Line1
         RS = getRS("INSERT INTO LogoutReason(Logoutreason)values('" & retStr & "')")
+        ' getRS has shown the error and returned Nothing: the dialog stays open with its text.
+        If RS Is Nothing Then Exit Sub
         ' The reason list is refreshed before this dialog closes.
         frmmaintainLreason.DisLRe()
         Close()
@@ -51,6 +53,9 @@ Line1:
             MsgBox("Please enter Logout Reason.", MsgBoxStyle.OkOnly, "4CLOCK")
             Text1.Focus()
         End If
+        Exit Sub
+ErrHandler:
+        MsgBox("Logout Reason could not be saved. " & Err.Description, MsgBoxStyle.OkOnly, "4CLOCK")
     End Sub
 	
     Private Sub cmdexport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdexport.Click
