@@ -139,8 +139,8 @@ Friend Class frmdetail
     Private Sub frmdetail_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so the form sees keys before its controls. 27 is Escape.
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
-        ' Escape closes the form directly. The ClockForlogins cleanup and the frmshow reset in
-        ' cmdClose_Click run only when the Close button is used.
+        ' Escape closes the form directly. The frmshow reset in cmdClose_Click runs only when
+        ' the Close button is used; the ClockForlogins cleanup also runs when the form closes.
         If KeyAscii = 27 Then Me.Close()
         If KeyAscii = 0 Then eventArgs.Handled = True
     End Sub
@@ -162,6 +162,13 @@ Friend Class frmdetail
         CRViewer1.Width = Me.ClientRectangle.Width
     End Sub
     Private Sub frmdetail_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
+        Dim rsd As ADODB.Recordset
+        Dim strsql As Object
+        If DeleteForLogin = 2 Or DeleteForLogin = 3 Then
+            strsql = "Delete FROM ClockForlogins"
+            rsd = getRS(strsql)
+            DeleteForLogin = 0
+        End If
     End Sub
 
     Private Sub tmrzoom_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles tmrzoom.Tick
