@@ -94,7 +94,7 @@ Partial Class frmformaintenaicenew
 		Me.lblname.BackColor = System.Drawing.SystemColors.Window
 		Me.lblname.Cursor = System.Windows.Forms.Cursors.Default
 		Me.lblname.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.lblname.ForeColor = System.Drawing.Color.White
+		Me.lblname.ForeColor = System.Drawing.SystemColors.WindowText
 		Me.lblname.Location = New System.Drawing.Point(24, 16)
 		Me.lblname.Name = "lblname"
 		Me.lblname.RightToLeft = System.Windows.Forms.RightToLeft.No
