@@ -242,12 +242,12 @@ Friend Class frmmaintaindb
             If Mmin4 < 60 And Mmin4 > 9 And D2A > 9 And (myhrs2A < 60 And myhrs2A > 9) Then
                 strMtotalhrs0 = D2A & ":" & myhrs2A & ":" & Mmin4
             End If
-            If Mmin4 <= 9 And D2A > 9 And myhrs2A >= 60 Then
+            If Mmin4 <= 9 And myhrs2A >= 60 Then
                 myhrs3 = myhrs2A Mod 60
                 Mmin3 = myhrs2A \ 60
                 myhrs2A = myhrs3
                 D2A += Mmin3
-                strMtotalhrs0 = D2A & ":" & myhrs2A & ":" & "0" & Mmin4
+                strMtotalhrs0 = Format(D2A, "00") & ":" & Format(myhrs2A, "00") & ":" & "0" & Mmin4
             End If
             If Mmin4 >= 60 And D2A > 9 And myhrs2A >= 60 Then
                 myhrs3 = Mmin4 Mod 60
@@ -487,12 +487,15 @@ Friend Class frmmaintaindb
                 End If
             End If
 
-            ' These two run last and overwrite any earlier result for their ranges.
+            ' These run last and overwrite any earlier result for their ranges.
             If D2A < 9 And myhrs2A > 9 And Mmin4 > 9 Then
                 strMtotalhrs0 = "0" & D2A & ":" & myhrs2A & ":" & Mmin4
             End If
-            If D2A > 9 And Mmin4 > 9 And myhrs2A < 9 Then
+            If D2A > 9 And Mmin4 > 9 And myhrs2A <= 9 Then
                 strMtotalhrs0 = D2A & ":" & "0" & myhrs2A & ":" & Mmin4
+            End If
+            If D2A > 9 And Mmin4 <= 9 And myhrs2A <= 9 Then
+                strMtotalhrs0 = D2A & ":" & "0" & myhrs2A & ":" & "0" & Mmin4
             End If
             ' This stores the new running total and the corrected logout date, and marks the
             ' summary as logged out.
