@@ -76,7 +76,7 @@ Friend Class frmshow
 		If strlunch = "Lunch" Then
 			MHoldShow = 2
 			frmdetail.ForLunches()
-		ElseIf strtest = "test" Then 
+		ElseIf strtest = "Test" Then 
 			MHoldShow = 2
 			frmdetail.Fortest()
 		ElseIf Str7 = "Collection" Then 
