@@ -90,12 +90,11 @@ Partial Friend Class frmdetail
                     'CallInt for Monthly
                 ElseIf CallInt = 0 Then
                     If UsePeriod Then
-                        ' This range query joins only Wages and Person. It has no interval or
-                        ' TotHpay filter, so rows of every pay interval in the range are included,
-                        ' not just monthly ones.
+                        ' This range query joins only Wages and Person. It has no TotHpay filter;
+                        ' the interval filter keeps only monthly rows in the range.
                         SQL = "SELECT Person.PersonID, Person.Person_Title, Person.Person_FirstName, Person.Person_LastName, Person.Person_IDNo, Wages.UIF, Wages.UIF*2 AS TotUIF, Wages.Wage_PayPeriod ,Wages.Wage_PayPeriodNumber" & _
                          " FROM Wages INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID " & _
-                         " WHERE ( ((year(Wages.Start_Date))=" & glngCompanyYear & ")) "
+                         " WHERE ( ((year(Wages.Start_Date))=" & glngCompanyYear & ") AND Wages.Interval =3) "
                         ' With gInt = 3, gintCompanyPeriod is excluded from the range, the same
                         ' way the weekly branch excludes the open week.
                         If gInt = 3 Then
@@ -122,13 +121,12 @@ Partial Friend Class frmdetail
                             SQL = SQL & " AND ((Wages.Wage_PayPeriodNumber)>=" & lngFromPeriod & " AND (Wages.Wage_PayPeriodNumber)<=" & lngToPeriod & " ) AND Person.CompanyId=" & CompanyID & " order by Person.Person_FirstName asc;  "
                         End If
                     Else
-                        ' AND binds tighter than OR here, so the year test applies only to the
-                        ' weekly branch. Monthly rows for MonthlyPeriod match in any year. Both
+                        ' The year test applies to both the monthly and the weekly branch. Both
                         ' branches require TotHpay above zero.
                         SQL = "SELECT Person.PersonID, Person.Person_Title, Person.Person_FirstName, Person.Person_LastName, Person.Person_IDNo, Wages.UIF, Wages.UIF*2 AS TotUIF" & _
                     ",Wages.Wage_PayPeriod,Wages.Wage_PayPeriodNumber  FROM PersonData INNER JOIN (Wages INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID) ON PersonData.PersonData_PersonID = Person.PersonID " & _
-                    " WHERE (((Wages.Wage_PayPeriodNumber)=" & MonthlyPeriod & " AND Wages.Interval =3 AND Wages.TotHpay > 0) " & _
-                    "or ((Wages.Wage_PayPeriodNumber)=" & WeeklyPeriod & " AND Wages.Interval =1 AND Wages.TotHpay > 0) and ((year(Wages.Start_Date))=" & glngCompanyYear & ") )" & _
+                    " WHERE ((((Wages.Wage_PayPeriodNumber)=" & MonthlyPeriod & " AND Wages.Interval =3 AND Wages.TotHpay > 0) " & _
+                    "or ((Wages.Wage_PayPeriodNumber)=" & WeeklyPeriod & " AND Wages.Interval =1 AND Wages.TotHpay > 0)) and ((year(Wages.Start_Date))=" & glngCompanyYear & ") )" & _
                     " AND Person.CompanyId=" & CompanyID & _
                     " Order by Wages.Wage_PayPeriodNumber,Person.Person_FirstName asc;"
                     End If
@@ -138,12 +136,11 @@ Partial Friend Class frmdetail
                 'weekly
                 If CallInt = 1 Then
                     ' Summary mode sums every wage row per person into one line. A row counts when
-                    ' its start date falls in the company year, or when its end date does and
-                    ' TotHpay is above zero. A period spanning the year boundary can therefore be
-                    ' counted in both years.
+                    ' its start date falls in the company year and TotHpay is above zero, so a
+                    ' period spanning the year boundary is counted in one year only.
                     SQL = "SELECT Person.PersonID, Person.Person_Title, Person.Person_FirstName, Person.Person_LastName, Person.Person_IDNo, sum(Wages.UIF) as UIF, sum(Wages.UIF*2) AS TotUIF " & _
                         " FROM PersonData INNER JOIN (Wages INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID) ON PersonData.PersonData_PersonID = Person.PersonID" & _
-                        " WHERE (((year(Wages.Start_Date))=" & glngCompanyYear & ") or ((year(Wages.End_Date))=" & glngCompanyYear & ") AND Wages.TotHpay > 0) AND Person.CompanyId=" & CompanyID & _
+                        " WHERE (((year(Wages.Start_Date))=" & glngCompanyYear & ") AND Wages.TotHpay > 0) AND Person.CompanyId=" & CompanyID & _
                         " GROUP BY Person.PersonID, Person.Person_Title, Person.Person_FirstName, Person.Person_LastName, Person.Person_IDNo order by Person.Person_FirstName asc;"
                     'CallInt for weekly
                 ElseIf CallInt = 2 Then
@@ -157,7 +154,7 @@ Partial Friend Class frmdetail
                     ' report has no separate yearly summary.
                     SQL = "SELECT Person.PersonID, Person.Person_Title, Person.Person_FirstName, Person.Person_LastName, Person.Person_IDNo, sum(Wages.UIF) as UIF, sum(Wages.UIF*2) AS TotUIF " & _
                         " FROM  PersonData INNER JOIN (Wages INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID) ON PersonData.PersonData_PersonID = Person.PersonID " & _
-                        " WHERE (((year(Wages.Start_Date))=" & glngCompanyYear & ") or ((year(Wages.End_Date))=" & glngCompanyYear & ") AND Wages.TotHpay > 0) AND Person.CompanyId=" & CompanyID & _
+                        " WHERE (((year(Wages.Start_Date))=" & glngCompanyYear & ") AND Wages.TotHpay > 0) AND Person.CompanyId=" & CompanyID & _
                         " GROUP BY Person.PersonID, Person.Person_Title, Person.Person_FirstName, Person.Person_LastName, Person.Person_IDNo order by Person.Person_FirstName asc;"
                 End If
             End If
@@ -186,7 +183,11 @@ Partial Friend Class frmdetail
                 ' Loadint 0 with CallInt 1 sets no title here, so the report keeps the txtRepname
                 ' text from its design.
                 If CallInt = 2 Then
-                    CType(CRvirtualContrib.ReportDefinition.Sections("Section3").ReportObjects("txtRepname"), TextObject).Text = "UIF  Weekly Report for Week " & WeeklyPeriod
+                    If UsePeriod = True Then
+                        CType(CRvirtualContrib.ReportDefinition.Sections("Section3").ReportObjects("txtRepname"), TextObject).Text = "UIF  Weekly Report from Week " & lngFromPeriod & " to Week " & lngToPeriod
+                    Else
+                        CType(CRvirtualContrib.ReportDefinition.Sections("Section3").ReportObjects("txtRepname"), TextObject).Text = "UIF  Weekly Report for Week " & WeeklyPeriod
+                    End If
                     'CallInt for Monthly
                 ElseIf CallInt = 0 Then
                     If UsePeriod = True Then
@@ -281,7 +282,7 @@ Partial Friend Class frmdetail
                     "PersonData.PersonData_Interval  " & _
                     "FROM Company, ((LoanTran INNER JOIN Person ON LoanTran.PersonID = Person.PersonID) " & _
                     "INNER JOIN LoanTranTypes ON LoanTran.TranTypeID = LoanTranTypes.LoanTranTypeID) INNER JOIN PersonData ON Person.PersonID = PersonData.PersonData_PersonID  " & _
-                    "Where Person.Person_Disabled = 0 And Person.CompanyID=" & CompanyID & " " & _
+                    "Where Person.Person_Disabled = 0 And Person.CompanyID=" & CompanyID & " And Company.CompanyID = Person.CompanyID " & _
                     "ORDER BY LoanTran.PersonID, LoanTran.LoanTranID;"
             ElseIf Loadint = 1 Then
                 'If the user selects an individual then
@@ -301,7 +302,7 @@ Partial Friend Class frmdetail
                     "FROM Company, ((LoanTran INNER JOIN Person ON LoanTran.PersonID=Person.PersonID) " & _
                     "INNER JOIN LoanTranTypes ON LoanTran.TranTypeID=LoanTranTypes.LoanTranTypeID) " & _
                     "INNER JOIN PersonData ON Person.PersonID = PersonData.PersonData_PersonID " & _
-                    "Where Person_Disabled = 0 " & _
+                    "Where Person_Disabled = 0 AND Company.CompanyID = Person.CompanyID " & _
                     "AND LoanTran.PersonID = " & PersonID & " " & _
                     "ORDER BY LoanTran.PersonID, LoanTran.LoanTranID "
             End If
@@ -343,6 +344,7 @@ Partial Friend Class frmdetail
 
             focusMdi()
         Catch ex As Exception
+            MsgBox("There occurred an error while generating report." & vbTab & ex.Message)
 
         End Try
     End Sub
