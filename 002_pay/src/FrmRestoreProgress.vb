@@ -69,7 +69,9 @@ Public Class FrmRestoreProgress
         Dim dbpath As String = "C:\4PAYServer\SqlData\RestoreBackup\" + Path.GetFileName(BackupFile)
 
         Application.DoEvents()
-        File.Copy(BackupFile, dbpath, True)
+        If Not String.Equals(Path.GetFullPath(BackupFile), Path.GetFullPath(dbpath), StringComparison.OrdinalIgnoreCase) Then
+            File.Copy(BackupFile, dbpath, True)
+        End If
 
         Dim DtStr As String = DateTime.Now.ToString("dd-MMM-yyyy-H-mm-tt")
 
@@ -150,7 +152,15 @@ Public Class FrmRestoreProgress
                 Me.WriteLog("Restore failed for DB: " + RestoreDBName + ", RestoreBAKFileName-" + RestoreBAKFileName + ", DatabasePath-" + databasePath + vbTab + ex.Message + sqlComm.CommandText)
                 MsgBox("Restore failed for DB: " + RestoreDBName + ", RestoreBAKFileName-" + RestoreBAKFileName + ", DatabasePath-" + databasePath + vbTab + ex.Message + sqlComm.CommandText)
 
-                End
+                Try
+                    sqlComm.CommandText = "IF EXISTS (SELECT name FROM master.dbo.sysdatabases WHERE name = N'" + Replace(RestoreDBName, "'", "''") + "') alter database [" + Replace(RestoreDBName, "]", "]]") + "] set multi_user"
+                    sqlComm.ExecuteNonQuery()
+                Catch ee As Exception
+                    WriteLog("Unable to set database [" + RestoreDBName + "] back to multi user..." + ee.Message)
+                End Try
+            Finally
+                If sqlComm IsNot Nothing Then sqlComm.Dispose()
+                SqlCon.Dispose()
             End Try
         Else
             Exceptionoccured = False
@@ -171,7 +181,7 @@ Public Class FrmRestoreProgress
             End If
 
             Using w As StreamWriter = File.AppendText(logFilePath)
-                w.WriteLine(DateTime.UtcNow.ToString("UTC dd/MMM/yyyy hh:mm:ss") + vbTab + LogText, w)
+                w.WriteLine(DateTime.UtcNow.ToString("UTC dd/MMM/yyyy hh:mm:ss") + vbTab + LogText)
             End Using
 
         Catch ex As Exception
@@ -213,7 +223,7 @@ Public Class FrmRestoreProgress
             Me.Cursor = Cursors.No
 
             Try
-                If File.Exists("C:\4PAYServer\SqlData\RestoreBackup\" + Path.GetFileName(BackupFile)) Then
+                If File.Exists("C:\4PAYServer\SqlData\RestoreBackup\" + Path.GetFileName(BackupFile)) And Not String.Equals(Path.GetFullPath(BackupFile), Path.GetFullPath("C:\4PAYServer\SqlData\RestoreBackup\" + Path.GetFileName(BackupFile)), StringComparison.OrdinalIgnoreCase) Then
                     File.Delete("C:\4PAYServer\SqlData\RestoreBackup\" + Path.GetFileName(BackupFile))
                 End If
             Catch ex_ As Exception
@@ -286,6 +296,7 @@ Public Class FrmRestoreProgress
             Catch ex As Exception
                 Me.Dispose()
                 WriteLog("Unable to delete entry [" + dbToDrop + "] RECOVERY PENDING" + System.Environment.NewLine + ex.Message)
+                Throw
             Finally
                 Con.Dispose()
             End Try
