@@ -76,6 +76,7 @@ Module Module1
                 SqlConn.Open()
             Catch ex As Exception
                 WriteLog("There occured an error while connecting to Master database to fix the broken links of the database!.." & ex.Message)
+                Throw
             End Try
 
             SQuery = "BACKUP DATABASE [" & FromDBName & "] TO DISK = 'C:\4PayServer\SqlData\" & FromDBName & ".bak' With STATS"
@@ -104,6 +105,8 @@ Module Module1
             End If
         Catch ex As Exception
             MsgBox("Error in restore Database For DB :" & FromDBName & vbTab & ex.Message)
+        Finally
+            If SqlConn IsNot Nothing Then SqlConn.Dispose()
         End Try
     End Function
     Public Function GetServerPath()
@@ -326,16 +329,18 @@ Module Module1
                 End If
             End If
         Else
+            blnSuccess = False
             If blnDisplayMessage Then
                 strmessage = "Person not found."
                 strmessages = "Person Details could not be found."
-                blnSuccess = False
             End If
         End If
 
         If blnDisplayMessage And Len(strmessage) > 0 Then
+            ValidateClockin = stdMessageBox(blnSuccess, strmessages, lngIcon, True, Not blnClockingIn, dtLoginDate)
+        Else
+            ValidateClockin = blnSuccess
         End If
-        ValidateClockin = stdMessageBox(blnSuccess, strmessages, lngIcon, True, Not blnClockingIn, dtLoginDate)
         If blnSuccess = False And ValidateClockin = True And blnClockingIn = False Then
             dtLogoutDate = dtLoginDate
         End If
@@ -560,7 +565,8 @@ Module Module1
             AuditTrack("has printed a contract aggreement  for " & strName)
             Cursor.Current = Cursors.Default
         Catch ex As Exception
-
+            Cursor.Current = Cursors.Default
+            MsgBox("Error printing agreement: " & ex.Message)
         End Try
 
     End Sub
@@ -616,7 +622,8 @@ Module Module1
             AuditTrack("has printed a final settlement  for " & strName)
             Cursor.Current = Cursors.Default
         Catch ex As Exception
-
+            Cursor.Current = Cursors.Default
+            MsgBox("Error printing settlement: " & ex.Message)
         End Try
 
 
@@ -732,7 +739,8 @@ FileLoadErr: FileClose(CInt(iFile))
             focusMdi() : frmdetail.ShowDialog(frmLogin1) : focusMdi()
             AuditTrack("has printed a warning letter for " & strName)
         Catch ex As Exception
-
+            Cursor.Current = Cursors.Default
+            MsgBox("Error printing warning letter: " & ex.Message)
         End Try
     End Sub
     Public Sub PrintLeaveForm(ByRef strName As String, ByRef DateEmployed As String, ByRef strDaysTaken As String, ByVal Company_Name As String)
@@ -780,11 +788,12 @@ FileLoadErr: FileClose(CInt(iFile))
             Cursor.Current = Cursors.Default
             focusMdi() : frmdetail.ShowDialog(frmLogin1) : focusMdi()
             Cursor.Current = Cursors.Default
-            AuditTrack("has printed a final settlement  for " & strName)
+            AuditTrack("has printed a leave form for " & strName)
 
             Cursor.Current = Cursors.Default
         Catch ex As Exception
-
+            Cursor.Current = Cursors.Default
+            MsgBox("Error printing leave form: " & ex.Message)
         End Try
     End Sub
     Public Function RsToDataSet(ByVal rs As ADODB.Recordset) As DataSet
