@@ -51,10 +51,11 @@ Friend Class frm4PAYWarning
 			sqlStr = "INSERT INTO Warning (PersonId, IssuedBy, Designation, Description, ActionToBeTaken, IssuedDate, ExpiryDate) " & _
 			" VALUES ('" & Replace(strPassKey, "'", "''") & "', '" & Replace(txtIssuedBy.Text, "'", "''") & "', '" & Replace(txtDisgnation.Text, "'", "''") & "', '" & Replace(txtOffenceDescription.Text, "'", "''") & "', " & _
 			" '" & Replace(txtAction.Text, "'", "''") & "', '" & dtDateIssued.Value & "', '" & dtExpiryDate.Value & "') "
-			' The letter still prints if this insert throws, since the Catch is empty.
-			getRS(sqlStr, False)
+			' If this insert throws, the error is shown and the letter is not printed.
+			getRS(sqlStr, True)
 		Catch ex As Exception
-			
+			MsgBox("The warning could not be saved: " & ex.Message, MsgBoxStyle.Critical)
+			Exit Sub
 		End Try
 		
 		PrintWarning((myRs.Fields("EmpName").Value), (myRs.Fields("EmployeeNo").Value), CStr(dtDateIssued._Value), CStr(dtExpiryDate._Value), txtIssuedBy.Text, (myRs.Fields("Person_Position").Value), txtDisgnation.Text, txtOffenceDescription.Text, txtAction.Text, (myRs.Fields("PersonData_EmployDate").Value), (myRs.Fields("Company_Name").Value))
