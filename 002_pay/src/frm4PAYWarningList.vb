@@ -68,7 +68,7 @@ Friend Class frm4PAYWarningList
 				frm4PAYWarning.txtIssuedBy.ReadOnly = True
 				frm4PAYWarning.txtDisgnation.ReadOnly = True
 				frm4PAYWarning.txtOffenceDescription.ReadOnly = True
-				frm4PAYWarning.txtOffenceDescription.ReadOnly = True
+				frm4PAYWarning.txtAction.ReadOnly = True
 				frm4PAYWarning.dtDateIssued.Enabled = False
 				frm4PAYWarning.dtExpiryDate.Enabled = False
 				frm4PAYWarning.txtIssuedBy.Text = rs("IssuedBy").Value
