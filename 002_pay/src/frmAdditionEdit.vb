@@ -103,8 +103,8 @@ Error_Renamed:
 	End Sub
 	
 	''' <summary>
-	''' Valid does not call CheckCode, so duplicate codes are caught only when focus leaves this
-	''' box.
+	''' Duplicate codes are reported when focus leaves this box, and Valid checks them again before
+	''' a save.
 	''' </summary>
 	Private Sub txtCode_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtCode.Leave
 		If CheckCode Then
@@ -122,11 +122,11 @@ Error_Renamed:
 		CheckCode = False
 		If txtCode.Text <> "" Then
 			If blnAdd Then
-				SQL = "SELECT * FROM Addition WHERE Addition_Code = '" & Replace(txtCode.Text, "'", "''") & "'"
+				SQL = "SELECT * FROM Addition WHERE CompanyID = " & CompanyID & " AND Addition_Code = '" & Replace(txtCode.Text, "'", "''") & "'"
 			Else
 				' When editing, the record's own row is excluded so keeping its code is not a
 				' duplicate.
-				SQL = "SELECT * FROM Addition WHERE Addition_Code = '" & Replace(txtCode.Text, "'", "''") & "' AND AdditionID <> " & AdditionID
+				SQL = "SELECT * FROM Addition WHERE CompanyID = " & CompanyID & " AND Addition_Code = '" & Replace(txtCode.Text, "'", "''") & "' AND AdditionID <> " & AdditionID
 				
 			End If
 			rs = getRS(SQL)
@@ -140,6 +140,10 @@ Error_Renamed:
 		Valid = False
 		If txtCode.Text = "" Then
 			MsgBox(" Please enter the Addition Code ", MsgBoxStyle.Information)
+			txtCode.Focus()
+			Exit Function
+		ElseIf CheckCode Then
+			MsgBox("This code already exists", MsgBoxStyle.Information)
 			txtCode.Focus()
 			Exit Function
 		ElseIf txtName.Text = "" Then 
