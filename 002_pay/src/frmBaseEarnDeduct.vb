@@ -60,7 +60,7 @@ Friend Class frmBaseEarnDeduct
         strQuery = strQuery & " Where AdditionID <> " & CodeID
         rsTemp = getRS(strQuery, False)
         lstBaseEarnDeduct.Items.Clear()
-        rsTemp.MoveFirst()
+        If Not rsTemp.EOF Then rsTemp.MoveFirst()
         Do While Not rsTemp.EOF
             ' Each item shows "Code-Name" and carries AdditionID as its item data. For example,
             ' code OT, name Overtime and ID 7 become "OT-Overtime" with data 7.
@@ -105,7 +105,7 @@ Friend Class frmBaseEarnDeduct
         Dim rsTemp As New ADODB.Recordset
         Dim rsChecked As New ADODB.Recordset
         Dim intCount As Short
-        If CallInt = 1 Or CallInt = 3 Then
+        If CallInt = 1 Then
             rsTemp = getRS("SELECT * from EarnDeduct Where CodeID= " & CStr(CodeID) & " AND AddSubID =  1", False)
         Else
             rsTemp = getRS("SELECT * from EarnDeduct Where CodeID= " & CStr(CodeID) & " AND AddSubID =  2", False)
