@@ -62,7 +62,7 @@ Friend Class frmCompanyEarnDeduct
 	End Sub
 	
 	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-		If txtRate.Text <> "" Then
+		If txtRate.Text <> "" AndAlso IsNumeric(txtRate.Text) Then
 			Dim PercAmt As Short
 			
 			If optPerc.Checked Then
