@@ -19,8 +19,8 @@ Friend Class frmCompanyList
 		' The flag stops the CheckStateChanged handler from reloading the list when the box is
 		' ticked during load.
 		Loading = True
-		LoadList()
         chkActiveOnly.CheckState = System.Windows.Forms.CheckState.Checked
+		LoadList()
 		Loading = False
 	End Sub
 	Sub LoadList()
