@@ -51,7 +51,7 @@ Friend Class frmCompanyLogin
         End If
     End Sub
     ''' <summary>
-    ''' Rebuilds the grid with active companies whose name contains every typed word.
+    ''' Rebuilds the grid with active companies (or all companies when toggled) whose name contains every typed word.
     ''' </summary>
     Private Sub doSearch()
         Dim da As OleDb.OleDbDataAdapter
@@ -79,7 +79,11 @@ Friend Class frmCompanyLogin
 
         End If
 
-        FilterSQL = " WHERE Active = 1 " & FilterSQL
+        If gAll Then
+            FilterSQL = " WHERE 1 = 1 " & FilterSQL
+        Else
+            FilterSQL = " WHERE Active = 1 " & FilterSQL
+        End If
 
         gRS = modRecordSet.getRS("SELECT DISTINCT CompanyID,  Company_Name FROM Company " & FilterSQL & " ORDER BY Company_Name", False)
         da = New OleDb.OleDbDataAdapter
