@@ -260,7 +260,7 @@ ErrorHandler:
         'UPGRADE_WARNING: Couldn't resolve default property of object lData. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6BA9B8D2-2A32-4B6E-8D36-44949974A5B4"'
         Dim lData As Object
 		
-		' From here on any failing statement is skipped. A registry write that fails does not stop
+		' Until the save, any failing statement is skipped. A registry write that fails does not stop
 		' SaveCompanyData or the form closing.
 		On Error Resume Next
 		If Trim(Me.txtCompanyName.Text) = "" Then
@@ -333,11 +333,17 @@ ErrorHandler:
 		
 		' The registry settings are written before the company data is saved. After saving, focus
 		' returns to frmLogin1 and this form is disposed.
+		On Error GoTo SaveFailed
 		SaveCompanyData()
+		On Error Resume Next
 		
 		frmLogin1.Activate()
 		frmLogin1.Focus()
 		Me.Dispose()
+		Exit Sub
+		
+SaveFailed: 
+		MsgBox(Err.Number & "-" & Err.Description)
 		
 	End Sub
 End Class
