@@ -20,7 +20,7 @@ Partial Friend Class frmCompanyParameters
          Dim strYear As String
 
          If IsNumeric(Me.txtMonthlyWorkingHours.Text) Then
-             strNormalHours = Me.txtMonthlyWorkingHours.Text
+             strNormalHours = CDbl(Me.txtMonthlyWorkingHours.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
          Else
              ' The literal NULL goes into the SQL unquoted, so a blank or non-numeric entry clears
              ' the column. The same applies to period, periods in year, Sunday offset and year.
@@ -29,28 +29,28 @@ Partial Friend Class frmCompanyParameters
 
 
          If IsNumeric(Me.txtMonthlyPeriodNo.Text) Then
-             strPeriod = Me.txtMonthlyPeriodNo.Text
+             strPeriod = CDbl(Me.txtMonthlyPeriodNo.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
          Else
              strPeriod = "NULL"
          End If
 
 
          If IsNumeric(Me.txtMonthlyPeriodsinYear.Text) Then
-             strPeriodsInYear = Me.txtMonthlyPeriodsinYear.Text
+             strPeriodsInYear = CDbl(Me.txtMonthlyPeriodsinYear.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
          Else
              strPeriodsInYear = "NULL"
          End If
 
 
          If IsNumeric(Me.txtSundayDelta.Text) Then
-             strStart_of_week_from_sunday = Me.txtSundayDelta.Text
+             strStart_of_week_from_sunday = CDbl(Me.txtSundayDelta.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
          Else
              strStart_of_week_from_sunday = "NULL"
          End If
 
 
          If IsNumeric(Me.txtUIFCeiling.Text) Then
-             strUIFCeiling = Me.txtUIFCeiling.Text
+             strUIFCeiling = CDbl(Me.txtUIFCeiling.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
          Else
              ' Unlike the other numeric fields, a non-numeric UIF ceiling is saved as 0, not NULL.
              strUIFCeiling = "0"
@@ -58,7 +58,7 @@ Partial Friend Class frmCompanyParameters
 
 
          If IsNumeric(Me.txtYear.Text) Then
-             strYear = Me.txtYear.Text
+             strYear = CDbl(Me.txtYear.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
          Else
              strYear = "NULL"
          End If
@@ -130,6 +130,7 @@ Partial Friend Class frmCompanyParameters
                      getRS(sSQL, False)
                  Next
              Catch ex As Exception
+                 MsgBox("Leave durations could not all be saved: " & ex.Message, MsgBoxStyle.Exclamation)
 
              End Try
 
@@ -183,7 +184,7 @@ Partial Friend Class frmCompanyParameters
              ' The new ID is the highest existing CompanyID plus one. It is read before the
              ' inserts and kept in CompanyID, so the inserts below and the reload all use it.
              RS = getRS("Select Max(CompanyID) + 1 as Id from Company ", False)
-             CompanyID = RS.Fields("Id").Value
+             CompanyID = IIf(IsDBNull(RS.Fields("Id").Value), 1, RS.Fields("Id").Value)
 
              getRS("Insert InTo Company(CompanyId, Company_BackupPath, Company_PhysicalAddress, Company_Name, Company_Email, Company_TaxNumber, Company_Fax, Company_Telephone) Values(" _
                           & CompanyID & ", '" & Replace(Trim(Me.TxtBackupPath.Text), "'", "''") & "', '" & Replace(Trim(Me.txtCompanyAddress.Text), "'", "''") _
@@ -265,7 +266,9 @@ Partial Friend Class frmCompanyParameters
 
         ' Saving first gives a new company its CompanyID and stores the selected pay frequency
         ' before the tax rows are tagged with both.
+        On Error GoTo ImportFailed
         Call SaveCompanyData()
+        On Error Resume Next
         With Me.CommonDialogTax
             .DialogTitle = "Open File"
             .Filter = "(*.csv)|*.csv"
@@ -349,6 +352,11 @@ Partial Friend Class frmCompanyParameters
                     'Display text in the center
                     G.DrawString(CStr(lngPercent.ToString & " %"), objFont, objBrush, lngXPos, lngYPos)
                 Loop
+                MyTextStream.Close()
+                G.Dispose()
+                objFont.Dispose()
+                objBrush.Dispose()
+                objFontFamily.Dispose()
 
             End If
 
@@ -362,6 +370,10 @@ Partial Friend Class frmCompanyParameters
         Me.cmdImportTaxTable.Enabled = True
         Me.StatusBar1.Visible = False
         Cursor.Current = Cursors.Default
+        Exit Sub
+
+ImportFailed:
+        MsgBox(Err.Number & "-" & Err.Description)
     End Sub
 
    
