@@ -82,46 +82,46 @@ Friend Class frmConfigure
 		Dim strEmployeeContr As String
 		Dim strEmployerContr As String
 		Dim intPayFrequencyiD As Integer
-		' Non-numeric entries, including blanks, are written as SQL NULL. The text is concatenated
+		' Non-numeric entries, including blanks, are written as SQL NULL. The value is concatenated
 		' into the SQL unquoted.
 		If IsNumeric(txtNormalHours.Text) Then
-			strNormalHours = txtNormalHours.Text
+			strNormalHours = SqlNumber(txtNormalHours.Text)
 		Else
 			strNormalHours = "NULL"
 		End If
 		If IsNumeric(txtPeriod.Text) Then
-			strPeriod = txtPeriod.Text
+			strPeriod = SqlNumber(txtPeriod.Text)
 		Else
 			strPeriod = "NULL"
 		End If
 		If IsNumeric(txtPeriodsinYear.Text) Then
-			strPeriodsinYear = txtPeriodsinYear.Text
+			strPeriodsinYear = SqlNumber(txtPeriodsinYear.Text)
 		Else
 			strPeriodsinYear = "NULL"
 		End If
 		If IsNumeric(txtSundayDelta.Text) Then
-			strSundayDelta = txtSundayDelta.Text
+			strSundayDelta = SqlNumber(txtSundayDelta.Text)
 		Else
 			strSundayDelta = "NULL"
 		End If
 		If IsNumeric(txtUIFCeiling.Text) Then
-			strUIFCeiling = txtUIFCeiling.Text
+			strUIFCeiling = SqlNumber(txtUIFCeiling.Text)
 		Else
 			' Unlike the other fields, an unreadable UIF ceiling is saved as 0, not NULL.
 			strUIFCeiling = "0"
 		End If
 		If IsNumeric(txtYear.Text) Then
-			strYear = txtYear.Text
+			strYear = SqlNumber(txtYear.Text)
 		Else
 			strYear = "NULL"
 		End If
         If IsNumeric(txtEmployeeContr.Text) Then
-            strEmployeeContr = txtEmployeeContr.Text
+            strEmployeeContr = SqlNumber(txtEmployeeContr.Text)
         Else
             strEmployeeContr = "NULL"
         End If
         If IsNumeric(txtEmployerContr.Text) Then
-            strEmployerContr = txtEmployerContr.Text
+            strEmployerContr = SqlNumber(txtEmployerContr.Text)
         Else
             strEmployerContr = "NULL"
         End If
@@ -179,6 +179,10 @@ Friend Class frmConfigure
 		Load_CompanyData()
 	End Sub
 	
+	Private Function SqlNumber(ByVal s As String) As String
+		Return CDbl(s).ToString(System.Globalization.CultureInfo.InvariantCulture)
+	End Function
+	
 	Private Sub LoadPayFrequency()
 		Dim rs As New Recordset
         rs = getRS("select * from PayFrequencies order by 1", False)
@@ -230,8 +234,12 @@ Friend Class frmConfigure
 		Call RegCloseKey(hKey)
 		'end of save settings
 		DropWageUpdateTable()
+		On Error GoTo SaveFailed
 		SaveCompanyData()
 		Me.Close()
+		Exit Sub
+SaveFailed:
+		MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 	End Sub
 	
 	Private Sub cmdUndo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUndo.Click
