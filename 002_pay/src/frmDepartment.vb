@@ -49,9 +49,9 @@ Friend Class frmdepartment
 #End Region
 	
 	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
-		' Any failing step is skipped without a message, so the lists are still refreshed and the
-		' form still disposed.
-		On Error Resume Next
+		' A failing save shows a message and leaves the form open with the entry kept. Once saved,
+		' a failing refresh is skipped and the form is still disposed.
+		On Error GoTo SaveErr
 		
 		' A name of only spaces passes this check. An empty name leaves the form open.
 		If txtDepartment.Text <> "" Then
@@ -68,6 +68,7 @@ Friend Class frmdepartment
 				.Fields("Department_Name").Value = txtDepartment.Text
 				.Update()
 			End With
+			On Error Resume Next
 			
 			' With CallInt 1 the new name is also selected in the employee form's combo. Any other
 			' value refreshes both lists instead.
@@ -84,6 +85,9 @@ Friend Class frmdepartment
             Exit Sub
         End If
 		Me.Dispose()
+		Exit Sub
+SaveErr:
+		MsgBox(Err.Description, MsgBoxStyle.Critical)
 	End Sub
 	
 	Private Sub cmdUndo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdUndo.Click
