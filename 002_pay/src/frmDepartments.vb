@@ -114,16 +114,20 @@ Friend Class frmDepartments
 	End Sub
 	
 	''' <summary>
-	''' KeyPress runs before the key reaches the box, so the filter uses the text as it stood before
-	''' this key.
+	''' KeyPress runs before the key reaches the box, so the filter is posted to run once this key
+	''' has been applied to the text.
 	''' </summary>
 	Private Sub txtSearchDepartments_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtSearchDepartments.KeyPress
 		Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
 		If KeyAscii <> 0 Then
-			LoadListView(1)
+			Me.BeginInvoke(New System.Windows.Forms.MethodInvoker(AddressOf LoadFilteredList))
 		End If
 		If KeyAscii = 0 Then
 			eventArgs.Handled = True
 		End If
+	End Sub
+	
+	Private Sub LoadFilteredList()
+		LoadListView(1)
 	End Sub
 End Class
