@@ -23,14 +23,17 @@ Friend Class frmDetailClock
 
     ''' <summary>
     ''' Deletes every Coin row tied to a Wages row whose pay period number is gintCompanyPeriod. The
-    ''' match is on period number alone, across all people. It does nothing when none match, and
+    ''' match is on period number and start year of unprocessed wage rows, across all people. It does nothing when none match, and
     ''' issues one delete per coin.
     ''' </summary>
     Private Sub DeleteCoins()
 
         Dim strsql As String
         Dim mrs As Recordset
-        strsql = "SELECT Coin.CoinID FROM Wages INNER JOIN Coin ON Wages.WageID = Coin.WageId WHERE (((Wages.Wage_PayPeriodNumber)=" & gintCompanyPeriod & "));"
+        Dim dtpEndDate As Date
+        Dim dtpStartdate As Date
+        CalculateDates(dtpStartdate, dtpEndDate, gstrCompanyInterval)
+        strsql = "SELECT Coin.CoinID FROM Wages INNER JOIN Coin ON Wages.WageID = Coin.WageId WHERE (((Wages.Wage_PayPeriodNumber)=" & gintCompanyPeriod & ") AND ((Wages.Processed)=0) AND ((year(Wages.Start_date))=" & Year(dtpStartdate) & "));"
 
 
         mrs = getRS(strsql, False)
@@ -314,17 +317,17 @@ Friend Class frmDetailClock
                             End If
                     End Select
 
-                    ' Hours, amounts, tax and UIF are cleared before the new figures are written.
+                    ' Hours, amounts, tax and UIF of unprocessed rows are cleared before the new figures are written.
                     ' A row whose grid hours are all zero is therefore left zeroed rather than
                     ' removed, because no insert or update follows for it.
-                    mstrsqlstatement = "UPDATE Wages SET RegHRS = 0, hrs13 = 0, hrs15 = 0, hrs20 = 0, HRSamount = 0, hrs15amount = 0, hrs13amount = 0, hrs20amount = 0, Tax = 0, UIF = 0 where Wage_PayPeriodNumber = " & shrperiodnumber & " and year(Start_date) = " & Year(DtpFirstInDate) & " AND Wage_PersonID =" & intPid
+                    mstrsqlstatement = "UPDATE Wages SET RegHRS = 0, hrs13 = 0, hrs15 = 0, hrs20 = 0, HRSamount = 0, hrs15amount = 0, hrs13amount = 0, hrs20amount = 0, Tax = 0, UIF = 0 where Wage_PayPeriodNumber = " & shrperiodnumber & " and year(Start_date) = " & Year(DtpFirstInDate) & " AND Wage_PersonID =" & intPid & " and Processed = 0"
                     getRS(mstrsqlstatement, False)
 
                     dblNormalHrs = GetHours(grdDetail.Rows(shrRow).Cells(2).Value)
                     dbl15Hrs = GetHours(grdDetail.Rows(shrRow).Cells(3).Value)
                     dbl20Hrs = GetHours(grdDetail.Rows(shrRow).Cells(4).Value)
 
-                    mstrsqlstatement = "Select * from Wages where Wage_PersonID = " & intPid & " and Processed = 0 and Wage_PayPeriodNumber = " & shrperiodnumber & " and year(Start_date) = " & Year(DtpFirstInDate) & " AND Interval = " & lngInterval
+                    mstrsqlstatement = "Select * from Wages where Wage_PersonID = " & intPid & " and Wage_PayPeriodNumber = " & shrperiodnumber & " and year(Start_date) = " & Year(DtpFirstInDate) & " AND Interval = " & lngInterval
 
                     rsperiod = getRS(mstrsqlstatement, False)
                     rs13 = getRS("Select * from PersonData where PersonData_PersonID = " & intPid, False)
@@ -360,6 +363,7 @@ Friend Class frmDetailClock
                     ' FREQUENCYID.
                     Interval(strinterval)
 
+                    dblTax = 0
                     If CalculateTax Then
                         If bolcalctax = True Then
                             ' The tax band is the TAXTABLES row whose Min/Max range contains the
@@ -393,21 +397,23 @@ Friend Class frmDetailClock
                         Else
                             dblUif = 0
                         End If
-                    Else
+                    ElseIf bolcalcuif = True Then
                         dblUif = VB6.Format(dblTotalhrsAmount * UIFPerc, "0.00")
+                    Else
+                        dblUif = 0
                     End If
 
                     strsqlnonprocess = ""
 
-                    ' A new wage row is inserted only when no unprocessed row exists for this
+                    ' A new wage row is inserted only when no wage row exists for this
                     ' person, period, year and interval, and some hours were entered. Otherwise
-                    ' the existing row is updated.
+                    ' an existing unprocessed row is updated.
                     If rsperiod.RecordCount = 0 And (dblNormalHrs > 0 Or dbl15Hrs > 0 Or dbl20Hrs > 0) Then
                         ' Single quotes in the user name are doubled so the SQL string literal
                         ' stays intact.
                         strsqlnonprocess = "Insert into Wages (Wage_PersonID,Wage_PayPeriod,TotHPay,RegHRS,hrs15,hrs20,HRSamount,hrs15amount,hrs20amount, Tax, UIF, Start_Date, End_Date, Wage_PayPeriodNumber,Interval,Username) " & " VALUES (" & intPid & ",'" & IIf(strinterval = "Monthly", GetPeriodDesc(CShort(shrperiodnumber), False), "Weekly " & gintWeeklyPeriod) & "', " & dblTotal & ", " & dblNormalHrs & ", " & dbl15Hrs & ", " & dbl20Hrs & ", " & dblRegHrsAmount & ", " & dbl15hrsAmount & ", " & dbl20HrsAmount & "," & "" & dblTax & ", " & dblUif & ", '" & DtpFirstInDate & "', '" & dtpLastInDate & "', " & shrperiodnumber & "," & lngInterval & ",'" & Replace(Myname, "'", "''") & "' )"
                     ElseIf dblNormalHrs > 0 Or dbl15Hrs > 0 Or dbl20Hrs > 0 Then
-                        strsqlnonprocess = "UPDATE Wages SET TotHPay = " & dblTotal & " ,Wage_PayPeriod = '" & IIf(strinterval = "Monthly", GetPeriodDesc(CShort(shrperiodnumber), False), "Weekly " & gintWeeklyPeriod) & "',RegHRS = " & dblNormalHrs & ", hrs15 = " & dbl15Hrs & ", hrs20 = " & dbl20Hrs & ", HRSamount = " & dblRegHrsAmount & "," & " hrs15amount = " & dbl15hrsAmount & ", hrs20amount = " & dbl20HrsAmount & ", Tax = " & dblTax & ", UIF = " & dblUif & ", Start_Date = '" & DtpFirstInDate & "'," & " End_Date = '" & dtpLastInDate & "',Interval=" & lngInterval & " WHERE Wage_PersonID = " & intPid & " and Wage_PayPeriodNumber = " & shrperiodnumber & " and year(Start_date) = " & Year(DtpFirstInDate)
+                        strsqlnonprocess = "UPDATE Wages SET TotHPay = " & dblTotal & " ,Wage_PayPeriod = '" & IIf(strinterval = "Monthly", GetPeriodDesc(CShort(shrperiodnumber), False), "Weekly " & gintWeeklyPeriod) & "',RegHRS = " & dblNormalHrs & ", hrs15 = " & dbl15Hrs & ", hrs20 = " & dbl20Hrs & ", HRSamount = " & dblRegHrsAmount & "," & " hrs15amount = " & dbl15hrsAmount & ", hrs20amount = " & dbl20HrsAmount & ", Tax = " & dblTax & ", UIF = " & dblUif & ", Start_Date = '" & DtpFirstInDate & "'," & " End_Date = '" & dtpLastInDate & "',Interval=" & lngInterval & " WHERE Wage_PersonID = " & intPid & " and Wage_PayPeriodNumber = " & shrperiodnumber & " and year(Start_date) = " & Year(DtpFirstInDate) & " and Processed = 0"
 
                     End If
                     If strsqlnonprocess <> "" Then cnnDB.Execute(strsqlnonprocess)
@@ -415,12 +421,13 @@ Friend Class frmDetailClock
                 End If
             Next
 
-            ' The form closes only after every row is processed. On an error, the catch just
-            ' restores the cursor and the form stays open. Rows written before the failure keep
+            ' The form closes only after every row is processed. On an error, the catch
+            ' restores the cursor, shows the error and the form stays open. Rows written before the failure keep
             ' their changes, since there is no transaction.
             Me.Dispose()
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -518,7 +525,7 @@ Err_:
                 timeInDec = CDbl(grdDetail.CurrentCell.Value)
                 ConverttoTime(timeInDec, Hours, minutes, 0)
                 strValue = GetHoursFormat(Hours, minutes, seconds, True)
-            ElseIf grdDetail.CurrentCell.Value Like "##:##" Then
+            ElseIf grdDetail.CurrentCell.Value Like "#:##" Or grdDetail.CurrentCell.Value Like "##:##" Or grdDetail.CurrentCell.Value Like "###:##" Then
                 SplitTime(CStr(grdDetail.CurrentCell.Value), Hours, minutes, seconds)
                 strValue = GetHoursFormat(Hours, minutes, seconds, True)
             Else
