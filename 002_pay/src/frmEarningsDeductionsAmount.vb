@@ -76,6 +76,7 @@ Friend Class frmEarningsDeductionsAmount
         ' and 6 is WageSub for gWageID. For any other value nothing is saved, but the form still
         ' returns to frmLogin1 and disposes.
         If CallInt = 3 Then
+            Err.Clear()
             If blnAdd = True Then
                 '@@@@@ Adding new earning
                 mstrName = "Insert into PersonAdd (PersonAdd_PersonID, PersonAdd_AdditionID, PersonAdd_AdditionCode, PersonAdd_AdditionName, PersonAdd_Amount,Naration,PercAmountID) Values(" & PersonID & ", " & CodeID & ", '" & Replace(Code, "'", "''") & "', '" & Replace(CodeName, "'", "''") & "', " & CDec(txtAmount.Text) & ",'" & Replace(txtAmount.Text, "'", "''") & "',2)"
@@ -85,7 +86,11 @@ Friend Class frmEarningsDeductionsAmount
 
             End If
 
-            getRS(mstrName, False)
+            getRS(mstrName, True)
+            If Err.Number <> 0 Then
+                MsgBox("The amount could not be saved: " & Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             If blnAdd = False Then
                 ' The audit entry is written only when the amount differs from the value the
                 ' caller put in stroldAmount.
@@ -122,6 +127,7 @@ Friend Class frmEarningsDeductionsAmount
 
             End If
 
+            Err.Clear()
             If blnAdd = True Then
                 ' Naration stores the text exactly as typed. PercAmountID is always written as 2
                 ' by this form. Single quotes are doubled so the text stays a valid SQL literal.
@@ -130,7 +136,11 @@ Friend Class frmEarningsDeductionsAmount
                 strsql = "Update PersonSub Set PersonSub_Amount = " & CDec(txtAmount.Text) & " ,Naration = '" & Replace(txtAmount.Text, "'", "''") & "' Where PersonSub_PersonID=" & PersonID & " AND PersonSub_SubtractionID =" & CodeID & ""
             End If
 
-            getRS(strsql, False)
+            getRS(strsql, True)
+            If Err.Number <> 0 Then
+                MsgBox("The amount could not be saved: " & Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             If blnAdd = False Then
                 If stroldAmount <> CDec(txtAmount.Text) Then
                     Call AuditTrack("has changed static deduction '" & txtcode.Text & "' from " & FormatCurrency(stroldAmount, 2) & " to " & FormatCurrency(txtAmount.Text, 2) & " for " & FirstName)
@@ -147,6 +157,7 @@ Friend Class frmEarningsDeductionsAmount
 
             '@@@@@-----Updating Periodic Additions
 
+            Err.Clear()
             If blnAdd = True Then
                 '@@@@@ Adding new periodic Earning
                 strsql = "Insert into WageAdd (WageAdd_PersonID, WageAdd_WageID, WageAdd_AdditionID, WageAdd_AdditionCode, WageAdd_AdditionName, WageAdd_Amount,Naration,PercAmountID) Values(" & PersonID & ", " & gWageID & ", " & CodeID & ", '" & Replace(Code, "'", "''") & "', '" & Replace(CodeName, "'", "''") & "', " & CDec(txtAmount.Text) & ",'" & Replace(txtAmount.Text, "'", "''") & "',2)"
@@ -158,7 +169,11 @@ Friend Class frmEarningsDeductionsAmount
 
             ' Periodic rows are keyed by person, the current gWageID and the code. The same code
             ' in another wage period is a separate row.
-            getRS(strsql, False)
+            getRS(strsql, True)
+            If Err.Number <> 0 Then
+                MsgBox("The amount could not be saved: " & Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             If blnAdd = False Then
                 If stroldAmount <> CDec(txtAmount.Text) Then
                     Call AuditTrack("has changed periodic addition '" & txtcode.Text & "' from " & FormatCurrency(stroldAmount, 2) & " to " & FormatCurrency(txtAmount.Text, 2) & " for " & FirstName)
@@ -193,6 +208,7 @@ Friend Class frmEarningsDeductionsAmount
 
             '@@@@@-----Updating Periodic Subtractions
 
+            Err.Clear()
             If blnAdd = True Then
                 '@@@@@ Adding new periodic deduction
                 strsql = "Insert into WageSub (WageSub_PersonID, WageSub_WageID, WageSub_SubtractionID, WageSub_SubtractionCode, WageSub_SubtractionName, WageSub_Amount,Naration,PercAmountID) Values(" & PersonID & ", " & gWageID & ", " & CodeID & ", '" & Replace(Code, "'", "''") & "', '" & Replace(CodeName, "'", "''") & "', " & CDec(txtAmount.Text) & ",'" & Replace(txtAmount.Text, "'", "''") & "',2)"
@@ -202,7 +218,11 @@ Friend Class frmEarningsDeductionsAmount
                 strsql = "Update WageSub set WageSub_Amount = " & CDec(txtAmount.Text) & " ,Naration = '" & Replace(txtAmount.Text, "'", "''") & "' Where WageSub_PersonID = " & PersonID & " AND WageSub_WageID=" & gWageID & " AND WageSub_SubtractionID= " & CodeID & ""
             End If
 
-            getRS(strsql, False)
+            getRS(strsql, True)
+            If Err.Number <> 0 Then
+                MsgBox("The amount could not be saved: " & Err.Description, MsgBoxStyle.Critical)
+                Exit Sub
+            End If
             If blnAdd = False Then
                 If stroldAmount <> CDec(txtAmount.Text) Then
                     Call AuditTrack("has changed periodic deduction '" & txtcode.Text & "' from " & FormatCurrency(stroldAmount, 2) & " to " & FormatCurrency(txtAmount.Text, 2) & " for " & FirstName)
