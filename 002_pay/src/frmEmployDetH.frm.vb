@@ -179,6 +179,50 @@ Call Load_MStatus_Combo()
 
 ' Doubling single quotes keeps a quote in the code from ending the SQL literal.
 rsPerson = getRS("Select * from Person where Person_QuickAccess = '" & Replace(QAID, "'", "''") & "'", False)
+If rsPerson.EOF And rsPerson.BOF Then
+    PersonID = 0
+    gPersonID = 0
+    txtPersonID.Text = "0"
+    lblname.Text = "Employee Details of: "
+    txtFirstName.Text = vbNullString
+    txtLastName.Text = vbNullString
+    txtCell.Text = vbNullString
+    txtIDNO.Text = vbNullString
+    txtPosition.Text = vbNullString
+    txtTel.Text = vbNullString
+    txtDateEmployed.Text = vbNullString
+    txtDateResigned.Text = vbNullString
+    txtSex.Text = vbNullString
+    txtRace.Text = vbNullString
+    txtMStatus.Text = vbNullString
+    txtChildren.Text = vbNullString
+    txtBankName.Text = vbNullString
+    txtBankCode.Text = vbNullString
+    txtAccName.Text = vbNullString
+    txtAccNo.Text = vbNullString
+    txtAddress01.Text = vbNullString
+    txtAddress02.Text = vbNullString
+    txtAddress03.Text = vbNullString
+    txtAddrCode.Text = vbNullString
+    txtLoan.Text = vbNullString
+    txtPay.Text = vbNullString
+    txtInterval.Text = vbNullString
+    txtLeave.Text = vbNullString
+    txtSLeave.Text = vbNullString
+    txtDepartment.Text = vbNullString
+    txtGPay.Text = vbNullString
+    txtToTAdd.Text = vbNullString
+    txtToTSub.Text = vbNullString
+    txtNetPay.Text = vbNullString
+    ToTAdd = 0
+    ToTSub = 0
+    lblAddition.Text = vbNullString
+    lblDeduction.Text = vbNullString
+    grdAdd.Rows = 1
+    grdSub.Rows = 1
+    grdWages.Rows = 1
+    Exit Sub
+End If
 FullName = rsPerson("Person_FirstName").Value & " " & rsPerson("Person_LastName").Value
 lblname.Text = "Employee Details of: " & FullName
 
