@@ -26,12 +26,14 @@ Friend Class frmImportEmployee
                 mystr = System.IO.File.ReadAllText(openFD.FileName)
 
                 If Trim(mystr) <> "" Then
-                    mystr2 = Split(mystr, vbCrLf)
+                    mystr2 = Split(mystr.Replace(vbCrLf, vbLf), vbLf)
                     If mystr2.Length() > 0 Then
                         For i = 1 To mystr2.Length() - 1
                             If Trim(mystr2(i)) <> "" Then
                                 'split .....
                                 mystr3 = Split(mystr2(i), ",")
+                                ' A row that leaves off its last columns gets them empty.
+                                If mystr3.Length() < 13 Then ReDim Preserve mystr3(12)
                                 If mystr3.Length() >= 1 Then
 
                                     If (LTrim(RTrim(mystr3(0)))) <> "" Then
