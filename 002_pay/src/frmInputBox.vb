@@ -12,6 +12,7 @@ Public Class FrmInputBox
     End Sub
 	
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
+	    txtPassword.Text = ""
 	    Me.Close()
     End Sub
 
