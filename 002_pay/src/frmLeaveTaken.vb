@@ -57,7 +57,7 @@ Friend Class frmLeaveTaken
 	
 	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
 		
-		If txtEndDate.Text < txtStartDate.Text Then
+		If IsDate(txtEndDate.Text) AndAlso IsDate(txtStartDate.Text) AndAlso CDate(txtEndDate.Text) < CDate(txtStartDate.Text) Then
 			MsgBox("Please enter a valid end of date", MsgBoxStyle.Information)
 			txtEndDate.Focus()
 		End If
@@ -97,7 +97,7 @@ Friend Class frmLeaveTaken
 	
 	Private Sub txtDays_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtDays.Leave
 		On Error Resume Next
-		If Val(txtDays.Text) > txtDaysDue.Text And txtDays.Text <> "" Then
+		If IsNumeric(txtDaysDue.Text) AndAlso Val(txtDays.Text) > CDbl(txtDaysDue.Text) AndAlso txtDays.Text <> "" Then
 			MsgBox("Please ensure that days taken are less than the days due", MsgBoxStyle.Information)
             HLStringText(txtDays)
 		End If
