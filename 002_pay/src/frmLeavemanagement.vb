@@ -56,7 +56,11 @@ Friend Class frmLeavemanagement
                 Else
                     ' Other types use the person's allowed Duration for that type, minus all days
                     ' already booked under it, plus the carried-over days.
-                    txtDaysDue.Text = RsLT("Duration").Value - DaysTaken + Val(txtDaysCarriedOver.Text)
+                    If RsLT.RecordCount <> 0 Then
+                        txtDaysDue.Text = RsLT("Duration").Value - DaysTaken + Val(txtDaysCarriedOver.Text)
+                    Else
+                        txtDaysDue.Text = 0
+                    End If
                 End If
             End If
         End If
@@ -252,6 +256,7 @@ L0:
             ' The carried-over balance is read from PersonData only when blnCarryOver is set.
             ' Otherwise it is 0.
             If blnCarryOver Then 'If carry Over is allowed then check for days carried over from previous years
+                txtLeaveDaysEarned.Text = RsTran.Fields("Duration").Value 'Leave days earned.
                 RsPerson = getRS("Select PersonData_LeaveBalance FROM PersonData Where PersonData_PersonID = " & PersonID & "", False)
                 txtDaysCarriedOver.Text = (IIf(IsDBNull(RsPerson.Fields("PersonData_LeaveBalance").Value), "0", RsPerson.Fields("PersonData_LeaveBalance").Value))
             Else
