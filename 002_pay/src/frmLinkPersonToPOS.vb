@@ -95,8 +95,8 @@ Friend Class frmLinkPersonToPOS
         Dim rsPer As New Recordset
         Dim strSQL As String
         ' Prefix match on first name with quotes doubled. Empty search text matches every active
-        ' person.
-        strSQL = " Select PersonID,Person_FirstName+' '+Person_LastName as FirstName from Person where Person_DISABLED = 0 AND Person_FirstName LIKE '" & Replace(strPerson, "'", "''") & "%' Order by 2 "
+        ' person except PersonID 1.
+        strSQL = " Select PersonID,Person_FirstName+' '+Person_LastName as FirstName from Person where Person_DISABLED = 0 AND PersonID <> 1 AND Person_FirstName LIKE '" & Replace(strPerson, "'", "''") & "%' Order by 2 "
         rsPer = getRS1(strSQL)
         If rsPer.RecordCount Then
             datalistPosPersonnel.ListField = "FirstName"
