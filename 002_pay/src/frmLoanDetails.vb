@@ -40,7 +40,7 @@ Friend Class frmLoanDetails
 
     Private Sub cboRepaymentInterval_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboRepaymentInterval.Change
         If txtDuration.Text = "" Or txtInterest.Text = "" Or txtNewLoan.Text = "" Then
-        ElseIf CDbl(cboInterval.BoundText) Then 
+        ElseIf Val(cboInterval.BoundText) Then 
             CalculateRepayment()
         End If
     End Sub
@@ -88,7 +88,7 @@ Friend Class frmLoanDetails
                 .Fields("TranTypeID").Value = 1 'loan
                 .Fields("TranAmt").Value = txtNewLoan.Text
                 .Fields("TranDate").Value = dtDateTaken._Value
-                .Fields("Balance").Value = .Fields("Balance").Value + txtNewLoan.Text
+                .Fields("Balance").Value = CDec(txtCurrentBalance.Text) + CDec(txtNewLoan.Text)
                 .Update()
             End With
             ' Str always writes a period as the decimal point whatever the locale, so the SQL text
@@ -147,6 +147,7 @@ Friend Class frmLoanDetails
 	
 	Private Sub CalculateRepayment()
 		Dim RepaymentPeriodInterest As Double
+        If Not IsNumeric(txtNewLoan.Text) Or Not IsNumeric(txtDuration.Text) Or (txtInterest.Text <> "" And Not IsNumeric(txtInterest.Text)) Then Exit Sub
         If Val(txtInterest.Text) > 0 Then
             ' Example: 10% on 1200 over 12 gives 120 a year. Interval 2 adds 120 * 12 / 12 = 120,
             ' so each repayment is 1320 / 12 = 110.00. Interval 1 adds 120 * 12 / 48 = 30, so each
@@ -169,8 +170,8 @@ Friend Class frmLoanDetails
 	End Sub
 	
 	Private Sub txtInterest_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtInterest.TextChanged
-		' Only a positive rate triggers a recalculation here.
-		If Val(txtInterest.Text) > 0 Then
+		' An empty, zero or positive rate triggers a recalculation here.
+		If Val(txtInterest.Text) >= 0 Then
             If txtDuration.Text = "" Or txtNewLoan.Text = "" Then
                 Exit Sub
             ElseIf Val(cboInterval.BoundText) Then 
