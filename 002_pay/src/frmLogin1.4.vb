@@ -70,7 +70,7 @@ Partial Friend Class frmLogin1
 
         If rstAdd.RecordCount <> 0 Then
             If rstLoanTran.RecordCount <> 0 Then
-                dblBalance = rstLoanTran!Balance
+                dblBalance = IIf(IsDBNull(rstLoanTran!Balance), 0, rstLoanTran!Balance)
             End If
 
             With rstLoanTran
@@ -115,6 +115,7 @@ Partial Friend Class frmLogin1
         rstTemp = getRS("Select * from wages where Year([Start_Date])=" & glngCompanyYear & " and Wages.Processed=false and Wage_PayPeriodNumber = " & gintCompanyPeriod, False)
         If Not TestRs(rstTemp) Then
             ReaSon = "No wages to process. Can't continue to the next period."
+            iCon = MsgBoxStyle.Information
             blnRetVal = False
         End If
 
