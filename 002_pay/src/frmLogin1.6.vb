@@ -557,7 +557,7 @@ ErrorHandler:
         sFileName = serverPath & "4CLOCK" & Trim(Str(Microsoft.VisualBasic.Year(Today))) & Trim(Month1) & Trim(day1)
 
 
-        FileOpen(1, sFileName & ".csv", OpenMode.Output)
+        If Not (l_rs.BOF Or l_rs.EOF) Then FileOpen(1, sFileName & ".csv", OpenMode.Output)
         Dim l_rs2 As New ADODB.Recordset
 
         If Not (l_rs.BOF Or l_rs.EOF) Then
@@ -605,6 +605,8 @@ ErrorHandler:
 
             Loop
             MessageBox.Show(Me, "4PAY CSV File was successfully exported to : " & sFileName & ".csv", "Export", MessageBoxButtons.OK)
+        Else
+            MessageBox.Show(Me, "There are no records to export.", "Export", MessageBoxButtons.OK)
         End If
 
 Error_Renamed:
