@@ -54,6 +54,7 @@ Partial Friend Class frmLogin1
             Shell("c:\4Pay\4Paybackup.exe", AppWinStyle.NormalFocus, True)
             TakeBackup = True
         Catch ex As Exception
+            MsgBox(ex.Message)
             TakeBackup = False
         End Try
     End Function
@@ -132,8 +133,8 @@ Partial Friend Class frmLogin1
                         If VersionSplitUp(2) <> 0 Then
                             If IsRevision = True Then
                                 ' Under Option Strict Off each string part is converted to a
-                                ' number here. A non-numeric part throws, and the empty Catch
-                                ' below hides that error.
+                                ' number here. A non-numeric part throws, and the Catch
+                                ' below reports that error.
                                 If intFolderMajor < VersionSplitUp(0) Then
                                     IsAvailable = True
                                 ElseIf intFolderMajor <= VersionSplitUp(0) And intFolderMinor < VersionSplitUp(1) Then
@@ -167,7 +168,7 @@ Partial Friend Class frmLogin1
                 End If
 
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
         Else
             frmCheckforUpdate.Text = "4PAY Upgrade"
