@@ -97,13 +97,12 @@ Friend Class frmMedicalAid
             End With
 
             '==============AUTO DEDUCT MEDICAL AID FROM EMPLOYEE SUB ==========================
+            ' Deleting first keeps one Medical Aid deduction row (subtraction 12) per person.
+            ' This runs for every rate, so a zero rate leaves no deduction row.
+            getRS("DELETE FROM PERSONSUB WHERE PersonSub_SubtractionID = 12 AND PersonSub_PersonID = " & CStr(PersonID), False)
             If Val(txtEmployeeContr.Text) <> 0 Then
-                ' Deleting first keeps one Medical Aid deduction row (subtraction 12) per person.
-                ' This runs only when the employee rate is non-zero, so a zero rate leaves any old
-                ' row in place.
-                getRS("DELETE FROM PERSONSUB WHERE PersonSub_SubtractionID = 12 AND PersonSub_PersonID = " & CStr(PersonID), False)
 
-                getRS("INSERT INTO PERSONSUB(PersonSub_PersonID,PersonSub_SubtractionID,PersonSub_SubtractionCode,PersonSub_SubtractionName,PersonSub_Amount,Naration,PercAmountID) VALUES(" & CStr(PersonID) & ",12,'051', 'Medical Aid' ," & CStr(SubAmount) & "," & CStr(SubAmount) & "," & CStr(PercAmountID) & ")", False)
+                getRS("INSERT INTO PERSONSUB(PersonSub_PersonID,PersonSub_SubtractionID,PersonSub_SubtractionCode,PersonSub_SubtractionName,PersonSub_Amount,Naration,PercAmountID) VALUES(" & CStr(PersonID) & ",12,'051', 'Medical Aid' ," & CStr(SubAmount) & ",'" & Replace(strNaration, "'", "''") & "'," & CStr(PercAmountID) & ")", False)
                 frmEmployDet.Load_SubGrid((PersonID))
                 frmEmployDet.Load_EDetails(CStr(PersonID))
                 ' The employee screen shows the full subscription here, while PERSONSUB holds only
@@ -181,6 +180,13 @@ Friend Class frmMedicalAid
                 Exit Function
             End If
 
+        End If
+
+        If (optAmount.Checked = True) And (CDbl(txtSubscriptionAmount.Text) <= 0) Then
+            MsgBox("Please enter an Amount greater than zero for the Medical Aid Scheme", MsgBoxStyle.Information)
+            HLText(txtSubscriptionAmount)
+            txtSubscriptionAmount.Focus()
+            Exit Function
         End If
 
         Validate_Renamed = True
