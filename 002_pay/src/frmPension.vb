@@ -32,14 +32,15 @@ Friend Class frmPension
 	Public CallInt As Integer
 	Private Sub cmdDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdDelete.Click
 		If MsgBox("Are you sure you want to delete the selected scheme? ", MsgBoxStyle.YesNo + MsgBoxStyle.Information) = MsgBoxResult.Yes Then
+			If grdBenefitFunds.Row < 1 Then Exit Sub
 			' Column 0 is the hidden PensionID of the selected grid row.
 			getRS("DELETE FROM Pension Where PersonID = " & PersonID & " And PensionID =" & Val(grdBenefitFunds.get_TextMatrix(grdBenefitFunds.Row, 0)))
             ' Column 6 is the hidden PensionTypeID. Type 1 removes deduction code '088' and every
-            ' other type removes '052'.
+            ' other type removes the Provident Fund row (subtraction 18) that the save writes.
             If grdBenefitFunds.get_TextMatrix(grdBenefitFunds.Row, 6) = 1 Then
                 getRS("DELETE FROM PERSONSUB WHERE PersonSub_PersonID = " & PersonID & " AND PersonSub_SubtractionCode = '088'")
             Else
-                getRS("DELETE FROM PERSONSUB WHERE PersonSub_PersonID = " & PersonID & " AND PersonSub_SubtractionCode = '052'")
+                getRS("DELETE FROM PERSONSUB WHERE PersonSub_PersonID = " & PersonID & " AND PersonSub_SubtractionID = 18")
             End If
 			Load_FundGrid()
             ' Refreshes the employee detail screen so the removed deduction no longer shows there.
@@ -140,13 +141,14 @@ UpdateAuth:
 
         Load_FundGrid()
         'generating and putting the subtraction for a new pension,annuity,etc.
+        ' Delete-then-insert keeps one deduction row per subtraction ID for the person; a zero
+        ' employee rate leaves none.
+        getRS("DELETE FROM PERSONSUB WHERE PersonSub_SubtractionID =" & EDCodeID & " and PersonSub_PersonID= " & PersonID)
         If Val(txtEmployeeContr.Text) <> 0 Then
             ' This is the employee's share of Amount. For example, 40% of 500 gives 200.
             EmployerCont = (CDbl(txtEmployeeContr.Text) / 100) * Amount
-            ' Delete-then-insert keeps one deduction row per subtraction ID for the person.
-            getRS("DELETE FROM PERSONSUB WHERE PersonSub_SubtractionID =" & EDCodeID & " and PersonSub_PersonID= " & PersonID)
             getRS("INSERT INTO PERSONSUB(PersonSub_PersonID,PersonSub_SubtractionID,PersonSub_SubtractionCode,PersonSub_SubtractionName," & _
-            "PersonSub_Amount,Naration,PercAmountID) VALUES(" & PersonID & "," & EDCodeID & " ,'" & EDCode & "', '" & EDName & "' ," & EmployerCont & "," & EmployerCont & "," & PercAmountCode & ")")
+            "PersonSub_Amount,Naration,PercAmountID) VALUES(" & PersonID & "," & EDCodeID & " ,'" & EDCode & "', '" & EDName & "' ," & EmployerCont & ",'" & Replace(strNaration, "'", "''") & "'," & PercAmountCode & ")")
             With frmEmployDet
 
                 Call .Load_SubGrid(PersonID)
