@@ -41,9 +41,9 @@ Friend Class frmPermissions
 	End Sub
 
 	Private Sub cboUserGroup_Change(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cboUserGroup.Change
+		chkPosSecurity.CheckState = System.Windows.Forms.CheckState.Unchecked
 		LoadMenus()
 		LoadGroupPermissions()
-		chkPosSecurity.CheckState = System.Windows.Forms.CheckState.Unchecked
 	End Sub
 
     Private Sub cboUserGroup_ClickEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxMSDataListLib.DDataComboEvents_ClickEvent) Handles cboUserGroup.ClickEvent
