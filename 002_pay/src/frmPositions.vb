@@ -44,6 +44,11 @@ Friend Class frmPositions
                 .Fields("Position").Value = txtPosition.Text
                 .Update()
             End With
+			If Err.Number <> 0 Then
+				MsgBox("The position could not be saved: " & Err.Description, MsgBoxStyle.Exclamation)
+				Err.Clear()
+				Exit Sub
+			End If
 			' CallInt 1 selects the saved name on the employee screen; otherwise the combo is
 			' cleared and the positions list reloaded.
 			If CallInt = 1 Then
