@@ -86,7 +86,7 @@ Partial Class frmRemarksAE
 		Me.txtRemarks.ReadOnly = False
 		Me.txtRemarks.Maxlength = 0
 		Me.txtRemarks.Cursor = System.Windows.Forms.Cursors.IBeam
-		Me.txtRemarks.MultiLine = False
+		Me.txtRemarks.MultiLine = True
 		Me.txtRemarks.RightToLeft = System.Windows.Forms.RightToLeft.No
 		Me.txtRemarks.TabStop = True
 		Me.txtRemarks.Visible = True
