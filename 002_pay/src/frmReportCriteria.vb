@@ -145,8 +145,8 @@ Friend Class frmReportCriteria
             End If
         Else
             ' Each report uses its own interval codes. MyWPe takes 3 monthly, 2 weekly and 1 all.
-            ' WeeklyUIF and WeeklyTax take 0, 2 and 3 as the second argument, after 0 detailed or
-            ' 1 summary. AdditionsDeductionsReport takes 1, 2 and 3 as the second argument. Keep
+            ' WeeklyUIF takes 0, 2 and 3, WeeklyTax 0 monthly, 2 weekly and 1 all as the second
+            ' argument, after 0 detailed or 1 summary. AdditionsDeductionsReport takes 1, 2 and 3 as the second argument. Keep
             ' each call's codes when editing a branch. The range goes out only when chkPayPeriod
             ' is ticked; otherwise the flag is False and both bounds are 0. An empty period combo
             ' gives Val 0.
@@ -217,6 +217,12 @@ Friend Class frmReportCriteria
                         Else
                             Call frmdetail.WeeklyTax(1, 0, False, 0, 0)
                         End If
+                    End If
+                ElseIf optAll.Checked Then 'All Tax
+                    If optDetailed.Checked Then
+                        Call frmdetail.WeeklyTax(0, 1, False, 0, 0)
+                    Else
+                        Call frmdetail.WeeklyTax(1, 1, False, 0, 0)
                     End If
                 ElseIf optDetailed.Checked Then 'Detailed Weekly Tax
                     If chkPayPeriod.CheckState Then
