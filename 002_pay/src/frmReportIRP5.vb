@@ -57,7 +57,7 @@ Friend Class frmReportIRP5
             ds = RsToDataSet(rs)
             cboEmployee.DataSource = ds.Tables(0)
         Catch ex As Exception
-
+            MessageBox.Show(Me, "The employee list could not be loaded: " & ex.Message, "Error", MessageBoxButtons.OK)
         End Try
     End Sub
 
@@ -81,6 +81,10 @@ Friend Class frmReportIRP5
             ' In all-employee mode one certificate is printed per row already bound to the list,
             ' so it covers the same active employees of the current company.
             Dim dt As DataTable = TryCast(cboEmployee.DataSource, DataTable)
+            If dt Is Nothing Then
+                MessageBox.Show(Me, "The employee list could not be loaded.", "Error", MessageBoxButtons.OK)
+                Exit Sub
+            End If
             For i As Integer = 0 To dt.Rows.Count - 1
                 frmdetail.PrintIPR5FORM(CStr(dt.Rows(i)("PersonID")), CStr(dtpFrom.Value.Date), CStr(dtpto.Value.Date), chkShowPeriod.Checked)
             Next
