@@ -24,7 +24,8 @@ Friend Class frmReportSelection
 
 
         If mblnHasData Then
-            Me.Show()
+            Me.Hide()
+            Me.ShowDialog()
         End If
 
         ShowDialog_Renamed = True
