@@ -72,13 +72,13 @@ EventExitSub:
             sqlx = "SELECT Person.Person_FirstName+' '+Person.Person_LastName AS FirstName, Person.Person_QuickAccess,Person.PersonID   FROM PersonData INNER JOIN Person ON PersonData.PersonData_PersonID = Person.PersonID " & " WHERE  PersonData.Search_Pool LIKE '%" & Replace(txtSearchString.Text, "'", "''") & "%' "
             rs = getRS(sqlx, False)
             If rs.RecordCount = 0 Then
-                sqlx = "SELECT PERSON_FIRSTNAME as FIRSTNAME,PERSON_LASTNAME ,  Person.Person_QuickAccess,Person.PersonID FROM PERSON" & " WHERE PERSON_FIRSTNAME LIKE '%" & Replace(txtSearchString.Text, "'", "''") & "%' "
+                sqlx = "SELECT PERSON_FIRSTNAME+' '+PERSON_LASTNAME as FIRSTNAME,  Person.Person_QuickAccess,Person.PersonID FROM PERSON" & " WHERE PERSON_FIRSTNAME LIKE '%" & Replace(txtSearchString.Text, "'", "''") & "%' "
                 rs = getRS(sqlx, False)
                 If rs.RecordCount = 0 Then
-                    sqlx = "SELECT PERSON_FIRSTNAME as FIRSTNAME,PERSON_LASTNAME ,  Person.Person_QuickAccess,Person.PersonID  FROM PERSON" & " WHERE PERSON_LASTNAME LIKE '%" & Replace(txtSearchString.Text, "'", "''") & "%' "
+                    sqlx = "SELECT PERSON_FIRSTNAME+' '+PERSON_LASTNAME as FIRSTNAME,  Person.Person_QuickAccess,Person.PersonID  FROM PERSON" & " WHERE PERSON_LASTNAME LIKE '%" & Replace(txtSearchString.Text, "'", "''") & "%' "
                     rs = getRS(sqlx, False)
                     If rs.RecordCount = 0 Then
-                        sqlx = "SELECT PERSON_FIRSTNAME as FIRSTNAME,PERSON_LASTNAME ,  Person.Person_QuickAccess,Person.PersonID FROM PERSON" & " WHERE PERSON_LASTNAME LIKE '%" & Replace(txtSearchString.Text, "'", "''") & "%' or PERSON_FIRSTNAME LIKE '%" & Replace(txtSearchString.Text, "'", "''") & "%' "
+                        sqlx = "SELECT PERSON_FIRSTNAME+' '+PERSON_LASTNAME as FIRSTNAME,  Person.Person_QuickAccess,Person.PersonID FROM PERSON" & " WHERE PERSON_LASTNAME LIKE '%" & Replace(txtSearchString.Text, "'", "''") & "%' or PERSON_FIRSTNAME LIKE '%" & Replace(txtSearchString.Text, "'", "''") & "%' "
                         rs = getRS(sqlx, False)
                         ' CallInt is nonzero even with no match, because sqlx still carries a
                         ' WHERE clause.
@@ -293,7 +293,7 @@ EventExitSub:
                 focusMdi()
             End With
         ElseIf CallInt = 5 Then
-            sqlX = " SELECT Person.PersonID, Person.Person_FirstName, Person.Person_LastName, PersonData.PersonData_Sex, PersonData.PersonData_EmployDate " & " FROM PersonData RIGHT JOIN Person ON PersonData.PersonData_PersonID = Person.PersonID" & " WHERE PersonData_PersonID= " & lngPersonID & ""
+            sqlX = " SELECT Person.PersonID, Person.Person_FirstName, Person.Person_LastName, PersonData.PersonData_Sex, PersonData.PersonData_EmployDate " & " FROM PersonData RIGHT JOIN Person ON PersonData.PersonData_PersonID = Person.PersonID" & " WHERE Person.PersonID= " & lngPersonID & ""
             rs = getRS((sqlX), False)
             focusMdi()
             With frmLeavemanagement
@@ -347,7 +347,7 @@ EventExitSub:
 
         End If
         ' Branches 8 and 9 return before this point; the other branches refresh the grid here.
-        rs.Requery()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Requery()
         DataList3.Refresh()
 ExitHere:
         Exit Sub
@@ -404,11 +404,11 @@ Err1:
     Private Function rsGetMedicalAid() As ADODB.Recordset
         Dim rsReturn As New ADODB.Recordset
         Dim SqlString As String
-        ' Grouping by Start_Date gives one row per wage period rather than one yearly total, and
-        ' no row at all when nothing matches.
+        ' Grouping by the year of Start_Date gives one yearly total, and no row at all when
+        ' nothing matches.
         SqlString = " SELECT '4005' as EmpCode,'MEDICAL AID CONTRIBUTIONS' as Desr, Sum([WageSub_Amount]) AS AnnualAmount,'DEDUCTIONS' as HeaderType " & _
                     " FROM (Person INNER JOIN ((WageSub INNER JOIN Wages ON WageSub.WageSub_WageID = Wages.WageID) INNER JOIN Subtraction ON WageSub.WageSub_SubtractionID = Subtraction.SubtractionId) ON Person.PersonID = Wages.Wage_PersonID) INNER JOIN DeductionTypes ON Subtraction.DeductionTypeID = DeductionTypes.DeductionTypeID " & _
-                    " GROUP BY Subtraction.Subtraction_Name, Subtraction_Code,Person.Person_QuickAccess,Start_Date " & _
+                    " GROUP BY Subtraction.Subtraction_Name, Subtraction_Code,Person.Person_QuickAccess,year(Start_Date) " & _
                     " HAVING Subtraction_Code = '051' AND Person.Person_QuickAccess  ='" & Replace(lIDc, "'", "''") & "' AND year(Start_Date) = " & glngCompanyYear
         rsReturn = getRS((SqlString), False)
         rsGetMedicalAid = rsReturn
@@ -419,7 +419,7 @@ Err1:
         Dim SqlString As String
         SqlString = " SELECT '4001' as EmpCode,'PENSION FUND CONTRIBUTIONS' as Desr, Sum([WageSub_Amount]) AS AnnualAmount,'DEDUCTIONS' as HeaderType " & _
                     " FROM (Person INNER JOIN ((WageSub INNER JOIN Wages ON WageSub.WageSub_WageID = Wages.WageID) INNER JOIN Subtraction ON WageSub.WageSub_SubtractionID = Subtraction.SubtractionId) ON Person.PersonID = Wages.Wage_PersonID) INNER JOIN DeductionTypes ON Subtraction.DeductionTypeID = DeductionTypes.DeductionTypeID " & _
-                    " GROUP BY Subtraction.Subtraction_Name, Subtraction_Code,Person.Person_QuickAccess,Start_Date " & _
+                    " GROUP BY Subtraction.Subtraction_Name, Subtraction_Code,Person.Person_QuickAccess,year(Start_Date) " & _
                     " HAVING Subtraction_Code = '088' AND Person.Person_QuickAccess  ='" & Replace(lIDc, "'", "''") & "' AND year(Start_Date) = " & glngCompanyYear
         rsReturn = getRS((SqlString), False)
         rsGetPension = rsReturn
@@ -428,9 +428,9 @@ Err1:
     Private Function rsGetProvident() As ADODB.Recordset
         Dim rsReturn As New ADODB.Recordset
         Dim SqlString As String
-        SqlString = " SELECT '4003' as EmpCode,'PENSION FUND CONTRIBUTIONS' as Desr, Sum([WageSub_Amount]) AS AnnualAmount,'DEDUCTIONS' as HeaderType " & _
+        SqlString = " SELECT '4003' as EmpCode,'PROVIDENT FUND CONTRIBUTIONS' as Desr, Sum([WageSub_Amount]) AS AnnualAmount,'DEDUCTIONS' as HeaderType " & _
                     " FROM (Person INNER JOIN ((WageSub INNER JOIN Wages ON WageSub.WageSub_WageID = Wages.WageID) INNER JOIN Subtraction ON WageSub.WageSub_SubtractionID = Subtraction.SubtractionId) ON Person.PersonID = Wages.Wage_PersonID) INNER JOIN DeductionTypes ON Subtraction.DeductionTypeID = DeductionTypes.DeductionTypeID " & _
-                    " GROUP BY Subtraction.Subtraction_Name, Subtraction_Code,Person.Person_QuickAccess,Start_Date " & _
+                    " GROUP BY Subtraction.Subtraction_Name, Subtraction_Code,Person.Person_QuickAccess,year(Start_Date) " & _
                     " HAVING Subtraction_Code = '052' AND Person.Person_QuickAccess  ='" & Replace(lIDc, "'", "''") & "' AND year(Start_Date) = " & glngCompanyYear
         rsReturn = getRS((SqlString), False)
         rsGetProvident = rsReturn
