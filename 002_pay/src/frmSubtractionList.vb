@@ -76,6 +76,7 @@ Friend Class frmSubtractionList
             ss = ss + 1
             rsDisp.MoveNext()
         Loop
+        rsDisp.Close()
     End Sub
 
 	Private Sub frmSubtractionEdit_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -110,6 +111,7 @@ Friend Class frmSubtractionList
 		focusMdi
 		frmSubtractionEdit.ShowDialog(frmLogin1)
 		focusMdi
+		Call Load_SubGrid()
 	End Sub
 
     ''' <summary>
