@@ -68,9 +68,9 @@ Friend Class frmUserPasswords
                 ' Val.
                 itmX = New ListViewItem(rst.Fields("UserID").Value.ToString, 0)
                 With itmX
-                    .SubItems.Add(rst.Fields("UserName").Value)
-                    .SubItems.Add(rst.Fields("FirstName").Value)
-                    .SubItems.Add(rst.Fields("LastName").Value)
+                    .SubItems.Add(rst.Fields("UserName").Value & "")
+                    .SubItems.Add(rst.Fields("FirstName").Value & "")
+                    .SubItems.Add(rst.Fields("LastName").Value & "")
                 End With
                 lvwUserPasswords.Items.Add((itmX))
                 rst.MoveNext()
@@ -96,6 +96,7 @@ L1:
             End If
         End With
         Call focusMdi()
+        Call LoadList()
     End Sub
     ''' <summary>
     ''' One handler serves the Add, Edit and Refresh buttons and branches on the Tag set in the
