@@ -55,8 +55,8 @@ Friend Class frmUserPasswordsAE
         End If
 
         If blnAdd = True Then
-            rsEdit = getRS("SELECT MAX(userID) as MaxUserID FROM UserPasswords", False)
-            UserID = rsEdit.Fields("MaxUserID").Value
+            rsEdit = getRS("SELECT userID FROM UserPasswords WHERE UserName = '" & Replace(txtUserName.Text, "'", "''") & "'", False)
+            UserID = rsEdit.Fields("userID").Value
         End If
 
         blnAdd = False
@@ -98,7 +98,9 @@ Err_Renamed:
                     rsEdit.AddNew()
                     rsEdit.Fields("UserName").Value = txtUserName.Text
                 Else
-                    If rsEdit.Fields("UserName").Value <> txtUserName.Text Then rsEdit.Fields("UserName").Value = txtUserName.Text
+                    MsgBox("Duplicate UserName Found. Please enter a different username", MsgBoxStyle.Information)
+                    txtUserName.Focus()
+                    Exit Sub
                 End If
             Else
 
@@ -107,6 +109,7 @@ Err_Renamed:
             End If
 
             rsEdit.Fields("CompanyId").Value = CompanyID
+            If cboUserGroup.BoundText <> "" Then rsEdit.Fields("GroupID").Value = cboUserGroup.BoundText
             rsEdit.Fields("FirstName").Value = txtFirstName.Text
             rsEdit.Fields("LastName").Value = txtLastName.Text
 
