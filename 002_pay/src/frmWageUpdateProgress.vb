@@ -175,7 +175,7 @@ Friend Class frmWageUpdateProgress
             strSQL = "Select * from wages INNER JOIN PersonData ON Wages.Wage_PersonID = PersonData.PersonData_PersonID INNER JOIN Person On PersonData.PersonData_PersonID = Person.PersonID where PersonData.PersonData_Interval = 'Weekly' AND Year([Start_Date])=" & glngCompanyYear & " and Wages.Processed=0 and Wage_PayPeriodNumber = " & CStr(gintWeeklyPeriod) & " And Person.CompanyId=" & CompanyID
 
         Else
-            strSQL = "Select * from wages INNER JOIN PersonData ON Wages.Wage_PersonID = PersonData.PersonData_PersonID INNER JOIN Person On PersonData.PersonData_PersonID = Person.PersonID where  Year([Start_Date])=" & glngCompanyYear & "  And Person.CompanyId=" & CompanyID & " and Wages.Processed=0 and (PersonData.PersonData_Interval = 'Monthly' AND Wage_PayPeriodNumber = " & CStr(gintCompanyPeriod) & " )or (PersonData.PersonData_Interval = 'Weekly' AND Wage_PayPeriodNumber = " & CStr(gintWeeklyPeriod) & ")"
+            strSQL = "Select * from wages INNER JOIN PersonData ON Wages.Wage_PersonID = PersonData.PersonData_PersonID INNER JOIN Person On PersonData.PersonData_PersonID = Person.PersonID where  Year([Start_Date])=" & glngCompanyYear & "  And Person.CompanyId=" & CompanyID & " and Wages.Processed=0 and ((PersonData.PersonData_Interval = 'Monthly' AND Wage_PayPeriodNumber = " & CStr(gintCompanyPeriod) & " )or (PersonData.PersonData_Interval = 'Weekly' AND Wage_PayPeriodNumber = " & CStr(gintWeeklyPeriod) & "))"
 
         End If
 
