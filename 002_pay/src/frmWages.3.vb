@@ -166,13 +166,15 @@ Partial Friend Class frmWages
                     If rsWage.RecordCount Then
                         sSQLt = "Delete From Wages Where Wage_PersonID = " & PersonID _
                                 & " AND Wage_PayPeriodNumber = " & m _
-                                & " AND Interval = 3"
+                                & " AND Interval = 3" _
+                                & " and (left(Start_Date,4) = " & glngCompanyYear _
+                                & " or left(End_date,4) = " & glngCompanyYear & ") "
                         getRS(sSQLt, False)
                     End If
                 ElseIf lngPersonInterval = 3 Then
                     sSQLt = "Select * from Wages where Wage_PersonID = " & PersonID _
                             & "  " _
-                            & "AND Wage_PayPeriodNumber  = " & gw _
+                            & "AND Wage_PayPeriodNumber  = " & gintWeeklyPeriod _
                             & " AND Interval = 1 " _
                             & " and (left(Start_Date,4) = " & glngCompanyYear _
                             & " or left(End_date,4) = " & glngCompanyYear & ") "
@@ -180,8 +182,10 @@ Partial Friend Class frmWages
                     rsWage = getRS(sSQLt, False)
                     If rsWage.RecordCount Then
                         sSQLt = "Delete From Wages Where Wage_PersonID = " & PersonID _
-                                & " AND Wage_PayPeriodNumber = " & gw _
-                                & " AND Interval = 1"
+                                & " AND Wage_PayPeriodNumber = " & gintWeeklyPeriod _
+                                & " AND Interval = 1" _
+                                & " and (left(Start_Date,4) = " & glngCompanyYear _
+                                & " or left(End_date,4) = " & glngCompanyYear & ") "
                         getRS(sSQLt, False)
                     End If
                 End If
@@ -206,7 +210,7 @@ Partial Friend Class frmWages
                     rsWage = getRS(sSQLt, False)
                     ' The new row is read back so that WageID and the hour fields can be used
                     ' below.
-                    rsWage = getRS("Select * from Wages where Wage_PersonID = " & lPersonID & " and Wage_PayPeriodNumber = " & PayPeriodNumber, False)
+                    rsWage = getRS("Select * from Wages where WageID = (Select Max(WageID) from Wages where Wage_PersonID = " & lPersonID & " and Wage_PayPeriodNumber = " & PayPeriodNumber & " and Interval = " & lngPersonInterval & ")", False)
                 End If
 
                 '------------Get Hrs ----------------------------
@@ -420,7 +424,7 @@ Partial Friend Class frmWages
                     cTotal = cTotal - 100 * c10000
                 End If
 
-                If CDbl(cTotal) > 49.994 And CDbl(cTotal) < 99.95 Then
+                If CDbl(cTotal) > 49.994 And CDbl(cTotal) < 99.995 Then
                     CM05000 = cTotal / 50
                     c05000 = CM05000
                     If 50 * c05000 > cTotal Then
