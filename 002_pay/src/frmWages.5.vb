@@ -136,8 +136,10 @@ Partial Friend Class frmWages
 
         Exit Sub
 
-' Any error ends the sub silently, leaving mblnLoading True and the grid partly filled.
+' Any error ends the sub with a message and clears mblnLoading; the grid may be partly filled.
 ErrHandler:
+        mblnLoading = False
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 
     End Sub
     Sub Load_CurrSubGrid(ByRef PersonID As Integer)
@@ -231,6 +233,8 @@ ErrHandler:
         Exit Sub
 
 ErrHandler:
+        mblnLoading = False
+        MsgBox(Err.Description, MsgBoxStyle.Exclamation)
 
     End Sub
 
@@ -238,8 +242,9 @@ ErrHandler:
 
         On Error Resume Next
 
-        ' Stepping past either end closes the screen through cmdBM_Click. Otherwise the current
-        ' record is reloaded without moving the cursor.
+        ' Stepping past either end closes the screen through cmdBM_Click. Otherwise the next
+        ' record is loaded.
+        rsMaster.MoveNext()
         If rsMaster.EOF Or rsMaster.BOF Then
             cmdBM_Click(cmdBM, New System.EventArgs())
         Else
@@ -256,9 +261,10 @@ ErrHandler:
 
         On Error Resume Next
 
-        ' Only PersonID is changed here; the screen itself is not reloaded.
+        ' PersonID is changed here and the screen is reloaded for that person.
         rsMaster.MovePrevious()
         PersonID = rsMaster.Fields("PersonID").Value
+        Load_WDetails(PersonID)
 
         Exit Sub
 
