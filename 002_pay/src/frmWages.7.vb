@@ -134,9 +134,9 @@ Partial Friend Class frmWages
                 rs = getRS("Insert into coin (WageID) VALUES (" & WageID & ")", False)
                 rs = getRS("Select * from Wages where Wage_PersonID = " & PersonID, False)
             End If
-            rs = getRS("Update coin Set CoinTotal = " & cTotal & ", 200 = " & CashCheck & ", 100 = " & c10000 & ", 50 = " & c05000 & ", 20 = " & c02000 & ", " & _
-            "10 = " & c01000 & ", 5 = " & c00500 & ", 2 = " & c00200 & ", 1 = " & c00100 & ", 050 = " & c00050 & ", 020 = " & c00020 & ", 010 = " & c00010 & ", " & _
-            "005 = " & c00005 & ", 002 = " & c00002 & ", 001 = " & c00001 & " where WageID = " & WageID, False)
+            rs = getRS("Update coin Set CoinTotal = " & cTotal & ", [200] = " & CashCheck & ", [100] = " & c10000 & ", [50] = " & c05000 & ", [20] = " & c02000 & ", " & _
+            "[10] = " & c01000 & ", [5] = " & c00500 & ", [2] = " & c00200 & ", [1] = " & c00100 & ", [050] = " & c00050 & ", [020] = " & c00020 & ", [010] = " & c00010 & ", " & _
+            "[005] = " & c00005 & ", [002] = " & c00002 & ", [001] = " & c00001 & " where WageID = " & WageID, False)
         ElseIf cTotalCheck < 0 Then
             getRS("delete from coin where WageID = " & WageID, False)
         ElseIf cTotalCheck > 0 Then
@@ -145,7 +145,7 @@ Partial Friend Class frmWages
     End Sub
     ''' <summary>
     ''' Same split and breakdown as GetCashBankRatioOld. Each quotient is kept in a CM field and
-    ''' converted to the integer count by implicit rounding. Counts are not cleared first.
+    ''' converted to the integer count by implicit rounding. Counts are cleared first.
     ''' </summary>
     Private Sub GetCashBankRatio(ByRef TranValue As Double)
         On Error Resume Next
@@ -171,6 +171,8 @@ Partial Friend Class frmWages
         cTotal = Cash
         ' The original cash is kept for the check against the rebuilt total.
         cTotalCheck = Cash
+        c20000 = 0 : c10000 = 0 : c05000 = 0 : c02000 = 0 : c01000 = 0 : c00500 = 0 : c00200 = 0 : c00100 = 0
+        c00050 = 0 : c00020 = 0 : c00010 = 0 : c00005 = 0 : c00002 = 0 : c00001 = 0
         If cTotal > 199.994 Then
             CM20000 = CInt(cTotal / 200)
             c20000 = CM20000
@@ -236,7 +238,8 @@ Partial Friend Class frmWages
         If cTotal > 0.094 And cTotal < 0.195 Then
             CM00010 = (cTotal / 0.1)
             c00010 = CM00010
-            If (0.1 * c00010) > cTotal Then c00010 = c00010 - 1
+            ' Half a cent of slack keeps a remainder just under 0.1 as one 0.1 coin.
+            If (0.1 * c00010) > cTotal + 0.005 Then c00010 = c00010 - 1
             cTotal = cTotal - (0.1 * c00010)
         End If
         If cTotal > 0.044 And cTotal < 0.095 Then
