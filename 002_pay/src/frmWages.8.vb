@@ -32,7 +32,7 @@ Partial Friend Class frmWages
 
             ' if no tax available for tax amount which is greater then the highest range in tax table get highest tax available from tax table
             If rsITaxTable.RecordCount = 0 Then
-                strSQL = "SELECT TOP 1 * FROM TaxTables WHERE Min > =15000 AND Max>=15000 AND frequencyID=  3 And CompanyId=1 ORDER BY TaxID"
+                strSQL = "SELECT TOP 1 * FROM TaxTables WHERE frequencyID=  " & gintInterval & " And CompanyId=" & CompanyID & " ORDER BY [Max] DESC, TaxID DESC"
                 rsITaxTable = getRS(strSQL)
             End If
 
@@ -121,11 +121,10 @@ Partial Friend Class frmWages
         'calculate UIF amount
         dblUIF = CDbl(FormatCurrency(dblUIFAmount * UIFPerc, , TriState.True, TriState.True, TriState.True))
 
-        'Return negative Tax and UIF as positive amounts
+        'Return negative Tax as zero and negative UIF as a positive amount
         If dblTaxAmount < 0 Then
-            ' Callers always receive non-negative amounts. A negative result comes back as its
-            ' magnitude.
-            dblTaxAmount = dblTaxAmount * -1
+            ' Callers always receive non-negative amounts. A negative tax comes back as zero.
+            dblTaxAmount = 0
         End If
 
         If dblUIF < 0 Then
