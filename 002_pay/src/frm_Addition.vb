@@ -49,6 +49,7 @@ Friend Class frm_Addition
 		
 		cboAddList.Items.Clear()
 		rsAddList = getRS("Select * from Addition", False)
+		If rsAddList.State <> ObjectStateEnum.adStateOpen Then Exit Sub
 		Do While rsAddList.EOF = False
 			' Each item carries its AdditionID as item data, which the selection handler reads
 			' back to load that addition's row.
