@@ -88,7 +88,7 @@ L0:
         lPath = lPath & rsTemp!file & ".bak"
 
         If fs.FileExists(lPath) Then fs.DeleteFile(lPath, True)
-        fs.CopyFile(serverPath & "" & lDatabase & Today & ".mdb", lPath, True)
+        fs.CopyFile(serverPath & "" & lDatabase & ".mdb", lPath, True)
 L0:
     End Sub
 End Class
