@@ -61,6 +61,7 @@ Friend Class frm_wAddition
         If txtTmpAddCode.Text = "" And txtTmpAddID.Text = "" Then
             If txtAddName.Text = "" Then
                 MsgBox("Please select an item or type in the required information!", MsgBoxStyle.Information)
+                Exit Sub
             Else
                 ' With no list pick but a typed name, the row is saved as a custom addition with
                 ' 999 as both code and ID.
@@ -112,7 +113,7 @@ Friend Class frm_wAddition
         End If
 	End Sub
 	Public Sub Load_AddList_Combo()
-		On Error Resume Next
+		On Error GoTo LoadErr
 		
 		Dim rs As New ADODB.Recordset
 		
@@ -127,6 +128,9 @@ Friend Class frm_wAddition
 			cboAddList.Items.Add(New VB6.ListBoxItem(rs.Fields("Addition_Code").Value & " - " & rs.Fields("Addition_Name").Value, rs.Fields("AdditionID").Value))
 			rs.MoveNext()
 		Loop 
+		Exit Sub
 		
+LoadErr: 
+		MsgBox("Unable to load the addition list." & vbNewLine & Err.Description, MsgBoxStyle.Information)
 	End Sub
 End Class
