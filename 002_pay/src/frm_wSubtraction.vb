@@ -132,8 +132,8 @@ Friend Class frm_wSubtraction
 	End Sub
 	
 	Public Sub Load_SubList_Combo()
-        ' Any error while loading stops silently, leaving the list partly filled.
-        On Error Resume Next
+        ' Any error while loading stops the load and is reported, leaving the list partly filled.
+        On Error GoTo LoadError
         Dim rs As Recordset
         rs = New Recordset
         cboSubList.Items.Clear()
@@ -143,5 +143,8 @@ Friend Class frm_wSubtraction
             cboSubList.Items.Add(New VB6.ListBoxItem(rs.Fields("Subtraction_Code").Value & " - " & rs.Fields("Subtraction_Name").Value, CInt(rs.Fields("SubtractionID").Value)))
             rs.MoveNext()
         End While
+        Exit Sub
+LoadError:
+        MsgBox("The subtraction list could not be loaded completely." & vbCrLf & Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 End Class
