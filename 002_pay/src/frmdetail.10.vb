@@ -26,9 +26,9 @@ Partial Friend Class frmdetail
             If Loadint = 0 Then 'Loadint is 0 for MPD
                 If CallInt = 1 Then
                     ' This query matches either MonthlyPeriod or gintWeeklyPeriod with no Interval
-                    ' filter. DISTINCT folds a person's rows that carry the same tax, so two wage
-                    ' rows of 50 each show once.
-                    sql = "SELECT DISTINCT Person.PersonID, Person.Person_FirstName, Person.Person_LastName, Wages.TAX FROM Wages INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID " & " WHERE (((Person.Person_Disabled)=0) AND ((Wages.Wage_PayPeriodNumber)=" & MonthlyPeriod & " or (Wages.Wage_PayPeriodNumber)=" & gintWeeklyPeriod & ") AND ((Year([Start_Date]))=" & glngCompanyYear & "))  " _
+                    ' filter. Each of a person's wage rows is listed, so two wage
+                    ' rows of 50 each show twice.
+                    sql = "SELECT Person.PersonID, Person.Person_FirstName, Person.Person_LastName, Wages.TAX FROM Wages INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID " & " WHERE (((Person.Person_Disabled)=0) AND ((Wages.Wage_PayPeriodNumber)=" & MonthlyPeriod & " or (Wages.Wage_PayPeriodNumber)=" & gintWeeklyPeriod & ") AND ((Year([Start_Date]))=" & glngCompanyYear & "))  " _
                         & "AND Person.CompanyId=" & CompanyID & " ORDER BY Person.Person_FirstName, Person.Person_LastName;"
                 ElseIf CallInt = 2 Then
                     'Select Max WeeklyPeriod from PeriodEndLo Table INSTEAD OF based on system date
@@ -78,7 +78,7 @@ Partial Friend Class frmdetail
                     If UsePeriod Then
                         sql = "SELECT  Person.PersonID, Person.Person_FirstName, Person.Person_LastName, Wages.TAX,Wages.Wage_PayPeriod, Wages.Wage_PayPeriodNumber " & _
                             " FROM  (Wages INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID)  " & _
-                            "WHERE ((Person.Person_Disabled)=0) AND ((Wages.Wage_PayPeriodNumber)>=" & lngFromPeriod & " AND  ((Year([Start_Date]))=" & glngCompanyYear & "))  "
+                            "WHERE ((Person.Person_Disabled)=0) AND ((Wages.Wage_PayPeriodNumber)>=" & lngFromPeriod & " AND (Wages.Wage_PayPeriodNumber)<=" & lngToPeriod & " AND ((Wages.Interval)=3) AND  ((Year([Start_Date]))=" & glngCompanyYear & "))  "
                         sql = sql & "AND Person.CompanyId=" & CompanyID & " ORDER BY Person.Person_FirstName, Person.Person_LastName;"
                     Else
                         sql = "SELECT  Person.PersonID, Person.Person_FirstName, Person.Person_LastName, Wages.TAX,Wages.Wage_PayPeriod, Wages.Wage_PayPeriodNumber " & _
@@ -91,18 +91,18 @@ Partial Friend Class frmdetail
                 If CallInt = 1 Then
                     'Select Year entry in the Payroll report form).
                     sql = " SELECT  Person.PersonID, Person.Person_FirstName, Person.Person_LastName, Sum(Wages.TAX) as TAX FROM Wages INNER JOIN Person " & _
-                        "ON Wages.Wage_PersonID = Person.PersonID  WHERE (((Person.Person_Disabled)=0) AND ((Year([Start_Date]))=" & _
-                        glngCompanyYear & ") or (Year([End_Date]))=" & glngCompanyYear & ") AND Person.CompanyId=" & CompanyID & " " & _
+                        "ON Wages.Wage_PersonID = Person.PersonID  WHERE (((Person.Person_Disabled)=0) AND (((Year([Start_Date]))=" & _
+                        glngCompanyYear & ") or (Year([End_Date]))=" & glngCompanyYear & ")) AND Person.CompanyId=" & CompanyID & " " & _
                         "Group BY Person.PersonID, Person.Person_FirstName, Person.Person_LastName ORDER BY Person.Person_FirstName, Person.Person_LastName;"
                 ElseIf CallInt = 2 Then
                     sql = " SELECT  Person.PersonID, Person.Person_FirstName, Person.Person_LastName, Sum(Wages.TAX) as TAX FROM Wages INNER JOIN Person " & _
-                        "ON Wages.Wage_PersonID = Person.PersonID  WHERE (((Person.Person_Disabled)=0) AND ((Year([Start_Date]))=" & _
-                        glngCompanyYear & ") or (Year([End_Date]))=" & glngCompanyYear & ") AND Person.CompanyId=" & CompanyID & " " & _
+                        "ON Wages.Wage_PersonID = Person.PersonID  WHERE (((Person.Person_Disabled)=0) AND (((Year([Start_Date]))=" & _
+                        glngCompanyYear & ") or (Year([End_Date]))=" & glngCompanyYear & ")) AND Person.CompanyId=" & CompanyID & " " & _
                         "Group BY Person.PersonID, Person.Person_FirstName, Person.Person_LastName ORDER BY Person.Person_FirstName, Person.Person_LastName;"
                 Else
                     sql = " SELECT DISTINCT Person.PersonID, Person.Person_FirstName, Person.Person_LastName, Sum(Wages.TAX) as TAX FROM Wages INNER JOIN Person " & _
-                    "ON Wages.Wage_PersonID = Person.PersonID  WHERE (((Person.Person_Disabled)=0) AND ((Year([Start_Date]))=" & _
-                    glngCompanyYear & ") or (Year([End_Date]))=" & glngCompanyYear & ") AND Person.CompanyId=" & CompanyID & " " & _
+                    "ON Wages.Wage_PersonID = Person.PersonID  WHERE (((Person.Person_Disabled)=0) AND (((Year([Start_Date]))=" & _
+                    glngCompanyYear & ") or (Year([End_Date]))=" & glngCompanyYear & ")) AND Person.CompanyId=" & CompanyID & " " & _
                     "Group BY Person.PersonID, Person.Person_FirstName, Person.Person_LastName ORDER BY Person.Person_FirstName, Person.Person_LastName;"
                 End If
             End If
