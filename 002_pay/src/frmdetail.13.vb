@@ -56,7 +56,7 @@ Partial Friend Class frmdetail
                                         "Wages.WageType, Wages.TotHPay, Wages.UIF, Wages.TAX, Wages.Processed, Wages.UIFTAX, " &
                                         "Wages.HRSamount, Wages.[hrs13amount], Wages.[hrs15amount], " &
                                         "Wages.[hrs20amount], Wages.NSHRSamount, Wages.TotGPay, " &
-                                        " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber) AS SumTotGpay, " &
+                                        " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber and (year(a.Start_Date) = " & glngCompanyYear & " or year(a.End_Date) = " & glngCompanyYear & ")) AS SumTotGpay, " &
                                         " (select iif(sum(tranAmt) is null,0,sum(tranAmt)) from Loantran where PersonID = Wages.Wage_PersonID " &
                                         " )AS Owed, (select Sum(Add_AddAmount) from AllAdd where AllAdd.Add_WageID = Wages.WageID and AllAdd.Add_AddCode = '900') AS TotPayment, " &
                                         "(select sum(Sub_SubAmount) from AllSub where AllSub.Sub_WageID=Wages.WageId and AllSub.Sub_SubCode = '900') AS TotRepayment, " &
@@ -89,7 +89,7 @@ Partial Friend Class frmdetail
                                        "Wages.WageType, Wages.TotHPay, Wages.UIF, Wages.TAX, Wages.Processed, Wages.UIFTAX, " &
                                        "Wages.HRSamount, Wages.[hrs13amount], Wages.[hrs15amount], " &
                                        "Wages.[hrs20amount], Wages.NSHRSamount, Wages.TotGPay, " &
-                                       " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber) AS SumTotGpay, " &
+                                       " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber and (year(a.Start_Date) = " & glngCompanyYear & " or year(a.End_Date) = " & glngCompanyYear & ")) AS SumTotGpay, " &
                                        " (select iif(sum(tranAmt) is null,0,sum(tranAmt)) from Loantran where PersonID = Wages.Wage_PersonID " &
                                        ") AS Owed, (select Sum(Add_AddAmount) from AllAdd where AllAdd.Add_WageID = Wages.WageID and AllAdd.Add_AddCode = '900') AS TotPayment, " &
                                        "(select sum(Sub_SubAmount) from AllSub where AllSub.Sub_WageID=Wages.WageId and AllSub.Sub_SubCode = '900') AS TotRepayment, " &
@@ -114,7 +114,7 @@ Partial Friend Class frmdetail
                                        "Wages.WageType, Wages.TotHPay, Wages.UIF, Wages.TAX, Wages.Processed, Wages.UIFTAX, " &
                                        "Wages.HRSamount, Wages.[hrs13amount], Wages.[hrs15amount], " &
                                        "Wages.[hrs20amount], Wages.NSHRSamount, Wages.TotGPay, " &
-                                       " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber) AS SumTotGpay, " &
+                                       " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber and (year(a.Start_Date) = " & glngCompanyYear & " or year(a.End_Date) = " & glngCompanyYear & ")) AS SumTotGpay, " &
                                        " (select iif(sum(tranAmt) is null,0,sum(tranAmt)) from Loantran where PersonID = Wages.Wage_PersonID) AS Owed, (select Sum(Add_AddAmount) from AllAdd where AllAdd.Add_WageID = Wages.WageID and AllAdd.Add_AddCode = 900) AS TotPayment, (select sum(Sub_SubAmount) from AllSub where AllSub.Sub_WageID=Wages.WageID and AllSub.Sub_SubCode = 900) AS TotRepayment, " &
                                         " Wages.CashPaid, Wages.BankTransfer , Coin.[200], Coin.[100], Coin.[50], Coin.[20], Coin.[10], Coin.[5], Coin.[2], Coin.[1], Coin.[050], Coin.[020], Coin.[010], Coin.[005], Coin.[002], Coin.[001], Wages.Wage_PayPeriodNumber, Wage_PersonBHours, Wage_PersonBSalary " &
                                        " FROM ((Person " &
@@ -139,7 +139,7 @@ Partial Friend Class frmdetail
                                        "Wages.WageType, Wages.TotHPay, Wages.UIF, Wages.TAX, Wages.Processed, Wages.UIFTAX, " &
                                        "Wages.HRSamount, Wages.[hrs13amount], Wages.[hrs15amount], " &
                                        "Wages.[hrs20amount], Wages.NSHRSamount, Wages.TotGPay, " &
-                                       " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber) AS SumTotGpay, " &
+                                       " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber and (year(a.Start_Date) = " & glngCompanyYear & " or year(a.End_Date) = " & glngCompanyYear & ")) AS SumTotGpay, " &
                                        " (select iif(sum(tranAmt) is null,0,sum(tranAmt)) from Loantran where PersonID = Wages.Wage_PersonID) AS Owed, (select Sum(Add_AddAmount) from AllAdd where AllAdd.Add_WageID = Wages.WageID and AllAdd.Add_AddCode = '900') AS TotPayment, (select sum(Sub_SubAmount) from AllSub where AllSub.Sub_WageID=Wages.WageId and AllSub.Sub_SubCode = '900') AS TotRepayment, " &
                                         " Wages.CashPaid, Wages.BankTransfer , Coin.[200], Coin.[100], Coin.[50], Coin.[20], Coin.[10], Coin.[5], Coin.[2], Coin.[1], Coin.[050], Coin.[020], Coin.[010], Coin.[005], Coin.[002], Coin.[001], Wages.Wage_PayPeriodNumber, Wage_PersonBHours, Wage_PersonBSalary " &
                                        " FROM ((Person " &
@@ -158,7 +158,7 @@ Partial Friend Class frmdetail
                                        "Wages.WageType, Wages.TotHPay, Wages.UIF, Wages.TAX, Wages.Processed, Wages.UIFTAX, " &
                                        "Wages.HRSamount, Wages.[hrs13amount], Wages.[hrs15amount], " &
                                        "Wages.[hrs20amount], Wages.NSHRSamount, Wages.TotGPay, " &
-                                       " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber) AS SumTotGpay, " &
+                                       " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber and (year(a.Start_Date) = " & glngCompanyYear & " or year(a.End_Date) = " & glngCompanyYear & ")) AS SumTotGpay, " &
                                        " (select iif(sum(tranAmt) is null,0,sum(tranAmt)) from Loantran where PersonID = Wages.Wage_PersonID " &
                                        " )AS Owed, (select Sum(Add_AddAmount) from AllAdd where AllAdd.Add_WageID = Wages.WageID and AllAdd.Add_AddCode = '900') AS TotPayment, " &
                                        "(select sum(Sub_SubAmount) from AllSub where AllSub.Sub_WageID=Wages.WageId and AllSub.Sub_SubCode = '900') AS TotRepayment, " &
@@ -185,7 +185,7 @@ Partial Friend Class frmdetail
                                        "Wages.WageType, Wages.TotHPay, Wages.UIF, Wages.TAX, Wages.Processed, Wages.UIFTAX, " &
                                        "Wages.HRSamount, Wages.[hrs13amount], Wages.[hrs15amount], " &
                                        "Wages.[hrs20amount], Wages.NSHRSamount, Wages.TotGPay, " &
-                                       " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber) AS SumTotGpay, " &
+                                       " (select sum(a.TotGpay) from Wages a where a.wage_personid = Wages.wage_personid and a.wage_payPeriodNumber <= Wages.Wage_PayPeriodNumber and (year(a.Start_Date) = " & glngCompanyYear & " or year(a.End_Date) = " & glngCompanyYear & ")) AS SumTotGpay, " &
                                         " (select iif(sum(tranAmt) is null,0,sum(tranAmt)) from Loantran where PersonID = Wages.Wage_PersonID " &
                                         ") AS Owed, (select Sum(Add_AddAmount) from AllAdd where AllAdd.Add_WageID = Wages.WageID and AllAdd.Add_AddCode = '900') AS TotPayment, " &
                                         "(select sum(Sub_SubAmount) from AllSub where AllSub.Sub_WageID=Wages.WageId and AllSub.Sub_SubCode = '900') AS TotRepayment, " &
