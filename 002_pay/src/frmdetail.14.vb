@@ -144,8 +144,8 @@ Partial Friend Class frmdetail
 				End If
 				' The OR joins a weekly group (Interval 1) and a monthly group (Interval 3), so
 				' one report can list both kinds of wage.
-				strSQL = "SELECT Person.PersonID, Wages.WageID, Wages.Processed, Person.Person_FirstName, " & "PersonData.PersonData_BankName, PersonData.PersonData_BankCode, " & " PersonData.PersonData_AccountName, PersonData.PersonData_AccountNumber, " & "Coin.[200], Coin.[100], Coin.[50], Coin.[20], Coin.[10], Coin.[5], Coin.[2], " & "Coin.[1], Coin.[050], Coin.[020], Coin.[010], Coin.[005], Coin.[002], " & "Coin.[001], Coin.CoinTotal FROM ((Wages INNER JOIN Coin ON Wages.WageID = " & "Coin.WageId) INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID) " & "INNER JOIN PersonData ON Person.PersonID = PersonData.PersonData_PersonID " & "WHERE (    (Wages.Wage_PayPeriodNumber)=" & WeeklyPeriod & " AND " & "(Wages.Interval)=1  and TotHPay >0) or ( (Wages.Wage_PayPeriodNumber)=" & MonthlyPeriod & " AND (Wages.Interval)=3 " & _
-				" and TotHPay >0)  and (year(Wages.Start_date) = " & glngCompanyYear & " and Person.Person_Disabled = 0) And Person.CompanyId=" & CompanyID & ";"
+				strSQL = "SELECT Person.PersonID, Wages.WageID, Wages.Processed, Person.Person_FirstName, " & "PersonData.PersonData_BankName, PersonData.PersonData_BankCode, " & " PersonData.PersonData_AccountName, PersonData.PersonData_AccountNumber, " & "Coin.[200], Coin.[100], Coin.[50], Coin.[20], Coin.[10], Coin.[5], Coin.[2], " & "Coin.[1], Coin.[050], Coin.[020], Coin.[010], Coin.[005], Coin.[002], " & "Coin.[001], Coin.CoinTotal FROM ((Wages INNER JOIN Coin ON Wages.WageID = " & "Coin.WageId) INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID) " & "INNER JOIN PersonData ON Person.PersonID = PersonData.PersonData_PersonID " & "WHERE ((    (Wages.Wage_PayPeriodNumber)=" & WeeklyPeriod & " AND " & "(Wages.Interval)=1  and TotHPay >0) or ( (Wages.Wage_PayPeriodNumber)=" & MonthlyPeriod & " AND (Wages.Interval)=3 " & _
+				" and TotHPay >0))  and (year(Wages.Start_date) = " & glngCompanyYear & " and Person.Person_Disabled = 0) And Person.CompanyId=" & CompanyID & ";"
 				
 				rsCompName = getRS(strSQL, False)
 				strSQL = "SELECT Person.PersonID, Wages.WageID, Wages.Processed, Person.Person_FirstName,Person.Person_LastName, " & _
@@ -156,8 +156,8 @@ Partial Friend Class frmdetail
 				"Coin.[001], Coin.CoinTotal  FROM ((Wages INNER JOIN Coin ON Wages.WageID = Coin.WageId) " & _
 				"INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID) " & _
 				"INNER JOIN PersonData ON Wages.Wage_PersonID = PersonData.PersonData_PersonID " & _
-				"WHERE ((Wages.Wage_PayPeriodNumber)=" & WeeklyPeriod & "  AND (Wages.Interval)=1 AND TotHPay > 0) or " & _
-				"((Wages.Wage_PayPeriodNumber)=" & MonthlyPeriod & "  AND (Wages.Interval)=3 AND TotHPay > 0) " & _
+				"WHERE (((Wages.Wage_PayPeriodNumber)=" & WeeklyPeriod & "  AND (Wages.Interval)=1 AND TotHPay > 0) or " & _
+				"((Wages.Wage_PayPeriodNumber)=" & MonthlyPeriod & "  AND (Wages.Interval)=3 AND TotHPay > 0)) " & _
 				"and (year(Start_date)=" & glngCompanyYear & " ) AND Person_Disabled= 0 " & _
 				"And Person.CompanyId=" & CompanyID & " order by Person.Person_FirstName asc;"
 				rsReport = getRS(strSQL, False)
@@ -261,8 +261,8 @@ Partial Friend Class frmdetail
 				"(Wages INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID) INNER JOIN " & _
 				"PersonData ON Person.PersonID = PersonData.PersonData_PersonID  WHERE " & _
 				"((Wages.BankTransfer)<>0)AND ((Year([Start_date]))=" & glngCompanyYear & " " & _
-				"AND (Wages.Wage_PayPeriodNumber =" & WeeklyPeriod & " AND Wages.Interval = 1) " & _
-				"or ( Wages.Wage_PayPeriodNumber =" & MonthlyPeriod & " AND Wages.Interval = 3) " & _
+				"AND ((Wages.Wage_PayPeriodNumber =" & WeeklyPeriod & " AND Wages.Interval = 1) " & _
+				"or ( Wages.Wage_PayPeriodNumber =" & MonthlyPeriod & " AND Wages.Interval = 3)) " & _
 				"and Person.Person_Disabled = 0 ) And Person.CompanyId=" & CompanyID & ";"
 				
 				
