@@ -159,9 +159,13 @@ Friend Partial Class frmdetail
 
                     If SendMail(s_toEmail, s_filename, subject, 5000) Then
                         MsgBox("Email Sent successfully to : " & s_toEmail)
+                    Else
+                        Cursor.Current = Cursors.Default
+                        MsgBox("Error while sending email", MsgBoxStyle.Information)
                     End If
                 Catch ex As Exception
                     Cursor.Current = Cursors.Default
+                    MsgBox("Error while sending email", MsgBoxStyle.Information)
                 End Try
 
             Else
@@ -216,7 +220,7 @@ Friend Partial Class frmdetail
             CRViewer1.ShowFirstPage()
             .PrinterSettings.FromPage = CRViewer1.GetCurrentPageNumber
             System.Windows.Forms.Application.DoEvents()
-            .ShowDialog()
+            If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         End With
         System.Windows.Forms.Application.DoEvents()
         mReport.PrintOptions.PrinterName = cdbPrinterPrint.PrinterSettings.PrinterName
@@ -245,8 +249,8 @@ LocalError:
         ElseIf InStr(1, Err.Description, "Cancel") Then
             'Rubbish!
         Else
-            ' Any other error resumes at the statement after the one that failed.
-            Resume Next
+            ' Any other error is reported to the user and printing stops.
+            MsgBox("Error while printing: " & Err.Description, MsgBoxStyle.Information)
         End If
     End Sub
 
