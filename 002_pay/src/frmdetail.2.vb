@@ -134,7 +134,7 @@ Partial Friend Class frmdetail
         Dim rs As New ADODB.Recordset
         Dim strSql As String
 
-        strSql = " SELECT '4003' as EmpCode,'PENSION FUND CONTRIBUTIONS' as Desr, Sum([WageSub_Amount]) AS AnnualAmount,'DEDUCTIONS' as HeaderType " _
+        strSql = " SELECT '4003' as EmpCode,'PROVIDENT FUND CONTRIBUTIONS' as Desr, Sum([WageSub_Amount]) AS AnnualAmount,'DEDUCTIONS' as HeaderType " _
                                 & " FROM (Person INNER JOIN ((WageSub INNER JOIN Wages ON WageSub.WageSub_WageID = Wages.WageID) INNER JOIN Subtraction ON WageSub.WageSub_SubtractionID = Subtraction.SubtractionId) ON Person.PersonID = Wages.Wage_PersonID) INNER JOIN DeductionTypes ON Subtraction.DeductionTypeID = DeductionTypes.DeductionTypeID " _
                             & " GROUP BY Subtraction.Subtraction_Name, Subtraction_Code,Person.Person_QuickAccess,Start_Date,End_Date " _
                             & " HAVING Subtraction_Code = '052' AND Person.Person_QuickAccess  ='" & lIDc & "'" & strDateFilter
@@ -313,6 +313,9 @@ Partial Friend Class frmdetail
             Exit Sub
         End If
         While Not rsClockSum.EOF
+            intHours_Worked_Week1Total = 0
+            intMins_Worked_Week1Total = 0
+            intSecs_Worked_Week1Total = 0
             lngPersonID = rsClockSum.Fields("PersonID").Value
             lngWeek = GetFieldValueDouble(rsClockSum, "Tina_Year")
             lngYear = GetFieldValueDouble(rsClockSum, "Tina_WeekOfYear")
