@@ -82,7 +82,10 @@ Partial Friend Class frmdetail
             .PrinterSettings.FromPage = CRViewer1.GetCurrentPageNumber
             System.Windows.Forms.Application.DoEvents()
             focusMdi()
-            .ShowDialog()
+            If .ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+                focusMdi()
+                Exit Sub
+            End If
             focusMdi()
         End With
         System.Windows.Forms.Application.DoEvents()
@@ -288,7 +291,7 @@ DiaErr1:
                     CType(Report.ReportDefinition.Sections("Section1").ReportObjects("txtRepname"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "Leave Report : All Employees"
                 Else
                     rsrpt = getRS("SELECT * FROM Person WHERE PersonID = " & PersonID, False)
-                    CType(Report.ReportDefinition.Sections("Section1").ReportObjects("txtRepname"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "Leave Report : All Employees"
+                    CType(Report.ReportDefinition.Sections("Section1").ReportObjects("txtRepname"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = "Leave Report : " & GetFieldValueString(rsrpt, "Person_FirstName") & " " & GetFieldValueString(rsrpt, "Person_LastName")
                 End If
 
                 Report.Database.Tables(0).SetDataSource(RsToDataSet(rs).Tables(0))
@@ -306,6 +309,8 @@ DiaErr1:
                 System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
             End If
         Catch e As Exception
+            System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+            MsgBox(e.Message)
         End Try
     End Sub
 
