@@ -15,12 +15,13 @@ Partial Friend Class frmdetail
     ''' (Interval 3), 2 is weekly (Interval 1) and any other value covers both.
     ''' </summary>
     Public Sub ContributionsReport(ByRef CallInt As Short, ByRef Loadint As Integer)
-        ' Any failure below, such as a missing report object or company row, is skipped and
-        ' execution carries on, so the dialog may open with a partly filled header.
-        On Error Resume Next
+        ' Any failure below, such as a missing report object or company row, stops the report
+        ' and shows the error instead of opening the dialog.
+        On Error GoTo ContributionsReport_Err
         Dim opdconts, MonthPdConts, YearConts, YearSummaryConts As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
         opdconts = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        opdconts.Dispose()
         opdconts = New cryContributions
 
         Dim rsComp, rs1, rs_temp As New ADODB.Recordset
@@ -60,10 +61,13 @@ Partial Friend Class frmdetail
         rs_temp = getRS(Mqry, False)
 
         MonthPdConts = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        MonthPdConts.Dispose()
         MonthPdConts = New cryContributionsSummary
         YearConts = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        YearConts.Dispose()
         YearConts = New cryContributionsYearlyReport
         YearSummaryConts = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        YearSummaryConts.Dispose()
         YearSummaryConts = New cryContributionsYearlySummary
 
         ' The dialog is shown only when the query returns rows; otherwise only the message
@@ -134,6 +138,21 @@ Partial Friend Class frmdetail
             Windows.Forms.Cursor.Current = Cursors.Default
         End If
 
+        DisposeContributionReports(opdconts, MonthPdConts, YearConts, YearSummaryConts)
+        Exit Sub
+
+ContributionsReport_Err:
+        Windows.Forms.Cursor.Current = Cursors.Default
+        MsgBox(Err.Description, MsgBoxStyle.Critical)
+        DisposeContributionReports(opdconts, MonthPdConts, YearConts, YearSummaryConts)
+
+    End Sub
+
+    Private Sub DisposeContributionReports(ByVal ParamArray Reports() As CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        For Each Report As CrystalDecisions.CrystalReports.Engine.ReportDocument In Reports
+            If Not Report Is Nothing Then Report.Dispose()
+        Next
+        mReport = Nothing
     End Sub
 
     ''' <summary>
