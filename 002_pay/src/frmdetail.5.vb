@@ -115,6 +115,7 @@ Partial Friend Class frmdetail
         Dim crx As Object
         Dim rslog As New ADODB.Recordset
         Dim sqlin1 As String
+        Dim lngLogged As Integer
 
         Cursor.Current = Cursors.WaitCursor
         rsc = getRS("SELECT * FROM Company where CompanyID=" & CompanyID & "", False)
@@ -133,6 +134,8 @@ Partial Friend Class frmdetail
                 rsin = getRS1(sqlIn)
 
                 If rsin.RecordCount <> 0 Then
+                    lonId = rslog.Fields("PersonID").Value
+                    lngLogged = lngLogged + 1
 
                     sqlin1 = _
                    "INSERT INTO ClockForlogins(Tina1_TinaID,PersonID,Name,Surname,Tina_LoginDate1,Tina_LoginCheck1,Tina_LogoutCheck1,Tina_Reason1)" &
@@ -154,6 +157,11 @@ Partial Friend Class frmdetail
 
                 rslog.MoveNext()
             End While
+            If lngLogged = 0 Then
+                MsgBox("There are no employees logged in at the moment.", MsgBoxStyle.Information)
+                Cursor.Current = System.Windows.Forms.Cursors.Default
+                Exit Function
+            End If
             ''Finally updates the clock table data
             rsout = getRS1("UPDATE Clock1 SET Tina_Reason1='" & StrCode & "' WHERE Tina_LogoutDate1 is null ")
 
