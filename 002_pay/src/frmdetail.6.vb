@@ -66,6 +66,11 @@ Partial Friend Class frmdetail
         Call SetCrystalRepoObjectValue(crySummary, "TxtDateRange", "Date Range: From " & FromDate & " To " & ToDate & "")
         Me.SetCrystalRepoObjectValue(crySummary, "TxtTitle", "Summary Report For Selected")
         tsADOSum2 = modRecordSet.getRS("SELECT * FROM Person WHERE PersonId='" & Replace(lIDc, "'", "''") & "' and Person.Person_Disabled=0", False)
+        If tsADOSum2.RecordCount < 1 Then
+            MsgBox("The report you requested has no data to display!", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "4CLOCK")
+            Cursor.Current = Cursors.Default
+            Exit Function
+        End If
         ' VClockSum is matched on the person's POSPersonID, not on lIDc. The date range applies to
         ' the logout date.
         tsADOSum3 = modRecordSet.getRS1("SELECT * FROM VClockSum WHERE PersonID=" & tsADOSum2.Fields("POSPersonID").Value & " AND Tina_TotalHrsWorkeds <> '' AND Cast(Tina_LogoutDates as Date) between '" & Replace(FromDate, "'", "''") & "' AND '" & Replace(ToDate, "'", "''") & "'")
