@@ -101,17 +101,17 @@ Partial Friend Class frmdetail
 				If UsePeriod Then
 					strSQL = "SELECT Person.Person_FirstName, Person.Person_LastName, AllAdd.Add_AddName AS WageAddition, AllAdd.ADd_AddAmount AS Wage_Amount, AllAdd.Add_WageID AS WageAdd_WageID, AllAdd.Wage_PeriodNumber, Wages.Start_Date ,Wage_PayPeriod,Wages.Wage_PayPeriodNumber" & " FROM (AllAdd INNER JOIN Wages ON AllAdd.Add_WageID = Wages.WageID)     INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID " & " WHERE  Wages.Interval = 1 AND YEAR(Start_Date) = " & glngCompanyYear & "  "
 					If gInt = 3 Then
-						' When gInt is 3, this weekly range leaves out period gintCompanyPeriod.
-						strSQL = strSQL & " AND (Wages.Wage_PayPeriodNumber >= " & lngFromPeriod & " And Wages.Wage_PayPeriodNumber <= " & lngToPeriod & ") AND Wages.Wage_PayPeriodNumber <> " & gintCompanyPeriod & " AND Person.CompanyId=" & CompanyID & " "
+						' When gInt is 3, this weekly range leaves out period gintWeeklyPeriod.
+						strSQL = strSQL & " AND (Wages.Wage_PayPeriodNumber >= " & lngFromPeriod & " And Wages.Wage_PayPeriodNumber <= " & lngToPeriod & ") AND Wages.Wage_PayPeriodNumber <> " & gintWeeklyPeriod & " AND Person.CompanyId=" & CompanyID & " "
 					Else
 						strSQL = strSQL & " AND (Wages.Wage_PayPeriodNumber >= " & lngFromPeriod & " And Wages.Wage_PayPeriodNumber <= " & lngToPeriod & ") AND Person.CompanyId=" & CompanyID & " "
 					End If
 				Else
 					strSQL = "SELECT Person.Person_FirstName, Person.Person_LastName, AllAdd.Add_AddName AS WageAddition, AllAdd.ADd_AddAmount AS Wage_Amount, AllAdd.Add_WageID AS WageAdd_WageID, AllAdd.Wage_PeriodNumber, Wages.Start_Date ,Wage_PayPeriod,Wages.Wage_PayPeriodNumber" & " FROM (AllAdd INNER JOIN Wages ON AllAdd.Add_WageID = Wages.WageID )" & "   INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID " & " WHERE Wages.Wage_PayPeriodNumber = " & WeeklyPeriod & " AND YEAR(Start_Date) = " & glngCompanyYear & "  AND Wages.Interval = 1 AND Person.CompanyId=" & CompanyID & " "
 				End If
-			ElseIf CallInt = 3 Then
-				' Additions have a combined query only for CallInt = 3. Any other CallInt outside
-				' 1 and 2 leaves strSQL empty.
+			Else
+				' Any CallInt outside 1 and 2, including the default 0, gives the combined
+				' additions query.
 				strSQL = "SELECT Person.Person_FirstName, Person.Person_LastName, AllAdd.Add_AddName AS WageAddition, AllAdd.ADd_AddAmount AS Wage_Amount, AllAdd.Add_WageID AS WageAdd_WageID, AllAdd.Wage_PeriodNumber, Wages.Start_Date ,Wage_PayPeriod,Wages.Wage_PayPeriodNumber" & " FROM (AllAdd INNER JOIN Wages ON AllAdd.Add_WageID = Wages.WageID )" & "   INNER JOIN Person ON Wages.Wage_PersonID = Person.PersonID " & " WHERE ((Wages.Wage_PayPeriodNumber = " & WeeklyPeriod & " AND Wages.Interval = 1) or (Wages.Wage_PayPeriodNumber = " & MonthlyPeriod & " AND Wages.Interval = 3)) AND YEAR(Start_Date) = " & glngCompanyYear & "   AND Person.CompanyId=" & CompanyID & " "
 			End If
 		ElseIf Loadint = 5 Or Loadint = 6 Then
@@ -152,9 +152,9 @@ Partial Friend Class frmdetail
 					End If
 				Else
 					If UsePeriod Then
-						' This title reads the range as weeks for both the weekly and the monthly
-						' part.
-						sPeriod = "Combined  Additions Report From Week " & CShort(lngFromPeriod) & " To Week " & CShort(lngToPeriod) & ", " & glngCompanyYear
+						' The combined query does not use the range, so this title names the
+						' current periods.
+						sPeriod = "Combined  Additions Report For Week " & WeeklyPeriod & " AND " & GetPeriodDesc(CShort(MonthlyPeriod), True)
 					Else
 						' Combined titles end with the period description and have no year
 						' appended.
@@ -179,12 +179,14 @@ Partial Friend Class frmdetail
 					Else
 						sPeriod = "Monthly Additions Summary For " & GetPeriodDesc(CShort(MonthlyPeriod), False) & " " & glngCompanyYear
 					End If
-				Else
+				ElseIf CallInt = 2 Then
 					If UsePeriod Then
 						sPeriod = "Weekly Additions Summary From Week " & lngFromPeriod & " TO Week " & lngToPeriod & ", " & glngCompanyYear
 					Else
 						sPeriod = "Weekly Additions Summary For Week " & WeeklyPeriod & ", " & glngCompanyYear
 					End If
+				Else
+					sPeriod = "Combined Additions Summary Report For Week " & WeeklyPeriod & " AND " & GetPeriodDesc(CShort(MonthlyPeriod), True)
 				End If
 				cryAdditionsSummary.Database.Tables.Item(0).SetDataSource(RsToDataSet(rSet).Tables.Item(0))
 				CType(cryAdditionsSummary.ReportDefinition.Sections.Item("Section1").ReportObjects.Item("txtCompanyName"), CrystalDecisions.CrystalReports.Engine.TextObject).Text = rscomp.Fields("Company_Name").Value
