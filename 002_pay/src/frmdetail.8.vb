@@ -85,7 +85,7 @@ Partial Friend Class frmdetail
                          & "Wages.TotalHRS, Wages.RegHRS, Wages.TotHPay, Wages.TotNetPay, " _
                          & "Wages.TotAdd, Wages.TotSub, Wages.UIF, Wages.TAX, Wages.TotGPay " _
                          & "FROM Person INNER JOIN Wages ON Person.PersonID = Wages.Wage_PersonID " _
-                         & "WHERE (  ((Wages.Wage_PayPeriodNumber)=" & WeeklyPeriod & ") AND (((Year([Start_Date]))=" & glngCompanyYear & " or year(end_date) = " & glngCompanyYear & "))  AND Wages.Interval = 1 AND Wages.TotHPay > 0) order by Wages.Wage_PayPeriodNumber, Person.Person_FirstName, Person.Person_LastName asc;"
+                         & "WHERE (  ((Wages.Wage_PayPeriodNumber)=" & WeeklyPeriod & ") AND (((Year([Start_Date]))=" & glngCompanyYear & " or year(end_date) = " & glngCompanyYear & "))  AND Wages.Interval = 1 AND Wages.TotHPay > 0) AND Person.CompanyId=" & CompanyID & " order by Wages.Wage_PayPeriodNumber, Person.Person_FirstName, Person.Person_LastName asc;"
                 End If
             ElseIf lngWeek = 2 Then 'combined
                 If UsePeriod Then
