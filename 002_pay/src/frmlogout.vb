@@ -121,9 +121,9 @@ Friend Class frmlogout
 
             If mblnDisplayMessage = True Then
                 mblnValidatedLogin = ValidateClockin(False, lintMyID, mblnDisplayMessage, strLR, mdtLogoutDate, False)
+            Else
+                mblnValidatedLogin = True
             End If
-
-            mblnValidatedLogin = True
 
             If Not mblnValidatedLogin And mblnDisplayMessage Then
                 frmmainA.SetInfo(strLR)
