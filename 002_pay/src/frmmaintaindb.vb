@@ -62,6 +62,16 @@ Friend Class frmmaintaindb
 		End If
 		
 		' The text is converted to Date using the current culture's date format.
+		If Not IsDate(txtlogin.Text) Then
+			MsgBox("Please enter the login date and time ")
+			txtlogin.Focus()
+			Exit Sub
+		End If
+		If Not IsDate(txtlogout.Text) Then
+			MsgBox("Please enter the logout date and time ")
+			txtlogout.Focus()
+			Exit Sub
+		End If
 		absBirthDate = txtlogin.Text
 		datLogDate = txtlogout.Text
 		If absBirthDate > datLogDate Then
