@@ -259,12 +259,12 @@ Module modGlobals
 
         ' VB Mod keeps the sign of the left operand, so a negative delta is shifted into range.
         ' FirstDayOfWeek counts Sunday as 1 and Saturday as 7, and 0 means the system setting. A
-        ' delta of -1 gives 8 + (-1) = 7, which is Saturday. A delta of 3 gives Tuesday. A delta
-        ' of 0 or 7 gives 0, the system setting.
+        ' delta of -1 gives 8 + (-1) = 7, which is Saturday. A delta of 3 gives Wednesday. A delta
+        ' of 0 or 7 gives Sunday, and a delta of 1 gives Monday.
         If gintCompanySundayDelta < 0 Then
             iDayofWeek = CShort(8 + (gintCompanySundayDelta Mod 7))
         Else
-            iDayofWeek = CShort(gintCompanySundayDelta Mod 7)
+            iDayofWeek = CShort((gintCompanySundayDelta Mod 7) + 1)
         End If
 
         gdowDayofWeek = CType(iDayofWeek, FirstDayOfWeek)
@@ -389,7 +389,7 @@ Module modGlobals
         If CallInt = 1 Then
             rsSubtractions = getRS("Select * from WageSub where WageSub_WageID = " & lngWageID, False)
         ElseIf CallInt = 2 Then
-            rsSubtractions = getRS("Select * from PersonSub where PersonSub_PersonID = " & lngPersonID, False)
+            rsSubtractions = getRS("Select PersonSub.*, PersonSub_SubtractionCode as WageSub_SubtractionCode, PersonSub_SubtractionName as WageSub_SubtractionName, PersonSub_Amount as WageSub_Amount from PersonSub where PersonSub_PersonID = " & lngPersonID, False)
         End If
         If rsSubtractions.BOF = False And rsSubtractions.EOF = False Then
             rsSubtractions.MoveFirst()
@@ -411,7 +411,7 @@ Module modGlobals
                                  "PersonSub.PersonSub_Amount as WageSub_Amount, PersonEarnDeduct.CompanyEarnDeductID " & _
                                  " FROM PersonSub INNER JOIN PersonEarnDeduct ON PersonSub.PersonSub_PersonID = PersonEarnDeduct.PersonID" & _
                                  " WHERE PersonEarnDeduct.AddSubID=2 " & _
-                                 " AND WageSub_PersonID = " & lngPersonID
+                                 " AND PersonSub.PersonSub_PersonID = " & lngPersonID
 
                     End If
                     rs = getRS(strSql, False)
@@ -660,7 +660,6 @@ Recurse:
             RemoveDSN = uSuccess
 
         Else
-            uSuccess = SQLConfigDataSource(0&, ODBC_REMOVE_DSN, strDriver, strInitStr)
             RemoveDSN = uSuccess
 
         End If
