@@ -84,7 +84,7 @@ Module modRecordSet
             Using oWriter As System.IO.StreamWriter = System.IO.File.AppendText(AppLogFilePath)
                 ' The hh format is a 12-hour clock with no AM/PM marker, so 09 can mean morning or
                 ' evening.
-                oWriter.WriteLine(DateTime.UtcNow.ToString("UTC_dd_MMM_yyyy_hh_mm_ss") & vbTab & LogText, oWriter)
+                oWriter.WriteLine(DateTime.UtcNow.ToString("UTC_dd_MMM_yyyy_hh_mm_ss") & vbTab & LogText)
             End Using
 
         Catch oError As System.Exception
@@ -317,6 +317,7 @@ PROC_ERR:
 				' directly. The file must therefore hold only the folder path, ending in a
 				' backslash, with no line break after it.
 				strMasterPath = ts.ReadAll
+				ts.Close()
                 serverPath = strMasterPath
             Else
                 serverPath = "C:\4CLOCKMASTER\"
@@ -349,14 +350,18 @@ PROC_ERR:
         ' Replaces the shared cnnDB, so getRS queries run against this DSN afterwards.
         cnnDB = New ADODB.Connection
         cnnDB.Open(cnnDBname)
+        fs = New Scripting.FileSystemObject
         If Win7Ver() = True Then
             If fs.FileExists("C:\4CLOCK\4CLOCKWinPath.txt") = True Then
                 ts = fs.OpenTextFile("C:\4CLOCK\4CLOCKWinPath.txt", Scripting.IOMode.ForReading, True)
                 strMasterPath = ts.ReadAll
+                ts.Close()
                 serverPath = strMasterPath
             Else
                 serverPath = "C:\4CLOCK\"
             End If
+            openUpdateConnection = True
+        Else
             openUpdateConnection = True
         End If
 
@@ -482,8 +487,9 @@ PROC_ERR:
 
         On Error GoTo PROC_ERR
         If serverPath = "" Then setServerPath()
-        ' The guard tests serverPath, while both file paths are built from POSserverPath.
+        ' The guards test serverPath and POSserverPath; both file paths are built from POSserverPath.
         If serverPath = "" Then Exit Function
+        If POSserverPath = "" Then Exit Function
         lDatabase = POSserverPath & "pricing.mdb"
 
         With rsSetInstance
