@@ -55,7 +55,9 @@ Public Class FrmRestoreProgress
         Dim BackupFilePth As String = "C:\DALRAZOServer\SqlData\RestoreBackup\" & Path.GetFileName(BackupFile)
 
         Application.DoEvents()
-        System.IO.File.Copy(BackupFile, BackupFilePth, True)
+        If Not String.Equals(Path.GetFullPath(BackupFile), Path.GetFullPath(BackupFilePth), StringComparison.OrdinalIgnoreCase) Then
+            System.IO.File.Copy(BackupFile, BackupFilePth, True)
+        End If
 
         Dim TimeStamp As String = DateTime.Now.ToString("dd-MMM-yyyy-H-mm-tt")
         If System.IO.File.Exists("C:\DALRAZO\unrar.exe") Then
@@ -129,7 +131,12 @@ Public Class FrmRestoreProgress
                 RestoreSuccess = False
                 Me.WriteLog("Restore failed for DB: " & RestoreDBName & ", RestoreBAKFileName-" & RestoreBAKFileName & ", DatabasePath-" & databasePath + vbTab + ex.Message + cmd.CommandText)
                 MsgBox("Restore failed for DB: " & RestoreDBName & ", RestoreBAKFileName-" & RestoreBAKFileName & ", DatabasePath-" & databasePath + vbTab + ex.Message + cmd.CommandText)
-                End
+                Try
+                    cmd.CommandText = "IF EXISTS (SELECT name FROM master.dbo.sysdatabases WHERE name = N'" & RestoreDBName.Replace("'", "''") & "') alter database [" & RestoreDBName.Replace("]", "]]") & "] set multi_user"
+                    cmd.ExecuteNonQuery()
+                Catch ee As Exception
+                    WriteLog("Unable to set database [" & RestoreDBName & "] back to multi user..." & ee.Message)
+                End Try
             End Try
         Else
             RestoreSuccess = False
@@ -234,7 +241,7 @@ Public Class FrmRestoreProgress
             Me.Dispose()
             Me.Cursor = Cursors.No
             Try
-                If System.IO.File.Exists("C:\DALRAZOServer\SqlData\RestoreBackup\" & Path.GetFileName(BackupFile)) Then
+                If System.IO.File.Exists("C:\DALRAZOServer\SqlData\RestoreBackup\" & Path.GetFileName(BackupFile)) And Not String.Equals(Path.GetFullPath(BackupFile), Path.GetFullPath("C:\DALRAZOServer\SqlData\RestoreBackup\" & Path.GetFileName(BackupFile)), StringComparison.OrdinalIgnoreCase) Then
                     System.IO.File.Delete("C:\DALRAZOServer\SqlData\RestoreBackup\" & Path.GetFileName(BackupFile))
                 End If
             Catch ex2 As Exception
