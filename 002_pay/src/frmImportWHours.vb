@@ -21,16 +21,17 @@ Friend Class frmImportWHours
                     Dim sDelimitedFields() As String
                     Dim sDelimitedRow() As String
                     Const cDelimiter As String = ","
-                    ' Rows must end in CRLF. Blank rows are skipped below.
-                    sDelimitedFields = Split(contents, vbCrLf)
+                    ' Rows end in CRLF or LF. Blank rows are skipped below.
+                    sDelimitedFields = Split(contents.Replace(vbCrLf, vbLf), vbLf)
                     Dim FldCnt As Integer
                     If sDelimitedFields.Length() >= 1 Then
                         For FldCnt = 0 To sDelimitedFields.Length - 1
                             If Trim$(sDelimitedFields(FldCnt)) <> "" Then
                                 ' Fields are expected in the order PersonId, RegHRS, HRS13, HRS15,
-                                ' HRS20, NSHRS. A row with fewer than six fields throws when it is
-                                ' indexed, and the Catch then ends the whole import at that row.
+                                ' HRS20, NSHRS. A row with fewer than six fields gets the missing
+                                ' ones as zero.
                                 sDelimitedRow = Split(sDelimitedFields(FldCnt), cDelimiter)
+                                If sDelimitedRow.Length() < 6 Then ReDim Preserve sDelimitedRow(5)
                                 If sDelimitedRow.Length() >= 1 Then
                                     Dim rs As Recordset
                                     Dim sqlStr As String
