@@ -542,8 +542,8 @@ Friend Class frmLogin1
         ' month 11, day 5 ends in "1105.csv".
         mfilepath = serverPath & "4CLOCK" & Trim(Microsoft.VisualBasic.DateAndTime.Year(Today)) & Trim(mfilename) & Trim(mfiledate)
         ' OpenMode.Output creates or empties the file. A second export on the same day replaces
-        ' the first, and an empty result still leaves an empty file.
-        FileOpen(1, mfilepath & ".csv", OpenMode.Output, OpenAccess.Default, OpenShare.Default) 'open file for output
+        ' the first; an empty result leaves the file as it was.
+        If Not (rs4.BOF Or rs4.EOF) Then FileOpen(1, mfilepath & ".csv", OpenMode.Output, OpenAccess.Default, OpenShare.Default) 'open file for output
         If rs4.BOF Or rs4.EOF Then
             MsgBox("There are no recods to export.", MsgBoxStyle.Information, "Export 4CLOCK")
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
@@ -604,7 +604,7 @@ Friend Class frmLogin1
         End If
 
         mfilepath = serverPath & "4CLOCK" & Trim(Microsoft.VisualBasic.DateAndTime.Year(Today)) & Trim(mfilename) & Trim(mfiledate)
-        FileOpen(1, mfilepath & ".csv", OpenMode.Output, OpenAccess.Default, OpenShare.Default) 'open file for output
+        If Not (rs4.BOF Or rs4.EOF) Then FileOpen(1, mfilepath & ".csv", OpenMode.Output, OpenAccess.Default, OpenShare.Default) 'open file for output
         If rs4.BOF Or rs4.EOF Then
 
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
