@@ -102,13 +102,10 @@ Partial Friend Class frmdetail
         Dim rs As New ADODB.Recordset
         Dim strSql As String
 
-        ' Because the query groups by Start_Date and End_Date, the result has one row per pay
-        ' period, not one total. The filter sits in HAVING, so strDateFilter may only use grouped
-        ' columns (Subtraction_Name, Subtraction_Code, Person_QuickAccess, Start_Date, End_Date).
+        ' The result is one total over every pay period that strDateFilter lets through.
         strSql = " SELECT '4005' as EmpCode,'MEDICAL AID CONTRIBUTIONS' as Desr, Sum([WageSub_Amount]) AS AnnualAmount,'DEDUCTIONS' as HeaderType " _
                                 & " FROM (Person INNER JOIN ((WageSub INNER JOIN Wages ON WageSub.WageSub_WageID = Wages.WageID) INNER JOIN Subtraction ON WageSub.WageSub_SubtractionID = Subtraction.SubtractionId) ON Person.PersonID = Wages.Wage_PersonID) INNER JOIN DeductionTypes ON Subtraction.DeductionTypeID = DeductionTypes.DeductionTypeID " _
-                            & " GROUP BY Subtraction.Subtraction_Name, Subtraction_Code,Person.Person_QuickAccess,Start_Date,End_Date " _
-                            & " HAVING Subtraction_Code = '051' AND Person.Person_QuickAccess  ='" & lIDc & "'" & strDateFilter
+                            & " WHERE Subtraction_Code = '051' AND Person.Person_QuickAccess  ='" & lIDc & "'" & strDateFilter
 
 
         rs = getRS(strSql, False)
@@ -122,8 +119,7 @@ Partial Friend Class frmdetail
 
         strSql = " SELECT '4001' as EmpCode,'PENSION FUND CONTRIBUTIONS' as Desr, Sum([WageSub_Amount]) AS AnnualAmount,'DEDUCTIONS' as HeaderType " _
                                 & " FROM (Person INNER JOIN ((WageSub INNER JOIN Wages ON WageSub.WageSub_WageID = Wages.WageID) INNER JOIN Subtraction ON WageSub.WageSub_SubtractionID = Subtraction.SubtractionId) ON Person.PersonID = Wages.Wage_PersonID) INNER JOIN DeductionTypes ON Subtraction.DeductionTypeID = DeductionTypes.DeductionTypeID " _
-                            & " GROUP BY Subtraction.Subtraction_Name, Subtraction_Code,Person.Person_QuickAccess,Start_Date,End_Date " _
-                            & " HAVING Subtraction_Code = '088' AND Person.Person_QuickAccess  ='" & lIDc & "' " & strDateFilter
+                            & " WHERE Subtraction_Code = '088' AND Person.Person_QuickAccess  ='" & lIDc & "' " & strDateFilter
 
 
         rs = getRS(strSql, False)
@@ -136,8 +132,7 @@ Partial Friend Class frmdetail
 
         strSql = " SELECT '4003' as EmpCode,'PROVIDENT FUND CONTRIBUTIONS' as Desr, Sum([WageSub_Amount]) AS AnnualAmount,'DEDUCTIONS' as HeaderType " _
                                 & " FROM (Person INNER JOIN ((WageSub INNER JOIN Wages ON WageSub.WageSub_WageID = Wages.WageID) INNER JOIN Subtraction ON WageSub.WageSub_SubtractionID = Subtraction.SubtractionId) ON Person.PersonID = Wages.Wage_PersonID) INNER JOIN DeductionTypes ON Subtraction.DeductionTypeID = DeductionTypes.DeductionTypeID " _
-                            & " GROUP BY Subtraction.Subtraction_Name, Subtraction_Code,Person.Person_QuickAccess,Start_Date,End_Date " _
-                            & " HAVING Subtraction_Code = '052' AND Person.Person_QuickAccess  ='" & lIDc & "'" & strDateFilter
+                            & " WHERE Subtraction_Code = '052' AND Person.Person_QuickAccess  ='" & lIDc & "'" & strDateFilter
 
 
         rs = getRS(strSql, False)
