@@ -108,6 +108,7 @@ FillAddError:
         Call focusMdi()
         frmAdditionEdit.ShowDialog(frmLogin1)
         Call focusMdi()
+        Load_AddGrid()
     End Sub
     Private Sub frmAdditionEdit_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         frmLogin1.Activate()
