@@ -502,7 +502,7 @@ Partial Friend Class frmWages
                 If CDbl(cTotal) > 0.094 And CDbl(cTotal) < 0.195 Then
                     CM00010 = cTotal / 0.1
                     c00010 = CM00010
-                    If 0.1 * c00010 > cTotal Then
+                    If 0.1 * c00010 > cTotal + 0.005 Then
                         c00010 = c00010 - 1
                     End If
                     cTotal = cTotal - 0.1 * c00010

@@ -157,16 +157,16 @@ Module modCalculations
                              " and (left(Start_Date,4) = " & glngCompanyYear & " or left(End_date,4) = " & glngCompanyYear & ") "
                 rsw = getRS(Sql, False)
                 If rsw.RecordCount Then
-                    getRS("Delete From Wages Where Wage_PersonID = " & PersonID & " AND Wage_PayPeriodNumber = " & lngCompanyPeriod & " AND Interval = 3", False)
+                    getRS("Delete From Wages Where Wage_PersonID = " & PersonID & " AND Wage_PayPeriodNumber = " & lngCompanyPeriod & " AND Interval = 3 and (left(Start_Date,4) = " & glngCompanyYear & " or left(End_date,4) = " & glngCompanyYear & ")", False)
                 End If
             ElseIf lngPersonInterval = 3 Then
                 ' This is the mirror case: a monthly person's weekly row is removed.
                 Sql = "Select * from Wages where Wage_PersonID = " & PersonID & _
-                             "  AND Wage_PayPeriodNumber  = " & ll_temp & " AND Interval = 1 " & _
+                             "  AND Wage_PayPeriodNumber  = " & gintWeeklyPeriod & " AND Interval = 1 " & _
                              " and (left(Start_Date,4) = " & glngCompanyYear & " or left(End_date,4) = " & glngCompanyYear & ") "
                 rsw = getRS(Sql, False)
                 If rsw.RecordCount Then
-                    getRS("Delete From Wages Where Wage_PersonID = " & PersonID & " AND Wage_PayPeriodNumber = " & ll_temp & " AND Interval = 1", False)
+                    getRS("Delete From Wages Where Wage_PersonID = " & PersonID & " AND Wage_PayPeriodNumber = " & gintWeeklyPeriod & " AND Interval = 1 and (left(Start_Date,4) = " & glngCompanyYear & " or left(End_date,4) = " & glngCompanyYear & ")", False)
                 End If
             End If
 
@@ -183,7 +183,7 @@ Module modCalculations
             If rsw.RecordCount = 0 Then
                 rsw = getRS("Insert into Wages (Wage_PersonID, Wage_PayPeriodNumber,Interval,username) VALUES (" & lPersonID & _
                             ", " & PayPeriodNumber & ", " & lngPersonInterval & ",'" & SqlEsc(modRecordSet.Myname) & "')", False)
-                rsw = getRS("Select * from Wages where Wage_PersonID = " & lPersonID & " and Wage_PayPeriodNumber = " & PayPeriodNumber, False)
+                rsw = getRS("Select * from Wages where WageID = (Select Max(WageID) from Wages where Wage_PersonID = " & lPersonID & " and Wage_PayPeriodNumber = " & PayPeriodNumber & " and Interval = " & lngPersonInterval & ")", False)
             End If
 
             'read the values in wages table into variables
@@ -594,7 +594,7 @@ CalculateNewHours_Error:
             cTotal = cTotal - (100 * c10000)
         End If
 
-        If (cTotal) > (49.994) And (cTotal) < (99.95) Then
+        If (cTotal) > (49.994) And (cTotal) < (99.995) Then
             CM05000 = (cTotal / (50))
             c05000 = CM05000
             If 50 * c05000 > cTotal Then c05000 = c05000 - 1    'Fix the rounding
@@ -656,7 +656,7 @@ CalculateNewHours_Error:
         If cTotal > (0.094) And cTotal < (0.195) Then
             CM00010 = (cTotal / (0.1))
             c00010 = CM00010
-            If 0.1 * c00010 > cTotal Then c00010 = c00010 - 1    'Fix the rounding
+            If 0.1 * c00010 > cTotal + 0.005 Then c00010 = c00010 - 1    'Fix the rounding
             cTotal = cTotal - (0.1 * c00010)
         End If
 
