@@ -99,6 +99,7 @@ Partial Friend Class frm_Subtraction
 		cboSubList.Items.Clear()
 		
 		rsSub = getRS("Select * from Subtraction", False)
+		If rsSub.State <> ObjectStateEnum.adStateOpen Then Exit Sub
 		Do While Not rsSub.EOF
 			' Each item carries its SubtractionID as item data, which the selection handler uses
 			' to look up the row.
