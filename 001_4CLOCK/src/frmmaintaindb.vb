@@ -74,13 +74,13 @@ Friend Class frmmaintaindb
         strPersonID = CInt(rs.Fields("PersonID").Value)
 
         'Check if login date and time was entered
-        If CStr(txtlogin.Text) = "" Then
+        If Not IsDate(txtlogin.Text) Then
             MsgBox("Please enter the login date and time ", MsgBoxStyle.OkOnly, "4CLOCK")
             txtlogin.Focus()
             Exit Sub
         End If
         'Check if logout date and time was entered
-        If CStr(txtlogout.Text) = "" Then
+        If Not IsDate(txtlogout.Text) Then
             MsgBox("Please enter the logout date and time ", MsgBoxStyle.OkOnly, "4CLOCK")
             txtlogout.Focus()
             Exit Sub
