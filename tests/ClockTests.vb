@@ -128,25 +128,30 @@ Public Class ClockTests
         Assert.StartsWith("2:00:", CStr(Db.Rows("cyretia", "SELECT * FROM ClockSum")(0)("Tina_TotalHrsWorkeds")).TrimStart("0"c))
     End Sub
 
+    ' Manual clocking of the picked name: the login and logout picked, the reason, then Update.
+    Private Sub ClockManually(who As String, login As Date, logout As Date)
+        For Each t In {login, logout}
+            Ui.OnForm("frmdatepicker", Sub(d)
+                                           CType(d, frmdatepicker).DTPicker1.Value = t.Date
+                                           CType(d, frmdatepicker).DTPicker2.Value = t
+                                           CType(d, frmdatepicker).cmdok.PerformClick()
+                                       End Sub)
+        Next
+        Ui.OnForm("frmmaintaindb", Sub(f)
+                                       Ui.Find(Of Button)(f, "cmdin").PerformClick()
+                                       Ui.Find(Of Button)(f, "cmdout").PerformClick()
+                                       Ui.Find(Of Button)(f, "Command5").PerformClick()
+                                       Ui.Find(Of Button)(f, "Command1").PerformClick()
+                                   End Sub)
+        Pick(who)
+        Ui.Run(Sub() Console.cmdmaintaindb.PerformClick())
+    End Sub
+
     <Fact>
     Public Sub ManualClockingFixesAMissingLogoutAndRefusesWithoutOne()
         Clock("111", Console.Command4)
         For Each who In {"Ann", "Cid"}
-            For Each t In {#12/14/2026 08:00:00#, #12/14/2026 16:30:15#}
-                Ui.OnForm("frmdatepicker", Sub(d)
-                                               CType(d, frmdatepicker).DTPicker1.Value = t.Date
-                                               CType(d, frmdatepicker).DTPicker2.Value = t
-                                               CType(d, frmdatepicker).cmdok.PerformClick()
-                                           End Sub)
-            Next
-            Ui.OnForm("frmmaintaindb", Sub(f)
-                                           Ui.Find(Of Button)(f, "cmdin").PerformClick()
-                                           Ui.Find(Of Button)(f, "cmdout").PerformClick()
-                                           Ui.Find(Of Button)(f, "Command5").PerformClick()
-                                           Ui.Find(Of Button)(f, "Command1").PerformClick()
-                                       End Sub)
-            Pick(who)
-            Ui.Run(Sub() Console.cmdmaintaindb.PerformClick())
+            ClockManually(who, #12/14/2026 08:00:00#, #12/14/2026 16:30:15#)
         Next
         Assert.Contains("Updated Successfully", Ui.Messages(1))
         Assert.Contains("forgot to logout", Ui.Messages(2))
@@ -155,6 +160,15 @@ Public Class ClockTests
         Assert.Equal("Maintenance", CStr(h("Tina_Reason1")))
         Assert.Equal("08:30:15", CStr(h("Tina_HrsWorked1")))
         Assert.False(CBool(Db.Rows("cyretia", "SELECT * FROM Clock")(0)("Tina_LoginCheck")))
+    End Sub
+
+    <Fact>
+    Public Sub ManualClockingAddsTheSessionToTheRunningTotal()
+        ' A running total of 10 hours and a session of 1:02:03 need no carry.
+        Clock("111", Console.Command4)
+        Db.Exec("cyretia", "UPDATE ClockSum SET Tina_TotalHrsWorkeds = '10:00:00' WHERE PersonID = 2")
+        ClockManually("Ann", #12/14/2026 08:00:00#, #12/14/2026 09:02:03#)
+        Assert.Equal("11:02:03", CStr(Db.Rows("cyretia", "SELECT * FROM ClockSum WHERE PersonID = 2")(0)("Tina_TotalHrsWorkeds")))
     End Sub
 
     <Fact>

@@ -95,10 +95,11 @@ Public Class PayReportsTests
 
     <Fact>
     Public Sub LoanTransactionReportListsEachTransactionWithItsBalance()
+        Payroll.AddCompany(2, "Other Co") ' a second company lists no transaction twice
         Payroll.Open()
         Dim text = Filtered(Nothing, "Reports", "Loan Transaction Report")
         Assert.Contains("txtRepname: Loan Transaction Report", text)
-        Dim rows = text.Split({vbCrLf, vbLf}, StringSplitOptions.None).Where(Function(l) l.Contains("Acme Payroll,")).ToList()
+        Dim rows = text.Split({vbCrLf, vbLf}, StringSplitOptions.None).Where(Function(l) l.Contains(",Loan,") Or l.Contains(",Repayment,")).ToList()
         Assert.Equal(3, rows.Count)
         Assert.Contains(",-100.0000,Repayment,400.0000,1,Anna,Smith,", rows(1))
         Assert.Contains(",250.0000,Loan,250.0000,2,Ben,Jones,", rows(2))

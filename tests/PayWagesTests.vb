@@ -178,7 +178,7 @@ Public Class PayWagesTests
         Assert.Equal({200.0, 40.0}, TaxAndUif(4000, 1))
         ' Above the ceiling (17712) UIF stays at 1% of it.
         Assert.Equal({1600.0, 177.12}, TaxAndUif(19000, 3))
-        ' No bracket holds 30000: the code's fallback takes the first monthly bracket from 15000 up.
+        ' No bracket holds 30000: the interval's highest bracket is taken.
         Assert.Equal({1600.0, 177.12}, TaxAndUif(30000, 3))
     End Sub
 
@@ -189,6 +189,11 @@ Public Class PayWagesTests
         Next
         Db.Exec("cyretia", "INSERT INTO Clock1 (Tina1_TinaID, PersonID, Tina_LoginDate1) VALUES (1, 7, '1/5/2026 8:00:00 AM')")
         Db.Exec("cyretia", "INSERT INTO ClockSum (PersonID, Tina_TotalHrsWorkeds) VALUES (7, '150:30:00')")
+        ' Bob, listed after Ann, pays no tax.
+        Db.Exec("4PAY", "INSERT INTO Person (PersonID, CompanyID, Person_FirstName, Person_LastName, Person_QuickAccess, Person_Disabled, POSPersonID) VALUES (2, 1, 'Bob', 'Roe', '2', 0, 8)")
+        Db.Exec("4PAY", "INSERT INTO PersonData (PersonData_PersonID, EmployeeNo, PersonData_Salary, PersonData_Interval, PersonData_DOB, CalcTax) VALUES (2, 'E2', 17300, 'Monthly', @p0, 0)", Today.AddYears(-40))
+        Db.Exec("cyretia", "INSERT INTO Clock1 (Tina1_TinaID, PersonID, Tina_LoginDate1) VALUES (2, 8, '1/5/2026 8:00:00 AM')")
+        Db.Exec("cyretia", "INSERT INTO ClockSum (PersonID, Tina_TotalHrsWorkeds) VALUES (8, '160:00:00')")
         Dim shown As String = Nothing
         Ui.OnForm("frmDetailClock", Sub(f)
                                         Dim grid = Ui.Find(Of DataGridView)(f, "grdDetail")
@@ -201,5 +206,6 @@ Public Class PayWagesTests
         Assert.StartsWith("Ann 150:30", shown)
         ' 150.5 h at 100 and 10 h at 150: 16550, bracket 15000-20000; UIF 1%.
         Assert.Equal({150.5D, 15050D, 1500D, 16550D, 2000D, 165.5D}, {Wage("RegHRS"), Wage("HRSamount"), Wage("HRS15amount"), Wage("TotHPay"), Wage("Tax"), Wage("UIF")})
+        Assert.Equal({160D, 0D}, Db.Rows("4PAY", "SELECT RegHRS, Tax FROM Wages WHERE Wage_PersonID = 2")(0).ItemArray.Select(Function(v) CDec(v)))
     End Sub
 End Class
