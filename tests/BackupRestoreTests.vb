@@ -4,7 +4,7 @@ Imports System.Reflection.Emit
 Imports pay
 
 ''' <summary>
-''' Backup DB (P27) and Restore DB (P26) of the payroll program, and the restore tool selneDex (S1), on the stand-ins.
+''' Backup DB and Restore DB of the payroll program, and the restore tool selneDex, on the stand-ins.
 ''' The restores end their program (End), so they run in a process of their own, driven as a user does (xdotool).
 ''' </summary>
 Public Class BackupRestoreTests

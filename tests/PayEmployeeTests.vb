@@ -1,6 +1,6 @@
 Imports pay
 
-''' <summary>Employees and leave (002_pay, issue 7): static information (P2), leave inputs (P5), leave types (P28).</summary>
+''' <summary>Employees and leave (002_pay): static information, leave inputs, leave types.</summary>
 Public Class PayEmployeeTests
     Implements IDisposable
 

@@ -2,8 +2,8 @@ Imports System.Reflection
 Imports pay
 
 ''' <summary>
-''' The payroll catalogues under Wages Maintenance (P6 to P10: additions, subtractions, holidays,
-''' departments, positions) and the Employee Detail List report (P11), behind the licence check.
+''' The payroll catalogues under Wages Maintenance (additions, subtractions, holidays,
+''' departments, positions) and the Employee Detail List report, behind the licence check.
 ''' </summary>
 Public Class PayListsTests
     Implements IDisposable

@@ -1,7 +1,7 @@
 Imports System.Data
 Imports pay
 
-''' <summary>Payroll processing (002_pay, issue 11): wage period update (P12), period end (P29), CSV export (P21), imports (P24, P25).</summary>
+''' <summary>Payroll processing (002_pay): wage period update, period end, CSV export, imports.</summary>
 Public Class PayProcessTests
     Implements IDisposable
 

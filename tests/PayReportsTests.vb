@@ -2,7 +2,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports pay
 
 ''' <summary>
-''' The payroll program's reports and letters (P13 to P18, P23), behind its licence check, on a processed
+''' The payroll program's reports and letters, behind its licence check, on a processed
 ''' period: two employees of Acme Payroll with their January wages, loans and leave. Each report is read off
 ''' the Crystal stand-in's plain rendering of what frmdetail shows.
 ''' </summary>

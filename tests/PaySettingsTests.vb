@@ -1,6 +1,6 @@
 Imports pay
 
-''' <summary>The payroll program's settings (P19 company parameters, P20 terminals, P22 passwords) and its Help items (P30).</summary>
+''' <summary>The payroll program's settings (company parameters, terminals, passwords) and its Help items.</summary>
 Public Class PaySettingsTests
     Implements IDisposable
 

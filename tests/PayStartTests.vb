@@ -1,6 +1,6 @@
 Imports pay
 
-''' <summary>The payroll program's start (P1) and its Help menu (P30), on the stand-ins.</summary>
+''' <summary>The payroll program's start and its Help menu, on the stand-ins.</summary>
 Public Class PayStartTests
     Implements IDisposable
 

@@ -1,6 +1,6 @@
 Imports pay
 
-''' <summary>Periodic inputs (P3, frmWages) and clock hours into wages (P4, frmDetailClock) of 002_pay (issue 8).</summary>
+''' <summary>Periodic inputs (frmWages) and clock hours into wages (frmDetailClock) of 002_pay.</summary>
 Public Class PayWagesTests
     Implements IDisposable
 
