@@ -20,8 +20,6 @@ Partial Friend Class frmdetail
         On Error GoTo ContributionsReport_Err
         Dim opdconts, MonthPdConts, YearConts, YearSummaryConts As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
-        opdconts = New CrystalDecisions.CrystalReports.Engine.ReportDocument
-        opdconts.Dispose()
         opdconts = New cryContributions
 
         Dim rsComp, rs1, rs_temp As New ADODB.Recordset
@@ -60,14 +58,8 @@ Partial Friend Class frmdetail
 
         rs_temp = getRS(Mqry, False)
 
-        MonthPdConts = New CrystalDecisions.CrystalReports.Engine.ReportDocument
-        MonthPdConts.Dispose()
         MonthPdConts = New cryContributionsSummary
-        YearConts = New CrystalDecisions.CrystalReports.Engine.ReportDocument
-        YearConts.Dispose()
         YearConts = New cryContributionsYearlyReport
-        YearSummaryConts = New CrystalDecisions.CrystalReports.Engine.ReportDocument
-        YearSummaryConts.Dispose()
         YearSummaryConts = New cryContributionsYearlySummary
 
         ' The dialog is shown only when the query returns rows; otherwise only the message
