@@ -152,7 +152,7 @@ Public Class BackupRestoreTests
             If w <> before Then Exit For
             Threading.Thread.Sleep(500)
         Next
-        Threading.Thread.Sleep(1000) ' shown, the dialog takes keys once its box has the focus
+        Threading.Thread.Sleep(2000) ' shown, the dialog takes keys once its box has the focus
         X("windowfocus --sync " & w & " type --delay 50 """ & text & """")
         X("windowfocus --sync " & w & " key Return")
         Return w

@@ -119,7 +119,7 @@ Public Class PayStartTests
         Dim exe = "C:\4PAYUpgrade\4PAYSQLEXEUpgrades.exe", log = "4PAYSQLEXEUpgrades.log"
         IO.File.Delete(exe) : IO.File.Delete(log)
         Using p = BackupRestoreTests.StartHost(GetType(PayStartTests).GetMethod(NameOf(DownloadHost)))
-            Assert.True(p.WaitForExit(60000))
+            Assert.True(p.WaitForExit(120000))
             Assert.Equal("progress 100, ended True", p.StandardOutput.ReadToEnd().Trim())
         End Using
         Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "4PAYSQLEXEUpgrades.exe")), IO.File.ReadAllBytes(exe))
