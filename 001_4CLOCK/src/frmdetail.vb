@@ -106,20 +106,6 @@ Friend Class frmdetail
 
     End Sub
 	Private Sub cmdClose_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdclose.Click
-        Dim rsd As ADODB.Recordset = New Recordset
-        Dim strsql As Object
-        ' TheLogins sets DeleteForLogin to 2 after filling ClockForlogins. Values 2 and 3 both
-        ' empty that staging table when the window closes, and the flag is cleared so a later
-        ' close does not repeat the delete.
-        If DeleteForLogin = 2 Then
-            strsql = "Delete FROM ClockForlogins"
-            rsd = getRS(strsql)
-            DeleteForLogin = 0
-        ElseIf DeleteForLogin = 3 Then
-            strsql = "Delete FROM ClockForlogins"
-            rsd = getRS(strsql)
-            DeleteForLogin = 0
-        End If
         ' When MHoldShow is 2, the selection in frmshow is put back to its first entry as this
         ' window closes.
         If MHoldShow = 2 Then
@@ -140,7 +126,7 @@ Friend Class frmdetail
         ' KeyPreview is on, so the form sees keys before its controls. 27 is Escape.
         Dim KeyAscii As Short = Asc(eventArgs.KeyChar)
         ' Escape closes the form directly. The frmshow reset in cmdClose_Click runs only when
-        ' the Close button is used; the ClockForlogins cleanup also runs when the form closes.
+        ' the Close button is used; the ClockForlogins cleanup runs whenever the form closes.
         If KeyAscii = 27 Then Me.Close()
         If KeyAscii = 0 Then eventArgs.Handled = True
     End Sub
@@ -164,6 +150,9 @@ Friend Class frmdetail
     Private Sub frmdetail_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
         Dim rsd As ADODB.Recordset
         Dim strsql As Object
+        ' TheLogins sets DeleteForLogin to 2 after filling ClockForlogins. Values 2 and 3 both
+        ' empty that staging table when the window closes, by Close or Escape, and the flag is
+        ' cleared so a later close does not repeat the delete.
         If DeleteForLogin = 2 Or DeleteForLogin = 3 Then
             strsql = "Delete FROM ClockForlogins"
             rsd = getRS(strsql)
