@@ -20,7 +20,7 @@ Partial Friend Class frmCompanyParameters
          Dim strYear As String
 
          If IsNumeric(Me.txtMonthlyWorkingHours.Text) Then
-             strNormalHours = CDbl(Me.txtMonthlyWorkingHours.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+             strNormalHours = SqlNumber(Me.txtMonthlyWorkingHours.Text)
          Else
              ' The literal NULL goes into the SQL unquoted, so a blank or non-numeric entry clears
              ' the column. The same applies to period, periods in year, Sunday offset and year.
@@ -29,28 +29,28 @@ Partial Friend Class frmCompanyParameters
 
 
          If IsNumeric(Me.txtMonthlyPeriodNo.Text) Then
-             strPeriod = CDbl(Me.txtMonthlyPeriodNo.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+             strPeriod = SqlNumber(Me.txtMonthlyPeriodNo.Text)
          Else
              strPeriod = "NULL"
          End If
 
 
          If IsNumeric(Me.txtMonthlyPeriodsinYear.Text) Then
-             strPeriodsInYear = CDbl(Me.txtMonthlyPeriodsinYear.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+             strPeriodsInYear = SqlNumber(Me.txtMonthlyPeriodsinYear.Text)
          Else
              strPeriodsInYear = "NULL"
          End If
 
 
          If IsNumeric(Me.txtSundayDelta.Text) Then
-             strStart_of_week_from_sunday = CDbl(Me.txtSundayDelta.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+             strStart_of_week_from_sunday = SqlNumber(Me.txtSundayDelta.Text)
          Else
              strStart_of_week_from_sunday = "NULL"
          End If
 
 
          If IsNumeric(Me.txtUIFCeiling.Text) Then
-             strUIFCeiling = CDbl(Me.txtUIFCeiling.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+             strUIFCeiling = SqlNumber(Me.txtUIFCeiling.Text)
          Else
              ' Unlike the other numeric fields, a non-numeric UIF ceiling is saved as 0, not NULL.
              strUIFCeiling = "0"
@@ -58,7 +58,7 @@ Partial Friend Class frmCompanyParameters
 
 
          If IsNumeric(Me.txtYear.Text) Then
-             strYear = CDbl(Me.txtYear.Text).ToString(System.Globalization.CultureInfo.InvariantCulture)
+             strYear = SqlNumber(Me.txtYear.Text)
          Else
              strYear = "NULL"
          End If

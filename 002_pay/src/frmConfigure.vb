@@ -179,10 +179,6 @@ Friend Class frmConfigure
 		Load_CompanyData()
 	End Sub
 	
-	Private Function SqlNumber(ByVal s As String) As String
-		Return CDbl(s).ToString(System.Globalization.CultureInfo.InvariantCulture)
-	End Function
-	
 	Private Sub LoadPayFrequency()
 		Dim rs As New Recordset
         rs = getRS("select * from PayFrequencies order by 1", False)

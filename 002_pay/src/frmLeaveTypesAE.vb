@@ -78,9 +78,9 @@ Friend Class frmLeaveTypesAE
         If blnAdd = True Then
             ' Single quotes are doubled to keep the description inside its SQL literal. Duration
             ' goes in unquoted, so Valid must have accepted it as numeric first.
-            sSQL = "INSERT INTO LeaveTypes(LeaveType,Duration,CompanyId) Values('" & Replace(txtLeaveDescription.Text, "'", "''") & "'," & CDbl(txtDuration.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & "," & CompanyID & ") "
+            sSQL = "INSERT INTO LeaveTypes(LeaveType,Duration,CompanyId) Values('" & Replace(txtLeaveDescription.Text, "'", "''") & "'," & SqlNumber(txtDuration.Text) & "," & CompanyID & ") "
         Else
-            sSQL = "UPDATE LeaveTypes SET LeaveType = '" & Replace(txtLeaveDescription.Text, "'", "''") & "',Duration = " & CDbl(txtDuration.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & " WHERE leavetypeID =  " & LeaveTypeID
+            sSQL = "UPDATE LeaveTypes SET LeaveType = '" & Replace(txtLeaveDescription.Text, "'", "''") & "',Duration = " & SqlNumber(txtDuration.Text) & " WHERE leavetypeID =  " & LeaveTypeID
         End If
 
         cnnDB.Execute(sSQL)

@@ -690,4 +690,9 @@ ErrorHandler:
         GetEndDate = dtend
 
     End Function
+
+    ''' <summary>A number typed in this PC's format, as SQL text (a point for the decimals, no grouping).</summary>
+    Public Function SqlNumber(ByVal s As String) As String
+        Return CDbl(s).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 End Module
