@@ -147,9 +147,9 @@ Public Class BackupRestoreTests
     ' Types the text into the visible window of that name (another than the one given) and presses Return; gives the window.
     Private Function Type(window As String, text As String, Optional before As String = "") As String
         Dim w = ""
-        For i = 1 To 60
-            w = X("search --sync --onlyvisible --name """ & window & """").Split(ChrW(10)).First()
-            If w <> before Then Exit For
+        For i = 1 To 240
+            w = X("search --onlyvisible --name """ & window & """").Split(ChrW(10)).First()
+            If w <> "" AndAlso w <> before Then Exit For ' none while the one before is being destroyed
             Threading.Thread.Sleep(500)
         Next
         Threading.Thread.Sleep(2000) ' shown, the dialog takes keys once its box has the focus
