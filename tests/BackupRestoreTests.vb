@@ -45,7 +45,7 @@ Public Class BackupRestoreTests
         Payroll.AddCompany(2, "Added after the backup")
         Using p = StartHost()
             ' Refused: its message, then the error dialog (Continue), and the payroll stays open for the second try.
-            Dim refused = Type("^Restore Authorization$", "01##13")
+            Dim refused = Type("Restore Authorization", "01##13")
             Assert.True(Drive(p, Password, rar, refused))
             Assert.Equal(0, p.ExitCode)
             Assert.Contains("The password you provided is incorrect!" & vbLf & "Cannot access a disposed object.", p.StandardOutput.ReadToEnd())
@@ -133,8 +133,8 @@ Public Class BackupRestoreTests
     ' Types the password into the restore's password box (another than the one given) and, if given, the archive into
     ' its file dialog, then answers the program's message boxes with Return; true once the program ended.
     Private Function Drive(p As Process, pwd As String, Optional rar As String = Nothing, Optional before As String = "") As Boolean
-        Type("^Restore Authorization$", pwd, before)
-        If rar IsNot Nothing Then Type("^Browse Backup File$", Path.GetFullPath(rar))
+        Type("Restore Authorization", pwd, before)
+        If rar IsNot Nothing Then Type("Browse Backup File", Path.GetFullPath(rar))
         For i = 1 To 60
             If p.WaitForExit(1000) Then Return True
             Dim box = X("search --onlyvisible --name ""^selneDex$""").Split(ChrW(10)).First()
@@ -146,12 +146,7 @@ Public Class BackupRestoreTests
 
     ' Types the text into the visible window of that name (another than the one given) and presses Return; gives the window.
     Private Function Type(window As String, text As String, Optional before As String = "") As String
-        Dim w = ""
-        For i = 1 To 240
-            w = X("search --onlyvisible --name """ & window & """").Split(ChrW(10)).First()
-            If w <> "" AndAlso w <> before Then Exit For ' none while the one before is being destroyed
-            Threading.Thread.Sleep(500)
-        Next
+        Dim w = NewWindow(window, before, 240)
         Threading.Thread.Sleep(2000) ' shown, the dialog takes keys once its box has the focus
         X("windowfocus --sync " & w & " type --delay 50 """ & text & """")
         X("windowfocus --sync " & w & " key Return")

@@ -71,17 +71,6 @@ Public Class PayStartTests
         End Using
     End Sub
 
-    ''' <summary>A visible window of that name (its xdotool id) that was not among those before; waits for it.</summary>
-    Private Function NewWindow(name As String, before As String, Optional tries As Integer = 60) As String
-        For i = 1 To tries
-            Dim id = X("search --onlyvisible --name ""^" & name & "$""").Split(ChrW(10)).FirstOrDefault(Function(w) w <> "" AndAlso Not before.Split(ChrW(10)).Contains(w))
-            If id IsNot Nothing Then Return id
-            Threading.Thread.Sleep(500)
-        Next
-        Return ""
-    End Function
-
-
     <Fact>
     Public Sub CompanySearchFindsTheCompaniesAndLoginOpensTheMainFormWithMenusByPermission()
         Payroll.AddCompany(2, "Acme Retail", 32 + 8)

@@ -120,6 +120,16 @@ Public Module Ui
         Return out
     End Function
 
+    ''' <summary>A visible window of that name (its xdotool id) that was not among those before; waits for it.</summary>
+    Public Function NewWindow(name As String, before As String, Optional tries As Integer = 60) As String
+        For i = 1 To tries
+            Dim id = X("search --onlyvisible --name ""^" & name & "$""").Split(ChrW(10)).FirstOrDefault(Function(w) w <> "" AndAlso Not before.Split(ChrW(10)).Contains(w))
+            If id IsNot Nothing Then Return id
+            Threading.Thread.Sleep(500)
+        Next
+        Return ""
+    End Function
+
     ''' <summary>The named control on the form, wherever it sits.</summary>
     Public Function Find(Of T As Control)(f As Control, name As String) As T
         Return CType(f.Controls.Find(name, True).First(), T)
