@@ -53,6 +53,11 @@ Public Module Ui
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         ready.WaitOne()
+        ' The tests' AppDomain unloads after the run: the UI thread leaves its loop first (aborting it there can hang).
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                             Invoker.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
+                                                             t.Join(10000)
+                                                         End Sub
     End Sub
 
     Private Sub Poll(sender As Object, e As EventArgs)
