@@ -281,7 +281,7 @@ Friend Class frmformaintenaicenew
 					' and the last block that matches sets the text, so reordering them changes
 					' the result. Example: a session of 01:50:40 plus a stored 02:30:30 gives 3 h,
 					' 80 min, 70 s. The block for seconds >= 60, minutes >= 60 and hours <= 9
-					' turns this into 4 h, 21 min, 10 s, and the final hours-below-9 block writes
+					' turns this into 4 h, 21 min, 10 s, and the final hours-up-to-9 block writes
 					' "04:21:10".
 					If (CDbl(clockoutDateLong) < 60 And CDbl(clockoutDateLong) > 9 And hours2 <= 9 And (minutes2 < 60 And minutes2 > 9)) Then
 						logoutTotalHrsWorked = "0" & hours2 & ":" & minutes2 & ":" & clockoutDateLong
@@ -295,12 +295,12 @@ Friend Class frmformaintenaicenew
 					If (CDbl(clockoutDateLong) < 60 And CDbl(clockoutDateLong) > 9 And hours2 > 9 And (minutes2 < 60 And minutes2 > 9)) Then
 						logoutTotalHrsWorked = hours2 & ":" & minutes2 & ":" & clockoutDateLong
 					End If
-					If (CDbl(clockoutDateLong) <= 9 And hours2 > 9 And minutes2 >= 60) Then
+					If (CDbl(clockoutDateLong) <= 9 And minutes2 >= 60) Then
 						Secs = minutes2 Mod 60
 						i = minutes2 \ 60
 						minutes2 = Secs
 						hours2 = hours2 + i
-						logoutTotalHrsWorked = hours2 & ":" & minutes2 & ":0" & clockoutDateLong
+						logoutTotalHrsWorked = Format(hours2, "00") & ":" & Format(minutes2, "00") & ":0" & clockoutDateLong
 					End If
 					If (CDbl(clockoutDateLong) >= 60 And hours2 > 9 And minutes2 >= 60) Then
 						Secs = CDbl(clockoutDateLong) Mod 60
@@ -360,9 +360,9 @@ Friend Class frmformaintenaicenew
 						clockoutDateLong = Secs
 						minutes2 = minutes2 + i
 						If (CDbl(clockoutDateLong) <= 9) Then
-							logoutTotalHrsWorked = "0" & hours2 & ":0" & minutes2 & ":0" & clockoutDateLong
+							logoutTotalHrsWorked = "0" & hours2 & ":" & Format(minutes2, "00") & ":0" & clockoutDateLong
 						ElseIf (CDbl(clockoutDateLong) > 9) Then
-							logoutTotalHrsWorked = "0" & hours2 & ":0" & minutes2 & ":" & clockoutDateLong
+							logoutTotalHrsWorked = "0" & hours2 & ":" & Format(minutes2, "00") & ":" & clockoutDateLong
 						End If
 					End If
 					If (CDbl(clockoutDateLong) >= 60 And hours2 <= 9 And minutes2 >= 60) Then
@@ -448,6 +448,8 @@ Friend Class frmformaintenaicenew
 						clockoutDateLong = Secs
 						Secs = 0
 						minutes2 = minutes2 + i
+						hours2 = hours2 + minutes2 \ 60
+						minutes2 = minutes2 Mod 60
 						Secs = 0
 						i = 0
 						If (hours2 <= 9 And CDbl(clockoutDateLong) <= 9 And minutes2 <= 9) Then
@@ -528,11 +530,14 @@ Friend Class frmformaintenaicenew
 							logoutTotalHrsWorked = hours2 & ":" & minutes2 & ":" & clockoutDateLong
 						End If
 					End If
-					If (hours2 < 9 And CDbl(clockoutDateLong) > 9 And minutes2 > 9) Then
+					If (hours2 <= 9 And CDbl(clockoutDateLong) > 9 And minutes2 > 9) Then
 						logoutTotalHrsWorked = "0" & hours2 & ":" & minutes2 & ":" & clockoutDateLong
 					End If
-					If (hours2 > 9 And CDbl(clockoutDateLong) > 9 And minutes2 < 9) Then
+					If (hours2 > 9 And CDbl(clockoutDateLong) > 9 And minutes2 <= 9) Then
 						logoutTotalHrsWorked = hours2 & ":0" & minutes2 & ":" & clockoutDateLong
+					End If
+					If (hours2 > 9 And CDbl(clockoutDateLong) <= 9 And minutes2 <= 9) Then
+						logoutTotalHrsWorked = hours2 & ":0" & minutes2 & ":0" & clockoutDateLong
 					End If
 					
 					' Stores the new running total, using the same txtlogout text as the logout

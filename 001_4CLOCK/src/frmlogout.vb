@@ -224,12 +224,12 @@ Friend Class frmlogout
                             hr = rhrs & ":" & rmin & ":" & tmps
                         End If
 
-                        If (tmps <= 9) And (rhrs > 9) And (rmin >= 60) Then
+                        If (tmps <= 9) And (rmin >= 60) Then
                             rsec = CInt(rmin Mod 60)
                             lrmin = CInt(rmin \ 60)
                             rmin = rsec
                             rhrs = rhrs + lrmin
-                            hr = rhrs & ":" & rmin & ":" & "0" & tmps
+                            hr = Format(rhrs, "00") & ":" & Format(rmin, "00") & ":" & "0" & tmps
                         End If
 
                         If (tmps >= 60) And (rhrs > 9) And (rmin >= 60) Then
@@ -297,9 +297,9 @@ Friend Class frmlogout
                             rmin = rmin + lrd
 
                             If tmps <= 9 Then
-                                hr = "0" & rhrs & ":" & "0" & rmin & ":" & "0" & tmps
+                                hr = "0" & rhrs & ":" & Format(rmin, "00") & ":" & "0" & tmps
                             ElseIf tmps > 9 Then
-                                hr = "0" & rhrs & ":" & "0" & rmin & ":" & tmps
+                                hr = "0" & rhrs & ":" & Format(rmin, "00") & ":" & tmps
                             End If
                         End If
 
@@ -394,6 +394,8 @@ Friend Class frmlogout
                             tmps = rsec
                             rsec = 0
                             rmin = rmin + lrd
+                            rhrs = rhrs + rmin \ 60
+                            rmin = rmin Mod 60
                             rsec = 0
                             lrd = 0
                             If rhrs <= 9 And tmps <= 9 And rmin <= 9 Then
@@ -483,12 +485,15 @@ Friend Class frmlogout
 
                         End If
 
-                        If (rhrs < 9) And (tmps > 9) And (rmin > 9) Then
+                        If (rhrs <= 9) And (tmps > 9) And (rmin > 9) Then
                             hr = "0" & rhrs & ":" & rmin & ":" & tmps
                         End If
 
-                        If (rhrs > 9) And (tmps > 9) And (rmin < 9) Then
+                        If (rhrs > 9) And (tmps > 9) And (rmin <= 9) Then
                             hr = rhrs & ":" & "0" & rmin & ":" & tmps
+                        End If
+                        If (rhrs > 9) And (tmps <= 9) And (rmin <= 9) Then
+                            hr = rhrs & ":" & "0" & rmin & ":" & "0" & tmps
                         End If
                         lStrSQL = "UPDATE ClockSum SET Tina_LogoutChecks='" & 1 & "',Tina_LogoutDates='" & dy & "',Tina_TotalHrsWorkeds='" & hr & "' WHERE PersonID = " & lRs3.Fields("PersonID").Value & ""
                         lRs = getRS(lStrSQL)
@@ -747,12 +752,12 @@ Friend Class frmlogout
                         hr = rhrs & ":" & rmin & ":" & tmps
                     End If
 
-                    If (tmps <= 9) And (rhrs > 9) And (rmin >= 60) Then
+                    If (tmps <= 9) And (rmin >= 60) Then
                         rsec = CInt(rmin Mod 60)
                         lrmin = CInt(rmin \ 60)
                         rmin = rsec
                         rhrs = rhrs + lrmin
-                        hr = rhrs & ":" & rmin & ":" & "0" & tmps
+                        hr = Format(rhrs, "00") & ":" & Format(rmin, "00") & ":" & "0" & tmps
                     End If
 
                     If (tmps >= 60) And (rhrs > 9) And (rmin >= 60) Then
@@ -821,9 +826,9 @@ Friend Class frmlogout
                         rmin = rmin + lrd
 
                         If tmps <= 9 Then
-                            hr = "0" & rhrs & ":" & "0" & rmin & ":" & "0" & tmps
+                            hr = "0" & rhrs & ":" & Format(rmin, "00") & ":" & "0" & tmps
                         ElseIf tmps > 9 Then
-                            hr = "0" & rhrs & ":" & "0" & rmin & ":" & tmps
+                            hr = "0" & rhrs & ":" & Format(rmin, "00") & ":" & tmps
                         End If
                     End If
 
@@ -918,6 +923,8 @@ Friend Class frmlogout
                         tmps = rsec
                         rsec = 0
                         rmin = rmin + lrd
+                        rhrs = rhrs + rmin \ 60
+                        rmin = rmin Mod 60
                         rsec = 0
                         lrd = 0
                         If rhrs <= 9 And tmps <= 9 And rmin <= 9 Then
@@ -1007,12 +1014,15 @@ Friend Class frmlogout
 
                     End If
 
-                    If (rhrs < 9) And (tmps > 9) And (rmin > 9) Then
+                    If (rhrs <= 9) And (tmps > 9) And (rmin > 9) Then
                         hr = "0" & rhrs & ":" & rmin & ":" & tmps
                     End If
 
-                    If (rhrs > 9) And (tmps > 9) And (rmin < 9) Then
+                    If (rhrs > 9) And (tmps > 9) And (rmin <= 9) Then
                         hr = rhrs & ":" & "0" & rmin & ":" & tmps
+                    End If
+                    If (rhrs > 9) And (tmps <= 9) And (rmin <= 9) Then
+                        hr = rhrs & ":" & "0" & rmin & ":" & "0" & tmps
                     End If
 
                     lStrSQL = "UPDATE ClockSum SET Tina_LogoutChecks='" & 1 & "',Tina_LogoutDates='" & Today & "',Tina_TotalHrsWorkeds='" & hr & "' WHERE PersonID = " & lRs.Fields("PersonID").Value & ""

@@ -306,9 +306,9 @@ Friend Class frmmaintaindb
                 Mmin4 = myhrs3
                 myhrs2A += Mmin3
                 If Mmin4 <= 9 Then
-                    strMtotalhrs0 = "0" & D2A & ":" & "0" & myhrs2A & ":" & "0" & Mmin4
+                    strMtotalhrs0 = "0" & D2A & ":" & Format(myhrs2A, "00") & ":" & "0" & Mmin4
                 ElseIf Mmin4 > 9 Then
-                    strMtotalhrs0 = "0" & D2A & ":" & "0" & myhrs2A & ":" & Mmin4
+                    strMtotalhrs0 = "0" & D2A & ":" & Format(myhrs2A, "00") & ":" & Mmin4
                 End If
 
 
@@ -398,6 +398,8 @@ Friend Class frmmaintaindb
                 Mmin4 = myhrs3
                 myhrs3 = 0
                 myhrs2A += Mmin3
+                D2A += myhrs2A \ 60
+                myhrs2A = myhrs2A Mod 60
                 myhrs3 = 0
                 Mmin3 = 0
 
@@ -488,7 +490,7 @@ Friend Class frmmaintaindb
             End If
 
             ' These run last and overwrite any earlier result for their ranges.
-            If D2A < 9 And myhrs2A > 9 And Mmin4 > 9 Then
+            If D2A <= 9 And myhrs2A > 9 And Mmin4 > 9 Then
                 strMtotalhrs0 = "0" & D2A & ":" & myhrs2A & ":" & Mmin4
             End If
             If D2A > 9 And Mmin4 > 9 And myhrs2A <= 9 Then

@@ -305,9 +305,7 @@ Friend Class frmformaintenaicenew
                         ' tests, so the last block that matches decides TotalHrsvalue2. Example: a
                         ' shift of 08:30:15 plus a stored 12:40:50 gives 20 h, 70 min and 65 s.
                         ' The block for seconds and minutes both at 60 or more turns that into
-                        ' 21:11:05, and the later two-digit block writes the same text again. If
-                        ' no block matches, TotalHrsvalue2 stays empty and ClockSum gets an empty
-                        ' total.
+                        ' 21:11:05, and the later two-digit block writes the same text again.
                         If MyDayMins < 60 And MyDayMins > 9 And MyDays <= 9 And Myminutes < 60 And Myminutes > 9 Then
 
                             TotalHrsvalue2 = "0" & MyDays & ":" & Myminutes & ":" & MyDayMins & ""
@@ -324,14 +322,14 @@ Friend Class frmformaintenaicenew
 
                             TotalHrsvalue2 = "" & MyDays & ":" & Myminutes & ":" & MyDayMins & ""
                         End If
-                        'if total secs are <= 9 and totalhrs >9 and total mins are >= 60 then mod totalmins by 60 and take the result
-                        If MyDayMins <= 9 And MyDays > 9 And Myminutes >= 60 Then
+                        'if total secs are <= 9 and total mins are >= 60 then mod totalmins by 60 and take the result
+                        If MyDayMins <= 9 And Myminutes >= 60 Then
                             NewMinsMins = Myminutes Mod 60
                             Newhrs = Myminutes \ 60
                             Myminutes = NewMinsMins
                             MyDays = MyDays + Newhrs
 
-                            TotalHrsvalue2 = "" & MyDays & ":" & Myminutes & ":0" & MyDayMins & ""
+                            TotalHrsvalue2 = "" & Format(MyDays, "00") & ":" & Format(Myminutes, "00") & ":0" & MyDayMins & ""
                         End If
                         'if total secs >= 60 and total hrs >9 and total newtotalmins >=60
                         If MyDayMins >= 60 And MyDays > 9 And Myminutes >= 60 Then
@@ -410,10 +408,10 @@ Friend Class frmformaintenaicenew
 
                             If MyDayMins <= 9 Then
 
-                                TotalHrsvalue2 = "0" & MyDays & ":0" & Myminutes & ":0" & MyDayMins & ""
+                                TotalHrsvalue2 = "0" & MyDays & ":" & Format(Myminutes, "00") & ":0" & MyDayMins & ""
                             ElseIf MyDayMins > 9 Then
 
-                                TotalHrsvalue2 = "0" & MyDays & ":0" & Myminutes & ":" & MyDayMins & ""
+                                TotalHrsvalue2 = "0" & MyDays & ":" & Format(Myminutes, "00") & ":" & MyDayMins & ""
 
                             End If
 
@@ -525,6 +523,8 @@ Friend Class frmformaintenaicenew
                             MyDayMins = NewMinsMins
                             NewMinsMins = 0
                             Myminutes = Myminutes + Newhrs
+                            MyDays = MyDays + Myminutes \ 60
+                            Myminutes = Myminutes Mod 60
                             NewMinsMins = 0
                             Newhrs = 0
                             If MyDays <= 9 And MyDayMins <= 9 And Myminutes <= 9 Then
@@ -626,13 +626,17 @@ Friend Class frmformaintenaicenew
                                 TotalHrsvalue2 = "" & MyDays & ":" & Myminutes & ":" & MyDayMins & ""
                             End If
                         End If
-                        If MyDays < 9 And MyDayMins > 9 And Myminutes > 9 Then
+                        If MyDays <= 9 And MyDayMins > 9 And Myminutes > 9 Then
 
                             TotalHrsvalue2 = "0" & MyDays & ":" & Myminutes & ":" & MyDayMins & ""
                         End If
-                        If MyDays > 9 And MyDayMins > 9 And Myminutes < 9 Then
+                        If MyDays > 9 And MyDayMins > 9 And Myminutes <= 9 Then
 
                             TotalHrsvalue2 = "" & MyDays & ":0" & Myminutes & ":" & MyDayMins & ""
+                        End If
+                        If MyDays > 9 And MyDayMins <= 9 And Myminutes <= 9 Then
+
+                            TotalHrsvalue2 = "" & MyDays & ":0" & Myminutes & ":0" & MyDayMins & ""
                         End If
 
                         ' ClockSum receives the logout text from txtlogout, not the reread Clock
