@@ -128,6 +128,20 @@ Public Class ClockTests
         Assert.StartsWith("2:00:", CStr(Db.Rows("cyretia", "SELECT * FROM ClockSum")(0)("Tina_TotalHrsWorkeds")).TrimStart("0"c))
     End Sub
 
+    <Fact>
+    Public Sub ClockOutCarriesMinutesIntoTheRunningTotal()
+        ' 40 minutes on top of 02:30:05 make 70 minutes, carried into the hours.
+        Clock("111", Console.Command4)
+        Db.Exec("cyretia", "UPDATE Clock SET Tina_LoginDate=@p0", CStr(Now.AddMinutes(-40)))
+        Db.Exec("cyretia", "UPDATE ClockSum SET Tina_TotalHrsWorkeds = '02:30:05'")
+        Ui.OnForm("frmlogout", Sub(f)
+                                   Ui.Find(Of Button)(f, "Command5").PerformClick()
+                                   Ui.Find(Of Button)(f, "Command1").PerformClick()
+                               End Sub)
+        Clock("111", Console.Command5)
+        Assert.StartsWith("03:10:0", CStr(Db.Rows("cyretia", "SELECT * FROM ClockSum")(0)("Tina_TotalHrsWorkeds")))
+    End Sub
+
     ' Manual clocking of the picked name: the login and logout picked, the reason, then Update.
     Private Sub ClockManually(who As String, login As Date, logout As Date)
         For Each t In {login, logout}
@@ -169,6 +183,11 @@ Public Class ClockTests
         Db.Exec("cyretia", "UPDATE ClockSum SET Tina_TotalHrsWorkeds = '10:00:00' WHERE PersonID = 2")
         ClockManually("Ann", #12/14/2026 08:00:00#, #12/14/2026 09:02:03#)
         Assert.Equal("11:02:03", CStr(Db.Rows("cyretia", "SELECT * FROM ClockSum WHERE PersonID = 2")(0)("Tina_TotalHrsWorkeds")))
+        ' 08:59:30 and 0:10:40 carry seconds and minutes up to 9 hours.
+        Clock("111", Console.Command4)
+        Db.Exec("cyretia", "UPDATE ClockSum SET Tina_TotalHrsWorkeds = '08:59:30' WHERE PersonID = 2")
+        ClockManually("Ann", #12/14/2026 08:00:00#, #12/14/2026 08:10:40#)
+        Assert.Equal("09:10:10", CStr(Db.Rows("cyretia", "SELECT * FROM ClockSum WHERE PersonID = 2")(0)("Tina_TotalHrsWorkeds")))
     End Sub
 
     <Fact>
@@ -238,6 +257,9 @@ Public Class ClockTests
     Public Sub ExitLogsOutThoseStillClockedInOnePerClick()
         Clock("111", Console.Command4)
         Clock("333", Console.Command4)
+        ' Ann: 40 minutes on top of 02:30:05 carry into the hours.
+        Db.Exec("cyretia", "UPDATE Clock SET Tina_LoginDate=@p0 WHERE PersonID = 2", CStr(Now.AddMinutes(-40)))
+        Db.Exec("cyretia", "UPDATE ClockSum SET Tina_TotalHrsWorkeds = '02:30:05' WHERE PersonID = 2")
         Ui.Answers.Enqueue("Yes")
         Ui.OnForm("frmformaintenaicenew", Sub(f)
                                               Ui.Find(Of Button)(f, "Command5").PerformClick()
@@ -247,6 +269,7 @@ Public Class ClockTests
         Ui.Run(Sub() Console.Command3.PerformClick())
         Assert.Equal({"Going Home", "Going Home"}, Db.Rows("cyretia", "SELECT * FROM Clock1").Cast(Of DataRow).Select(Function(r) CStr(r("Tina_Reason1"))))
         Assert.Equal(0, Db.Rows("cyretia", "SELECT * FROM Clock WHERE Tina_LoginCheck=1").Count)
+        Assert.StartsWith("03:10:0", CStr(Db.Rows("cyretia", "SELECT * FROM ClockSum WHERE PersonID = 2")(0)("Tina_TotalHrsWorkeds")))
     End Sub
 End Class
 
