@@ -83,6 +83,12 @@ Public Class ClockTests
                End Sub)
         Assert.Equal({"Ann", "Cid"}, names)
         Assert.Equal("333", modRecordSet.lIDc)
+        ' Back to Ann with the keys (no click): Login takes the highlighted name.
+        Ui.Run(Sub()
+                   Console.DataList1.SelectedIndex = 0
+                   Console.Command4.PerformClick()
+               End Sub)
+        Assert.Equal(2, CInt(Db.Rows("cyretia", "SELECT * FROM Clock WHERE Tina_LoginCheck=1").Cast(Of DataRow).Single()("PersonID")))
     End Sub
 
     <Fact>
@@ -202,10 +208,14 @@ Public Class ClockTests
                              End Sub)
         Ui.Run(Sub() Console.cmdshow.PerformClick())
         Db.Exec("cyretia", "INSERT INTO Company (Company_Name) VALUES ('Acme Clocks')")
+        ' A deleted reason leaves a gap in the IDs: the reasons after it are still listed.
+        Db.Exec("cyretia", "DELETE FROM LogoutReason WHERE LogoutReason = 'Meeting'")
+        Dim listed As New List(Of String)
         Dim reports As New List(Of Dictionary(Of String, DataTable))
         For Each choice In {"Logged In", "Lunch"}
             Ui.OnForm("frmshow", Sub(f)
                                      Dim box = Ui.Find(Of ComboBox)(f, "cmbshow")
+                                     listed.AddRange(box.Items.Cast(Of Object).Select(Function(i) CStr(i)))
                                      box.SelectedIndex = box.Items.IndexOf(choice)
                                      reports.Add(Report(Ui.Find(Of Button)(f, "Command5")))
                                      Ui.Find(Of Button)(f, "Command1").PerformClick()
@@ -216,6 +226,8 @@ Public Class ClockTests
         Assert.Equal(4, CInt(reports(1)("ado").Rows.Cast(Of DataRow).Single()("PersonID")))
         Assert.Equal(0, Db.Rows("cyretia", "SELECT * FROM ClockForlogins").Count)
         Assert.StartsWith("Either BOF or EOF is True", Ui.Messages(3))
+        Db.Exec("cyretia", "INSERT INTO LogoutReason (LogoutReason) VALUES ('Meeting')")
+        Assert.Contains("Sick", listed)
     End Sub
 
     <Fact>

@@ -66,9 +66,9 @@ Friend Class frmLogin1
         If DataList1.Visible = False Then
 
         ElseIf DataList1.Visible = True Then
-            ' With the list shown, the code chosen in DataList1_ClickEvent replaces whatever is in
-            ' the box. Every query below keys on txtaccesscode.Text.
-            txtaccesscode.Text = lIDc
+            ' With the list shown, the highlighted name's code replaces whatever is in the box.
+            ' Every query below keys on txtaccesscode.Text.
+            txtaccesscode.Text = DataList1.SelectedValue
         End If
 
         ' Single quotes are doubled so the code stays inside the SQL literal; a code a'b is sent

@@ -355,8 +355,8 @@ Friend Class frmshow
 	Private Sub frmshow_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
 		
-		' Any error in the rest of Load is skipped silently. If a LogoutID is outside 0 to the
-		' current item count, Items.Insert throws and that reason never reaches the list.
+		' Any error in the rest of Load is skipped silently. A LogoutID beyond the current item
+		' count (after a deleted reason) puts that reason at the end.
 		On Error Resume Next
 		
 		' The connection has to be open before getRS reads LogoutReason.
@@ -384,7 +384,7 @@ Friend Class frmshow
 			ilogid = rsTracker.Fields("LogoutID").Value
 			' Each reason goes in at the position given by its LogoutID, not at the end. An ID of
 			' 0 puts that reason in front of "Logged In" and moves it down one place.
-			cmbshow.Items.Insert(ilogid, rsTracker.Fields("Logoutreason").Value)
+			cmbshow.Items.Insert(System.Math.Min(ilogid, cmbshow.Items.Count), rsTracker.Fields("Logoutreason").Value)
 			iCount = iCount + 1
 			rsTracker.MoveNext()
 		Loop 
