@@ -130,22 +130,28 @@ Public Class PaySettingsTests
     Public Sub CompanyParametersImportsATaxTableFromACsvFileAndListsItsRows()
         Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "paysettings-tax.csv")
         IO.File.WriteAllLines(csv, {"0,7000,0,0,0,0", "7000.01,12000,1260,18,0,0", "12000.01,99999,2160,26,0,0"})
+        ' A file with a line cut short is imported first.
+        Dim cut = IO.Path.Combine(IO.Path.GetTempPath(), "paysettings-tax-cut.csv")
+        IO.File.WriteAllLines(cut, {"0,7000,0,0,0,0", "7000.01,12000"})
         Payroll.Open()
         Dim listed As List(Of String) = Nothing
         Parameters("cmdEdit", Sub(p)
                                   p.SSTab1.SelectedIndex = 2
-                                  p.CommonDialogTax.FileName = csv
-                                  ' The open-file dialog comes up with the file already named: Return opens it.
-                                  Dim key As New Threading.Thread(Sub()
-                                                                      Threading.Thread.Sleep(3000)
-                                                                      Process.Start(New ProcessStartInfo("xdotool", "key Return") With {.UseShellExecute = False}).WaitForExit()
-                                                                  End Sub)
-                                  key.Start()
-                                  p.cmdImportTaxTable.PerformClick()
+                                  For Each file In {cut, csv}
+                                      p.CommonDialogTax.FileName = file
+                                      ' The open-file dialog comes up with the file already named: Return opens it.
+                                      Dim key As New Threading.Thread(Sub()
+                                                                          Threading.Thread.Sleep(3000)
+                                                                          Process.Start(New ProcessStartInfo("xdotool", "key Return") With {.UseShellExecute = False}).WaitForExit()
+                                                                      End Sub)
+                                      key.Start()
+                                      p.cmdImportTaxTable.PerformClick()
+                                  Next
                                   listed = p.lvwTaxTables.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value) & "-" & CStr(r.Cells(2).Value)).ToList()
                                   p.cmdUndo.PerformClick()
                               End Sub)
         Assert.Equal({"0.00-7,000.00", "7,000.01-12,000.00", "12,000.01-99,999.00"}, listed)
+        Assert.Contains(Ui.Messages, Function(m) m.Contains(" TaxTables could not all be imported: "))
         Assert.Contains(Ui.Messages, Function(m) m.EndsWith(" TaxTables have been imported successfully"))
         Dim rows = Db.Rows("4PAY", "SELECT [Min], [Anual], U65, FrequencyID, CompanyID FROM TaxTables ORDER BY [Min]")
         Assert.Equal({"7000.01", "1260", "18", "3", "1"}, rows(1).ItemArray.Select(Function(v) CStr(v)))

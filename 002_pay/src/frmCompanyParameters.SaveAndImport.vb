@@ -258,10 +258,11 @@ Partial Friend Class frmCompanyParameters
         Dim objSize As SizeF
         Dim lne As String
         Dim STRInsert As String
+        Dim strImportError As String = ""
 
         ' From here on, a failing statement is skipped and execution carries on. For example, a
         ' line with fewer than six fields fails at the parameter step, and the loop goes on to the
-        ' next line.
+        ' next line; a failed delete or insert is reported at the end instead of success.
         On Error Resume Next
 
         ' Saving first gives a new company its CompanyID and stores the selected pay frequency
@@ -287,6 +288,7 @@ Partial Friend Class frmCompanyParameters
             ' frequencies stay. Each import replaces rather than adds.
             cnnDB.Execute("DELETE FROM TaxTables Where CompanyId=" & CompanyID _
                                  & " And FrequencyID = " & Val(Me.cboPayFrequency.BoundText))
+            If Err.Number <> 0 Then strImportError = Err.Description
 
 
             Call LoadListView()
@@ -337,6 +339,7 @@ Partial Friend Class frmCompanyParameters
                             cmdInsert.Parameters.Append(cmdInsert.CreateParameter("", ADODB.DataTypeEnum.adDouble, ADODB.ParameterDirectionEnum.adParamInput, , words(intWord)))
                         Next
                         cmdInsert.Execute()
+                        If Err.Number <> 0 Then strImportError = Err.Description
                     End If
                     'update progress bar percentage
                     Me.ProgressBar1.Value += 1
@@ -363,7 +366,11 @@ Partial Friend Class frmCompanyParameters
             Call LoadListView()
 
             Me.StatusBar1.Panels.Item(1).Text = " Done"
-            MsgBox(Me.cboPayFrequency.CtlText & " TaxTables have been imported successfully", MsgBoxStyle.Information)
+            If strImportError = "" Then
+                MsgBox(Me.cboPayFrequency.CtlText & " TaxTables have been imported successfully", MsgBoxStyle.Information)
+            Else
+                MsgBox(Me.cboPayFrequency.CtlText & " TaxTables could not all be imported: " & strImportError, MsgBoxStyle.Exclamation)
+            End If
         End If
 
         ' This runs whether or not a file was chosen, so the button is always enabled again.
