@@ -163,12 +163,12 @@ Friend Partial Class frmEarningsDeductionPercentage
         If BasedOnID = 1 Then 'Basic Salary
             GetSalary = Salary
         ElseIf BasedOnID = 2 Then 'Basic + Additions
-            ' Only additions (5) include the 1.3, 1.5 and 2.0 hour incomes. For deductions (6) the
-            ' base leaves them out.
+            ' Only wage additions (5) include the 1.3, 1.5 and 2.0 hour incomes. For the others
+            ' the base leaves them out, as with basis 3.
             If CallInt = 5 Then
                 GetSalary = Salary + CDec(frmWages.txtToTAdd.Text) + CDec(frmWages.txt13HrsIncpme.Text) + _
                 CDec(frmWages.txt15HrsIncome.Text) + CDec(frmWages.txt20HrsIncome.Text)
-            ElseIf CallInt = 6 Then
+            Else
                 GetSalary = Salary + CDec(frmWages.txtToTAdd.Text)
             End If
         ElseIf BasedOnID = 3 Then

@@ -59,6 +59,29 @@ Partial Friend Class frmWages
                 Hrs20 = VB6.Format(rsWage.Fields("HRS20").Value * Hr * 2, "0.00")
             End If
 
+            If (Not (rs.BOF Or rs.EOF)) = True Then
+                If rs.Fields("Person_IDNo").Value <> "" And IsNumeric(rs.Fields("Person_IDNo").Value) Then
+                    IDStr = rs.Fields("Person_IDNo").Value
+                    ' The first six ID digits are read as year, month and day.
+                    TempYear = CShort(VB.Left(IDStr, 2))
+                    ' The string and the number are compared as numbers. If the current two-digit
+                    ' year is greater than the ID's, the 2000s are assumed, otherwise the 1900s.
+                    If VB6.Format(Now, "yy") > TempYear Then
+                        TempYear = TempYear + 2000
+                    Else
+                        TempYear = TempYear + 1900
+                    End If
+                    ' Age counts from the company year and drops by one if the birthday has not
+                    ' yet been reached.
+                    PersonAge = glngCompanyYear - TempYear
+                    If Month(Now) < CShort(Mid(IDStr, 3, 2)) Then
+                        PersonAge = PersonAge - 1
+                    ElseIf Month(Now) = CShort(Mid(IDStr, 3, 2)) And DateAndTime.Day(Now) < CShort(Mid(IDStr, 5, 2)) Then
+                        PersonAge = PersonAge - 1
+                    End If
+                End If
+            End If
+
             If CalculateTax = True Then
                 TotalContributions = GetAllContributions(txtPersonID.Text, gWageID)
                 NonTaxAbles = NonTaxableEarnings(txtPersonID.Text, gWageID)
@@ -96,29 +119,6 @@ Partial Friend Class frmWages
                 End If
             Else
                 UIF = 0
-            End If
-
-            If (Not (rs.BOF Or rs.EOF)) = True Then
-                If rs.Fields("Person_IDNo").Value <> "" And IsNumeric(rs.Fields("Person_IDNo").Value) Then
-                    IDStr = rs.Fields("Person_IDNo").Value
-                    ' The first six ID digits are read as year, month and day.
-                    TempYear = CShort(VB.Left(IDStr, 2))
-                    ' The string and the number are compared as numbers. If the current two-digit
-                    ' year is greater than the ID's, the 2000s are assumed, otherwise the 1900s.
-                    If VB6.Format(Now, "yy") > TempYear Then
-                        TempYear = TempYear + 2000
-                    Else
-                        TempYear = TempYear + 1900
-                    End If
-                    ' Age counts from the company year and drops by one if the birthday has not
-                    ' yet been reached.
-                    PersonAge = glngCompanyYear - TempYear
-                    If Month(Now) < CShort(Mid(IDStr, 3, 2)) Then
-                        PersonAge = PersonAge - 1
-                    ElseIf Month(Now) = CShort(Mid(IDStr, 3, 2)) And DateAndTime.Day(Now) < CShort(Mid(IDStr, 5, 2)) Then
-                        PersonAge = PersonAge - 1
-                    End If
-                End If
             End If
 
 
@@ -262,7 +262,7 @@ checkerror:
 			Companyperiod = gintCompanyPeriods - Companyperiod
 			CompanyYear = CompanyYear - 1
 		End If
-		rsPreviousLoan = modRecordSet.getRS("Select * from loan where LoanID = (select wage_LoanID from wages where  Wage_PersonID = " & PersonID & " and Wage_PayPeriodNumber = " & gintCompanyPeriod - 1 & " and (left(Start_Date,4) = " & glngCompanyYear & " or left(End_date,4) = " & CompanyYear & "))", False)
+		rsPreviousLoan = modRecordSet.getRS("Select * from loan where LoanID = (select wage_LoanID from wages where  Wage_PersonID = " & PersonID & " and Wage_PayPeriodNumber = " & Companyperiod & " and (left(Start_Date,4) = " & CompanyYear & " or left(End_date,4) = " & CompanyYear & "))", False)
 		GetPreviousLoanrs = rsPreviousLoan
 	End Function
 End Class
