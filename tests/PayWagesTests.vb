@@ -122,6 +122,9 @@ Public Class PayWagesTests
         Assert.Equal(0, Db.Rows("4PAY", "SELECT * FROM WageAdd").Count + Db.Rows("4PAY", "SELECT * FROM WageSub").Count)
         Assert.Equal(15075D, CDec(slip.Rows(0)("TotNetPay")))
         Assert.Equal({True, True}, enabled)
+        ' A cleared overtime box pays no overtime.
+        Ui.Run(Sub() w.txtHrs15.Text = "")
+        Assert.Equal({0D, 16000D}, {Wage("HRS15amount"), Wage("TotHPay")})
         Assert.Empty(Ui.Messages.Where(Function(m) m.Contains("error")))
         Ui.Run(Sub() Ui.Raise(w.cmdBM, "OnClick"))
     End Sub
@@ -155,6 +158,23 @@ Public Class PayWagesTests
         ' 173 h at 100 and the 500: gross 17800, tax 2000, UIF 1% of the ceiling 17712.
         Assert.Equal("Bonus", shown)
         Assert.Equal({17800D, 15622.88D}, {Wage("TotGPay"), Wage("TotNetPay")})
+        Ui.Run(Sub() Ui.Raise(w.cmdBM, "OnClick"))
+    End Sub
+
+    <Fact>
+    Public Sub AFortnightlyWageIsPaidOnTwoWeeksOfHoursLessItsContributionsPastWageId32767()
+        ' Ann: 9000 a fortnight over 2 x 45 weekly hours; a pension (contribution) of 1000; wage IDs past 32767.
+        Db.Exec("4PAY", "UPDATE PersonData SET PersonData_Salary = 9000, PersonData_Interval = 'Fortnightly'")
+        Db.Exec("4PAY", "INSERT INTO TaxTables (FrequencyID, CompanyID, [Min], [Max], U65, O65, O75) VALUES (2, 1, 0, 8500, 100, 0, 0), (2, 1, 8501, 20000, 900, 0, 0)")
+        Db.Exec("4PAY", "INSERT INTO Subtraction (SubtractionID, Subtraction_Code, Subtraction_Name, PercAmountID, DeductionTypeID, CompanyID) VALUES (11, '200', 'Pension', 2, 3, 1)")
+        Db.Exec("4PAY", "INSERT INTO PersonSub (PersonSub_PersonID, PersonSub_SubtractionID, PersonSub_SubtractionCode, PersonSub_SubtractionName, PersonSub_Amount) VALUES (1, 11, '200', 'Pension', 1000)")
+        Db.Exec("4PAY", "SET IDENTITY_INSERT Wages ON")
+        Db.Exec("4PAY", "INSERT INTO Wages (WageID, Wage_PersonID, Wage_PayPeriodNumber, Interval) VALUES (40000, 9, 0, 0)")
+        Payroll.Open()
+        Dim w = OpenWages()
+        Ui.Run(Sub() w.txtHrs.Text = "90")
+        ' 90 h at 100 less the 1000: taxable 8000, tax 100, UIF 1% of 8000.
+        Assert.Equal({9000D, 100D, 80D}, {Wage("HRSamount"), Wage("Tax"), Wage("UIF")})
         Ui.Run(Sub() Ui.Raise(w.cmdBM, "OnClick"))
     End Sub
 

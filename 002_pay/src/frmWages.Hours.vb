@@ -31,6 +31,7 @@ Partial Friend Class frmWages
         Else
             If gstrPersonInterval = "Fortnightly" Then
                 PayPeriod = "Week " & PayPeriodNumber
+                glngPersonalNormalHours = gintWeeklyHours * 2
                 lngPersonInterval = 2
             Else
                 glngPersonalNormalHours = gintWeeklyHours
@@ -87,7 +88,7 @@ Partial Friend Class frmWages
                 NonTaxAbles = NonTaxableEarnings(txtPersonID.Text, gWageID)
 
                 GrossEarnings = (HrsAmount + Hrs13 + Hrs15 + Hrs20) + CDbl(ToTAdd) - TotalContributions - NonTaxAbles
-                totalincome = (HrsAmount + Hrs15 + Hrs20)
+                totalincome = (HrsAmount + Hrs13 + Hrs15 + Hrs20)
                 Interval(gstrCompanyInterval)
                 Dim rs1 As ADODB.Recordset
                 ' The bracket is chosen by gross rounded to whole units, with Min and Max both
@@ -111,6 +112,8 @@ Partial Friend Class frmWages
             'UIF----------
 
             If CalculateUIF = True Then
+                MaxUIFEarnings = gdblCompanyUIFCeiling
+                UIFDivisor = 1
 
                 If GrossEarnings * UIFDivisor > MaxUIFEarnings Then
                     UIF = VB6.Format((MaxUIFEarnings * UIFPerc / UIFDivisor), "0.00")
@@ -171,13 +174,13 @@ checkerror:
 		
 		' Hours are rounded to three decimals before the multiplier. For example, 2.5 hours at 50
 		' times 1.3 gives 162.500.
-		txt13HrsIncpme.Text = VB6.Format(Val(CStr(System.Math.Round(CDbl(txtHrs13.Text), 3))) * HourlyPay * 1.3, "0.000")
+		txt13HrsIncpme.Text = VB6.Format(Val(CStr(System.Math.Round(Val(txtHrs13.Text), 3))) * HourlyPay * 1.3, "0.000")
 		Hrs13 = txt13HrsIncpme.Text
 		
-		txt15HrsIncome.Text = VB6.Format(Val(CStr(System.Math.Round(CDbl(txtHrs15.Text), 3))) * HourlyPay * 1.5, "0.000")
+		txt15HrsIncome.Text = VB6.Format(Val(CStr(System.Math.Round(Val(txtHrs15.Text), 3))) * HourlyPay * 1.5, "0.000")
 		Hrs15 = txt15HrsIncome.Text
 		
-		txt20HrsIncome.Text = VB6.Format(Val(CStr(System.Math.Round(CDbl(txtHrs20.Text), 3))) * HourlyPay * 2, "0.000")
+		txt20HrsIncome.Text = VB6.Format(Val(CStr(System.Math.Round(Val(txtHrs20.Text), 3))) * HourlyPay * 2, "0.000")
 		Hrs20 = txt20HrsIncome.Text
 		
 		TotHPay = HrsAmount + Hrs13 + Hrs15 + Hrs20

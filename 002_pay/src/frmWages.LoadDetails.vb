@@ -121,6 +121,7 @@ Partial Friend Class frmWages
             ElseIf gstrPersonInterval = "Fortnightly" Then
 
                 PayPeriod = "Week " & PayPeriodNumber
+                glngPersonalNormalHours = gintWeeklyHours * 2
                 lngPersonInterval = 2
 
             Else
@@ -270,8 +271,8 @@ Partial Friend Class frmWages
                     txtLoan.Text = FormatCurrency(0, 3, TriState.True, TriState.True, TriState.True)
                 End If
 
-                TotalContributions = GetAllContributions(CShort(lPersonID), CShort(WageID))
-                NonTaxAbles = NonTaxableEarnings(CShort(PersonID), CShort(WageID))
+                TotalContributions = GetAllContributions(CInt(lPersonID), CInt(WageID))
+                NonTaxAbles = NonTaxableEarnings(CInt(PersonID), CInt(WageID))
                 mblnLoading = True
 				
 				txtHrs.Text = rsWage.Fields("RegHRS").Value

@@ -117,6 +117,7 @@ Module modCalculations
             End If
         ElseIf gstrPersonInterval = "Fortnightly" Then
             PayPeriod = "Week " & PayPeriodNumber
+            glngPersonalNormalHours = gintWeeklyHours * 2
             lngPersonInterval = 2
         Else
             ' Weekly people are numbered by the weekly period counter, not the company period, so

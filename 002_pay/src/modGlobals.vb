@@ -379,8 +379,8 @@ Module modGlobals
 
         End Select
     End Sub
-    Public Function CalculateWageSubAmount(CallInt As Short, lngPersonID As Short,
-                                           lngWageID As Short, BPay As Double) As Double
+    Public Function CalculateWageSubAmount(CallInt As Short, lngPersonID As Integer,
+                                           lngWageID As Integer, BPay As Double) As Double
         Dim dblTotal As Double
         Dim strSql As String
         Dim rsSubtractions As New ADODB.Recordset
@@ -435,7 +435,7 @@ Module modGlobals
 
     End Function
 
-    Public Function NonTaxableEarnings(lngPersonID As Short, lngWageID As Short) As Double
+    Public Function NonTaxableEarnings(lngPersonID As Integer, lngWageID As Integer) As Double
 
         Dim strSql As String
         Dim rsNonTax As New ADODB.Recordset
@@ -459,7 +459,7 @@ Module modGlobals
         End If
         NonTaxableEarnings = dbltotal
     End Function
-    Public Function GetAllContributions(lngPersonID As Short, lngWageID As Short) As Double
+    Public Function GetAllContributions(lngPersonID As Integer, lngWageID As Integer) As Double
         Dim strSql As String
         Dim rsNonTax As New ADODB.Recordset
         Dim dbltotal As Double
