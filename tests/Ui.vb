@@ -54,10 +54,26 @@ Public Module Ui
         t.Start()
         ready.WaitOne()
         ' The tests' AppDomain unloads after the run: the UI thread leaves its loop first (aborting it there can hang).
+        ' Asked again while it runs on: a dialog's own loop can take the quit that was posted for the thread's loop.
         AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
-                                                             Invoker.BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
-                                                             t.Join(10000)
+                                                             For i = 1 To 5
+                                                                 If Not t.IsAlive Then Exit For
+                                                                 Invoker.BeginInvoke(New MethodInvoker(AddressOf Leave))
+                                                                 t.Join(2000)
+                                                             Next
                                                          End Sub
+    End Sub
+
+    ''' <summary>
+    ''' Leaves the UI thread's loop: ExitThread closes the forms and posts the quit. Where a form fails to close (Mono's
+    ''' Form.Dispose can throw), the quit is posted here, or the unload would wait for the thread for ever.
+    ''' </summary>
+    Private Sub Leave()
+        Try
+            Application.ExitThread()
+        Catch ex As Exception
+            GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI").GetMethod("PostQuitMessage", BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, {0})
+        End Try
     End Sub
 
     Private Sub Poll(sender As Object, e As EventArgs)
